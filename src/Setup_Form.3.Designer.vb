@@ -1,0 +1,56 @@
+Partial Class Setup_Form
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents External_On2 As System.Windows.Forms.CheckBox
+    Friend WithEvents Print_delayOn2 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Pull_rate2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents EarlyStart2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Inhibit_period2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Early_Start_on2 As System.Windows.Forms.CheckBox
+    Friend WithEvents Late_Finish2 As System.Windows.Forms.CheckBox
+    Friend WithEvents Strict_IHbt2 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents range2 As System.Windows.Forms.Label
+    Friend WithEvents Label37 As System.Windows.Forms.Label
+    Friend WithEvents Pulse_wdith2 As System.Windows.Forms.TextBox
+    Friend WithEvents standby2 As System.Windows.Forms.TextBox
+    Friend WithEvents Print_delay2 As System.Windows.Forms.TextBox
+    Friend WithEvents time_base2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents Unit_Ident2 As System.Windows.Forms.Label
+    Friend WithEvents TabPage4 As System.Windows.Forms.TabPage
+    Friend WithEvents Label40 As System.Windows.Forms.Label
+    Friend WithEvents mslabel3 As System.Windows.Forms.Label
+    Friend WithEvents Last_button3 As System.Windows.Forms.Button
+    Friend WithEvents Next_Button3 As System.Windows.Forms.Button
+    Friend WithEvents Send_button3 As System.Windows.Forms.Button
+    Friend WithEvents Close_button3 As System.Windows.Forms.Button
+    Friend WithEvents Every_labelB3 As System.Windows.Forms.Label
+    Friend WithEvents Every_Count3 As System.Windows.Forms.TextBox
+    Friend WithEvents Every_labelA3 As System.Windows.Forms.Label
+    Friend WithEvents Ch_Run_On3 As System.Windows.Forms.CheckBox
+    Friend WithEvents Stdby_On3 As System.Windows.Forms.CheckBox
+    Friend WithEvents HV_On3 As System.Windows.Forms.CheckBox
+    Friend WithEvents Drop_shot_On3 As System.Windows.Forms.CheckBox
+    Friend WithEvents Inhibit_On3 As System.Windows.Forms.CheckBox
+    Friend WithEvents External_On3 As System.Windows.Forms.CheckBox
+    Friend WithEvents Print_delayOn3 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label46 As System.Windows.Forms.Label
+    Friend WithEvents Pull_rate3 As System.Windows.Forms.TextBox
+    Friend WithEvents Label47 As System.Windows.Forms.Label
+    Friend WithEvents Label48 As System.Windows.Forms.Label
+    Friend WithEvents EarlyStart3 As System.Windows.Forms.TextBox
+    Friend WithEvents Label49 As System.Windows.Forms.Label
+    Friend WithEvents Label50 As System.Windows.Forms.Label
+    Friend WithEvents Inhibit_period3 As System.Windows.Forms.TextBox
+    Friend WithEvents Label51 As System.Windows.Forms.Label
+    Friend WithEvents Early_Start_on3 As System.Windows.Forms.CheckBox
+End Class

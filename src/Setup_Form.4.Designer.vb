@@ -1,0 +1,54 @@
+Partial Class Setup_Form
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Late_Finish3 As System.Windows.Forms.CheckBox
+    Friend WithEvents Strict_IHbt3 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label52 As System.Windows.Forms.Label
+    Friend WithEvents Label53 As System.Windows.Forms.Label
+    Friend WithEvents Label54 As System.Windows.Forms.Label
+    Friend WithEvents range3 As System.Windows.Forms.Label
+    Friend WithEvents Label56 As System.Windows.Forms.Label
+    Friend WithEvents Pulse_wdith3 As System.Windows.Forms.TextBox
+    Friend WithEvents standby3 As System.Windows.Forms.TextBox
+    Friend WithEvents Print_delay3 As System.Windows.Forms.TextBox
+    Friend WithEvents time_base3 As System.Windows.Forms.TextBox
+    Friend WithEvents Label57 As System.Windows.Forms.Label
+    Friend WithEvents Unit_ident3 As System.Windows.Forms.Label
+    Friend WithEvents TabPage5 As System.Windows.Forms.TabPage
+    Friend WithEvents Label59 As System.Windows.Forms.Label
+    Friend WithEvents mslabel4 As System.Windows.Forms.Label
+    Friend WithEvents Last_button4 As System.Windows.Forms.Button
+    Friend WithEvents Next_Button4 As System.Windows.Forms.Button
+    Friend WithEvents Send_button4 As System.Windows.Forms.Button
+    Friend WithEvents Close_button4 As System.Windows.Forms.Button
+    Friend WithEvents Every_labelB4 As System.Windows.Forms.Label
+    Friend WithEvents Every_Count4 As System.Windows.Forms.TextBox
+    Friend WithEvents Every_labelA4 As System.Windows.Forms.Label
+    Friend WithEvents Ch_Run_On4 As System.Windows.Forms.CheckBox
+    Friend WithEvents Stdby_On4 As System.Windows.Forms.CheckBox
+    Friend WithEvents HV_On4 As System.Windows.Forms.CheckBox
+    Friend WithEvents Drop_shot_On4 As System.Windows.Forms.CheckBox
+    Friend WithEvents Inhibit_On4 As System.Windows.Forms.CheckBox
+    Friend WithEvents External_On4 As System.Windows.Forms.CheckBox
+    Friend WithEvents Print_delayOn4 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label65 As System.Windows.Forms.Label
+    Friend WithEvents Pull_rate4 As System.Windows.Forms.TextBox
+    Friend WithEvents Label66 As System.Windows.Forms.Label
+    Friend WithEvents Label67 As System.Windows.Forms.Label
+    Friend WithEvents EarlyStart4 As System.Windows.Forms.TextBox
+    Friend WithEvents Label68 As System.Windows.Forms.Label
+    Friend WithEvents Label69 As System.Windows.Forms.Label
+    Friend WithEvents Inhibit_period4 As System.Windows.Forms.TextBox
+    Friend WithEvents Label70 As System.Windows.Forms.Label
+    Friend WithEvents Early_Start_on4 As System.Windows.Forms.CheckBox
+    Friend WithEvents Late_Finish4 As System.Windows.Forms.CheckBox
+    Friend WithEvents Strict_IHbt4 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label71 As System.Windows.Forms.Label
+    Friend WithEvents Label72 As System.Windows.Forms.Label
+    Friend WithEvents Label73 As System.Windows.Forms.Label
+    Friend WithEvents range4 As System.Windows.Forms.Label
+    Friend WithEvents Label75 As System.Windows.Forms.Label
+    Friend WithEvents Pulse_wdith4 As System.Windows.Forms.TextBox
+    Friend WithEvents standby4 As System.Windows.Forms.TextBox
+    Friend WithEvents Print_delay4 As System.Windows.Forms.TextBox
+End Class

@@ -1,0 +1,4 @@
+Partial Public Class Trig4_form
+    Inherits System.Windows.Forms.Form
+
+End Class
