@@ -94,9 +94,9 @@ Partial Public Class Trig4_form
                 shooting = False
                 shooting_panel.Visible = False
 
-                Messag(1) = "Shooting has stopped "
-                Messag(2) = "External Triggers Stopped !!"
-                ToolStripStatusLabel1.Text = Messag(1) + " " + message(2)
+                message(1) = "Shooting has stopped "
+                message(2) = "External Triggers Stopped !!"
+                ToolStripStatusLabel1.Text = message(1) + " " + message(2)
                 Stop_Reocrding_Session()
                 ' The trigger count restarts from zero only here, when the box reports the stop.
                 ' Start packets keep counting on.
@@ -175,9 +175,9 @@ Partial Public Class Trig4_form
                 blocking_time.Text = Format(BlockTime, "")
                 Start_Recording_Session()
 
-                Messag(1) = "Shooting has Commenced"
-                Messag(2) = "External Triggers Started !!"
-                ToolStripStatusLabel1.Text = Messag(1) + " " + message(2)
+                message(1) = "Shooting has Commenced"
+                message(2) = "External Triggers Started !!"
+                ToolStripStatusLabel1.Text = message(1) + " " + message(2)
                 If Buzzeron Then Beep()
 
 
@@ -198,9 +198,9 @@ Partial Public Class Trig4_form
                     shooting = True
                     shooting_panel.Visible = True
 
-                    Messag(1) = "Shooting has Commenced"
-                    Messag(2) = "External Triggers Started !!"
-                    ToolStripStatusLabel1.Text = Messag(1) + " " + message(2)
+                    message(1) = "Shooting has Commenced"
+                    message(2) = "External Triggers Started !!"
+                    ToolStripStatusLabel1.Text = message(1) + " " + message(2)
                     Label4.Text = Str(trigger_filter + 1)
                     blocking_time.Text = Format(BlockTime, "")
                     Start_Recording_Session()
@@ -234,9 +234,9 @@ Partial Public Class Trig4_form
                 If Not shooting Then
                     shooting_panel.Visible = True
 
-                    Messag(1) = "Shooting has Commenced"
-                    Messag(2) = "External Triggers Started !!"
-                    ToolStripStatusLabel1.Text = Messag(1) + " " + message(2)
+                    message(1) = "Shooting has Commenced"
+                    message(2) = "External Triggers Started !!"
+                    ToolStripStatusLabel1.Text = message(1) + " " + message(2)
                     Label4.Text = Str(trigger_filter + 1)
                     blocking_time.Text = Format(BlockTime, "")
                     Start_Recording_Session()
@@ -258,9 +258,9 @@ Partial Public Class Trig4_form
 
                     shooting_panel.Visible = True
 
-                    Messag(1) = "Shooting has Commenced"
-                    Messag(2) = "External Triggers Started !!"
-                    ToolStripStatusLabel1.Text = Messag(1) + " " + message(2)
+                    message(1) = "Shooting has Commenced"
+                    message(2) = "External Triggers Started !!"
+                    ToolStripStatusLabel1.Text = message(1) + " " + message(2)
                     Label4.Text = Str(trigger_filter + 1)
                     blocking_time.Text = Format(BlockTime, "")
                     Start_Recording_Session()

@@ -51,10 +51,10 @@ Partial Public Class Trig4_form
             ' Any stored Company value other than this marker is treated as no setup: defaults are
             ' written first, then read back by the same loader the normal path uses.
             If loadres <> "The Company" Then
-                Messag(1) = "No Trigger Set-up Detected"
-                Messag(2) = "System will load a Default Set-up"
-                Messag(3) = "To Your windows Registry"
-                MsgBox(Messag(1) + vbLf + Messag(2) + vbLf + Messag(3), 64)
+                message(1) = "No Trigger Set-up Detected"
+                message(2) = "System will load a Default Set-up"
+                message(3) = "To Your windows Registry"
+                MsgBox(message(1) + vbLf + message(2) + vbLf + message(3), 64)
                 make_ini()
                 Get_trigger_Setup()
 

@@ -2815,8 +2815,8 @@ again:
                 Trig4_form.ToolStripStatusLabel1.Text = "Interface receiving EXT triggers but is not setup,   reset unit "
             Case &H4F ' ======= Un Setup unit is registered
                 not_found = 0
-                Messag(1) = "Unit Set from EEProm Stored setup"
-                Messag(2) = "PC Will Read Back settings"
+                message(1) = "Unit Set from EEProm Stored setup"
+                message(2) = "PC Will Read Back settings"
                 Msg_form.Show()
                 ' The box set itself from its stored set-up, so the PC asks for a read-back with
                 ' &HAE.
