@@ -65,8 +65,7 @@ Public Class Box
                 eeSetup = frame(3)
                 Send(&HF3, &H40, &H7F)
             Case &HA2
-                Array.Clear(channels, 0, channels.Length)
-                master = Nothing
+                Forget()
                 Send(&HF3, &HA2, &H7F)
             Case &HAE
                 For n As Integer = 1 To 4
@@ -78,6 +77,12 @@ Public Class Box
             Case &H8F
                 Send(&H42, &H7F)
         End Select
+    End Sub
+
+    ''' <summary>Drops the kept set-up, as a box that is cleared or powered off.</summary>
+    Public Sub Forget()
+        Array.Clear(channels, 0, channels.Length)
+        master = Nothing
     End Sub
 
     ''' <summary>Writes one packet. The pause between packets stands for the line's own time, so

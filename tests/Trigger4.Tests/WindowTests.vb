@@ -1,0 +1,33 @@
+Public Class WindowTests
+
+    ' Job 26, Msg_form: a 4F status from the box shows its two lines and asks for a read-back.
+    <Fact>
+    Public Sub MsgFormShowsTheLinesItWasOpenedFor()
+        OnUi(Sub()
+                 Connected()
+                 Device.Play("4F 7F")
+                 Assert.NotNull(WaitSent("F0 02 AE 0A"))
+                 Dim shown As Msg_form = Global.Trigger4_version4.My.MyProject.Forms.Msg_form
+                 Assert.Equal("Unit Set from EEProm Stored setup", shown.message_label1.Text)
+                 Assert.Equal("PC Will Read Back settings", shown.message_label2.Text)
+                 shown.OK_button.PerformClick()
+             End Sub)
+    End Sub
+
+    ' Job 19, Show > Show Setup for Ch...: printfrm shows the chosen channel.
+    <Fact>
+    Public Sub PrintfrmShowsTheChosenChannel()
+        OnUi(Sub()
+                 Connected()
+                 unit_Timer1(2) = 733
+                 Answer("2")
+                 Main().PrintSetupToPrinterToolStripMenuItem.PerformClick()
+                 Dim shown As printfrm = Global.Trigger4_version4.My.MyProject.Forms.printfrm
+                 Assert.Equal("Channel 2   Boomer", shown.channel_label.Text)
+                 Assert.Contains("Fire time" & vbTab & "733 mS", shown.setup_label.Text)
+                 Assert.Contains("Print delay" & vbTab & Format(unit_pdelay(2)) & " mS", shown.setup_label.Text)
+                 shown.Close_button.PerformClick()
+             End Sub)
+    End Sub
+
+End Class
