@@ -207,7 +207,7 @@ Public Class Navlink
             Trig4_form.Comm2.PortOpen = True
             ' Drops anything buffered before the open, so only fresh lines are parsed.
             Trig4_form.Comm2.InBufferCount = 0
-            output_string = ""
+            Trig4_form.output_string = ""
             input_string = ""
         Catch ex As Exception
             port_error = True

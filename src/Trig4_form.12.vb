@@ -213,7 +213,7 @@ Partial Public Class Trig4_form
     End Sub
 
 
-    Private Sub Comm2_OnComm()
+    Private Sub Comm2_OnComm() Handles Comm2.OnComm
         Select Case Comm2.CommEvent
             Case Comm64.CommEventConstants.comEvReceive
                 xcounter2 = Comm2.InBufferCount

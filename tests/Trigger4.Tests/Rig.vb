@@ -160,6 +160,14 @@ Public Module Rig
         Return found
     End Function
 
+    ''' <summary>Writes a line into the far end of port 1, as the navigation system does.</summary>
+    Public Sub NavLine(line As String)
+        Using nav As New FileStream(Path.Combine(Folder, "nav1"), FileMode.Open, FileAccess.Write, FileShare.ReadWrite)
+            Dim bytes As Byte() = Text.Encoding.ASCII.GetBytes(line & vbCr)
+            nav.Write(bytes, 0, bytes.Length)
+        End Using
+    End Sub
+
     Public Function Main() As Trig4_form
         Return Global.Trigger4_version4.My.MyProject.Forms.Trig4_form
     End Function
