@@ -17,7 +17,7 @@ Partial Public Class Trig4_form
             System.Threading.Thread.Sleep(200) ' pause 200 ms  so port can settle before reopening
         End If
 
-        Comm12.CommPort = Val(COMPortsBox1.Text)
+        Comm12.CommPort = GetNumberFromStringUsingSB(COMPortsBox1.Text)
         Comm12.Settings = "19200,n,8,1"
 
         Try

@@ -109,7 +109,7 @@ Partial Public Class Trig4_form
             If (Cmdx(0) = 191 And Cmdx(1) = 191) Then
                 ' Spare time from the system is only logged while shooting. The 190 form below is
                 ' only logged while idle.
-                If Not shooting Then Exit Sub
+                If Not shooting Then Exit Try
                 '****************************
                 mystring = ""
 
@@ -125,7 +125,7 @@ Partial Public Class Trig4_form
             End If
 
             If (Cmdx(0) = 190 And Cmdx(1) = 190) Then
-                If shooting Then Exit Sub
+                If shooting Then Exit Try
                 '****************************
                 mystring = ""
 

@@ -126,10 +126,9 @@ Partial Public Class Trig4_form
         Select Case resultmbox
             Case DialogResult.Yes
                 Dim subkey As String = "Software\VB and VBA Program Settings\SmarTTrigger"
-                ' DeleteSubKeyTree throws if the key does not exist, and then the form does not
-                ' close.
-                My.Computer.Registry.CurrentUser.DeleteSubKeyTree(subkey)
+                ' Closing saves every setting (FormClosing), so the settings are deleted after it.
                 Me.Close()
+                My.Computer.Registry.CurrentUser.DeleteSubKeyTree(subkey)
             Case DialogResult.No
                 Exit Sub
         End Select

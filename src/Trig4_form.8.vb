@@ -46,8 +46,8 @@ Partial Public Class Trig4_form
     End Sub
 
     ''' <summary>
-    ''' The caller must load timex from the channel's delay box first, because this routine only
-    ''' changes the shared value and redraws it.
+    ''' The caller must load timex from the channel's delay box first: this routine steps that value,
+    ''' redraws it and sends it.
     ''' </summary>
     Private Sub DoDelay_ShiftUp(ByVal xtgs As Integer)
 
@@ -75,6 +75,7 @@ Partial Public Class Trig4_form
         If (xtgs = 2) Then Delay_Value2.Text = Format(timex)
         If (xtgs = 3) Then Delay_Value3.Text = Format(timex)
         If (xtgs = 4) Then Delay_Value4.Text = Format(timex)
+        Send_delays()
     End Sub
 
     Private Sub Delay1_DWN_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Delay1_DWN.Click

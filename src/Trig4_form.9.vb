@@ -521,9 +521,6 @@ Partial Public Class Trig4_form
         this_trig = 1
         timex = Val(Delay_Value1.Text)
 
-        ' DoDelay_ShiftUp runs before the fire-rate and upper-limit checks, so it is called even
-        ' when the step is then refused.
-        DoDelay_ShiftUp(1)
         focus_unit1.Visible = True
         focus_unit2.Visible = False
         focus_unit3.Visible = False
@@ -557,7 +554,6 @@ Partial Public Class Trig4_form
         this_trig = 2
         timex = Val(Delay_Value2.Text)
 
-        DoDelay_ShiftUp(2)
         focus_unit2.Visible = True
         focus_unit1.Visible = False
         focus_unit3.Visible = False
@@ -586,7 +582,6 @@ Partial Public Class Trig4_form
         this_trig = 3
         timex = Val(Delay_Value3.Text)
 
-        DoDelay_ShiftUp(3)
         focus_unit3.Visible = True
         focus_unit2.Visible = False
         focus_unit1.Visible = False
@@ -615,7 +610,6 @@ Partial Public Class Trig4_form
         this_trig = 4
         timex = Val(Delay_Value4.Text)
 
-        DoDelay_ShiftUp(4)
         focus_unit4.Visible = True
         focus_unit2.Visible = False
         focus_unit3.Visible = False

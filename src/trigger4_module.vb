@@ -731,7 +731,7 @@ again:
             prtdr = pdr / &H10
             read_PdelaysHL = prtdr + pdw
         Else
-            pdies = pdc / 10
+            pdies = pdc * 10
             pdiesr = pdr / &H10
             read_PdelaysHL = pdies + pdiesr + pdw
         End If
@@ -2018,7 +2018,7 @@ again:
                         Trig4_form.time_value1.ForeColor = Color.Red
                         If Trig4_form.Delay_Value1.Visible() Then Trig4_form.Delay_Value1.ForeColor = Trig4_form.time_value1.ForeColor
                     Else
-                        unit_stat(1) = unit_stat(1) And &H10 'turns off Run bit and std
+                        unit_stat(1) = unit_stat(1) Or &H10 'turns on Run bit
 
                         Trig4_form.time_value1.ForeColor = Color.LimeGreen
                         Trig4_form.go_stopGo1.Text = "Run"
@@ -2033,7 +2033,7 @@ again:
                         Trig4_form.time_value2.ForeColor = Color.Red
                         If Trig4_form.Delay_Value2.Visible() Then Trig4_form.Delay_Value2.ForeColor = Trig4_form.time_value2.ForeColor
                     Else
-                        unit_stat(2) = unit_stat(2) And &H10 'turns off Run bit and std
+                        unit_stat(2) = unit_stat(2) Or &H10 'turns on Run bit
                         Trig4_form.time_value2.ForeColor = Color.LimeGreen
                         Trig4_form.go_stopGo2.Text = "Run"
                         If Trig4_form.Delay_Value2.Visible Then Trig4_form.Delay_Value2.ForeColor = Trig4_form.time_value2.ForeColor
@@ -2046,7 +2046,7 @@ again:
                         Trig4_form.time_value3.ForeColor = Color.Red
                         If Trig4_form.Delay_Value3.Visible() Then Trig4_form.Delay_Value3.ForeColor = Trig4_form.time_value3.ForeColor
                     Else
-                        unit_stat(3) = unit_stat(3) And &H10 'turns off Run bit and std
+                        unit_stat(3) = unit_stat(3) Or &H10 'turns on Run bit
                         Trig4_form.time_value3.ForeColor = Color.LimeGreen
                         Trig4_form.go_stopGo3.Text = "Run"
                         If Trig4_form.Delay_Value3.Visible Then Trig4_form.Delay_Value3.ForeColor = Trig4_form.time_value3.ForeColor
@@ -2060,7 +2060,7 @@ again:
                         Trig4_form.time_value4.ForeColor = Color.Red
                         If Trig4_form.Delay_Value4.Visible() Then Trig4_form.Delay_Value4.ForeColor = Trig4_form.time_value4.ForeColor
                     Else
-                        unit_stat(4) = unit_stat(4) And &H10 'turns off Run bit and std
+                        unit_stat(4) = unit_stat(4) Or &H10 'turns on Run bit
                         Trig4_form.time_value4.ForeColor = Color.LimeGreen
                         Trig4_form.go_stopGo4.Text = "Run"
                         If Trig4_form.Delay_Value4.Visible Then Trig4_form.Delay_Value4.ForeColor = Trig4_form.time_value4.ForeColor

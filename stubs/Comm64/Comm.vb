@@ -105,6 +105,7 @@ Namespace Comm64
 
         Public Function writeBytes(data As Byte()) As Integer
             If output Is Nothing Then Throw New IOException("Port is not open")
+            If data Is Nothing Then Return 0
             output.Write(data, 0, data.Length)
             output.Flush()
             Return data.Length

@@ -85,13 +85,13 @@ Public Class Box
         master = Nothing
     End Sub
 
-    ''' <summary>Writes one packet. The pause between packets stands for the line's own time, so
-    ''' the program gets them one at a time as from the real box.</summary>
+    ''' <summary>Writes one packet. The pause before each stands for the box's own time, so the
+    ''' program gets them one at a time, after it has dealt with the one before.</summary>
     Public Sub Send(ParamArray packet As Byte())
         SyncLock output
+            Thread.Sleep(40)
             output.Write(packet, 0, packet.Length)
             output.Flush()
-            Thread.Sleep(40)
         End SyncLock
     End Sub
 

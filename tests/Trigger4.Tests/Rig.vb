@@ -183,7 +183,7 @@ Public Module Rig
     End Sub
 
     Public Sub Key(k As Keys)
-        Raise(Main(), "OnKeyDown", New KeyEventArgs(k))
+        Raise(Main(), "OnKeyUp", New KeyEventArgs(k))
     End Sub
 
     ''' <summary>Closes the main window if it is open, then makes, shows and activates a new one,
