@@ -417,8 +417,8 @@ Partial Public Class Setup_Form
             Every_Count3.Text = Str(unit_Extcount(3))
             Every_Count4.Text = Str(unit_Extcount(4))
 
-            Display_index = this_trig
-            local_trig = Display_index
+            Display_index = this_trig - 1
+            local_trig = this_trig
             ' Tabs are zero-based and channels start at 1, so this_trig 1 selects tab 0. A
             ' this_trig outside the tab count makes SelectTab throw ArgumentOutOfRangeException.
             range56.SelectTab(this_trig - 1)

@@ -41,14 +41,14 @@ Partial Public Class Setup_Form
                 unit_Timer1(xtx) = sonar_range * Mili_Meter ' calculate the correct value for mm
                 time_base3.Text = Format(sonar_range, "")
                 time_base3.ForeColor = Color.Red
-                Trig4_form.time_value2.Text = Format(sonar_range, "")
+                Trig4_form.time_value3.Text = Format(sonar_range, "")
                 Send_button3.Visible = True
 
             Case 4
                 unit_Timer1(xtx) = sonar_range * Mili_Meter ' calculate the correct value for mm
                 time_base4.Text = Format(sonar_range, "")
                 time_base4.ForeColor = Color.Red
-                Trig4_form.time_value2.Text = Format(sonar_range, "")
+                Trig4_form.time_value4.Text = Format(sonar_range, "")
                 Send_button4.Visible = True
 
         End Select

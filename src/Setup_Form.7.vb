@@ -124,7 +124,7 @@ Partial Public Class Setup_Form
         End Select
 
         'add items to the INI file
-        topic_setfrm = "Remote_Units" & Format(xtr, "")
+        topic_setfrm = "Remote_Units" & Format(this_setup, "")
         ket_setfrm = "Unit" & Format(xtr, "")
         Dim unit_str As String = ""
         ' The record is 15 fields, each followed by "/", so it ends with a trailing separator. A
@@ -146,8 +146,6 @@ Partial Public Class Setup_Form
         unit_str = unit_str & Format(Unit_Opmode1(xtr), "") & "/"
         unit_str = unit_str & Format(Spare1(xtr), "") & "/"
 
-        mystr = unit_str
-        Put_Settings(topic, key, mystr)
         mystr_setfrm = unit_str
         Put_Settings(topic_setfrm, ket_setfrm, mystr_setfrm)
         topic = "DropShots"
@@ -162,9 +160,9 @@ Partial Public Class Setup_Form
         ' OppMode is sent as byte 12 and is the same status byte built by sort_unitstat.
         OppMode(xtr) = unit_stat(xtr)
         Console.WriteLine("Saved full ch" & Str(xtr) + "Opmode= " & Hex(OppMode(xtr)))
-        ' BlockTime is split the same way. The shared High_Num and Low_Num are copied before
-        ' anything else calls SortLowHigh.
-        SortLowHigh(BlockTime)
+        ' BlockTime is split with SortInteger, as sort_the_Downloads does. The shared High_Num
+        ' and Low_Num are copied before anything else overwrites them.
+        SortInteger(BlockTime)
         BlockHi = High_Num
         BlockLo = Low_Num
 

@@ -102,7 +102,7 @@ Partial Public Class Setup_Form
                     Trig4_form.IntExt_OnOff2.Text = "Fire"
                     Trig4_form.IntExt_OnOff2.Enabled = False
                     Trig4_form.ihbt_label2.Visible = True
-                    If (unit_stat(2) And 0) Then
+                    If ((Not unit_stat(2)) And 8) Then
                         unit_stat(2) = unit_stat(2) Or 8
                     End If
 
@@ -159,7 +159,7 @@ Partial Public Class Setup_Form
                     Trig4_form.IntExt_OnOff3.Text = "Fire"
                     Trig4_form.IntExt_OnOff3.Enabled = False
                     Trig4_form.ihbt_label3.Visible = True
-                    If (unit_stat(3) And 0) Then
+                    If ((Not unit_stat(3)) And 8) Then
                         unit_stat(3) = unit_stat(3) Or 8
                     End If
 
@@ -216,7 +216,7 @@ Partial Public Class Setup_Form
                     Trig4_form.IntExt_OnOff4.Text = "Fire"
                     Trig4_form.IntExt_OnOff4.Enabled = False
                     Trig4_form.ihbt_label4.Visible = True
-                    If (unit_stat(4) And 0) Then
+                    If ((Not unit_stat(4)) And 8) Then
                         unit_stat(4) = unit_stat(4) Or 8
                     End If
 

@@ -15,8 +15,8 @@ Partial Public Class Trig4_form
 
         ' These are the same fields as topic_4 and key_4, since Visual Basic names ignore case.
         ' They give the section and key for Put_Settings.
-        Topic_4 = "Sonar"
-        Key_4 = "Unit"
+        Topic_4 = "General"
+        Key_4 = "Sonar_Unit"
 
         clun = InputBox("Enter the Channel Number Defined as Sonar", "")
         ' An empty reply (Cancel) leaves everything unchanged.

@@ -231,7 +231,7 @@ Module Trigger4_module
         Dim yy As Integer
         Dim Apss, keys, setting As String
         Apss = "General"
-        keys = "Vessel"
+        keys = "Vessel_Name"
         setting = "The Ship"
         Put_Settings(Apss, keys, setting)
         keys = "Company"
@@ -3040,7 +3040,7 @@ again:
     ''' </summary>
     Public Sub save_this_unit(xlz As Integer)
         Dim trig_apl, trig_key, trig_values As String
-        trig_apl = "Remote_Units" & Format(xlz, "")
+        trig_apl = "Remote_Units" & Format(this_setup, "")
         trig_key = "Unit" & Format(xlz, "")
         trig_values = ""
         trig_values = unit_ident(xlz) & "/"

@@ -1,16 +1,21 @@
 Public Class WindowTests
 
-    ' Job 26, Msg_form: a 4F status from the box shows its two lines and asks for a read-back.
+    ' Job 26, Msg_form, and job 4, read-back: a 4F status shows its two lines, asks for a
+    ' read-back, and the B1..B5 frames reload the channels (a 60 ms delay comes back as 60).
     <Fact>
-    Public Sub MsgFormShowsTheLinesItWasOpenedFor()
+    Public Sub Status4FShowsMsgFormAndReadsTheBoxBack()
         OnUi(Sub()
                  Connected()
+                 unit_pdelay(2) = 0
                  Device.Play("4F 7F")
                  Assert.NotNull(WaitSent("F0 02 AE 0A"))
                  Dim shown As Msg_form = Global.Trigger4_version4.My.MyProject.Forms.Msg_form
                  Assert.Equal("Unit Set from EEProm Stored setup", shown.message_label1.Text)
                  Assert.Equal("PC Will Read Back settings", shown.message_label2.Text)
                  shown.OK_button.PerformClick()
+                 Assert.True(WaitFor(Function() Main().ToolStripStatusLabel1.Text = "Reading back Master Channel Settings"), Main().ToolStripStatusLabel1.Text)
+                 Assert.Equal(60, unit_pdelay(2))
+                 Assert.Equal("60", Main().Delay_Value2.Text)
              End Sub)
     End Sub
 
