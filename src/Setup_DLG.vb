@@ -160,6 +160,7 @@ Public Class Setup_DLG
             this_setup = local_number
             Call save_settings()
             force_reboot = True
+            startup = True
             firstload = True
             Close()
         Else

@@ -56,4 +56,125 @@ Public Class ChannelTests
              End Sub)
     End Sub
 
+    ' The mode byte of the last change_mode frame F0 03 9n mode 0A for a channel.
+    Private Shared Function SentMode(channel As Integer) As Integer
+        Assert.True(WaitFor(Function() Sent().Any(Function(f) f.StartsWith("F0 03 " & Hex(&H90 + channel)))), String.Join(", ", Sent()))
+        Dim mode As Integer = Bytes(Sent().Last(Function(f) f.StartsWith("F0 03 " & Hex(&H90 + channel))))(3)
+        ClearSent()
+        Return mode
+    End Function
+
+    ' The fields of a channel's saved record under the current set-up.
+    Private Shared Function Saved(channel As Integer) As String()
+        Return Get_Settings("Remote_Units" & this_setup, "Unit" & channel).Split("/"c)
+    End Function
+
+    ' Job 7: Run, StdBy, Stop and Run again, each sent and saved.
+    <Fact>
+    Public Sub ModeButtonCyclesRunStandbyStop()
+        OnUi(Sub()
+                 Connected()
+                 Dim steps As New List(Of String)
+                 For Each expected As String In {"StdBy", "Stop", "Run"}
+                     Main().go_stopGo2.PerformClick()
+                     Assert.Equal(expected, Main().go_stopGo2.Text)
+                     Dim mode As Integer = SentMode(2)
+                     Assert.Equal(Format(mode), Saved(2)(8))
+                     steps.Add(Hex(mode And (RUN_STOP Or 1)))
+                 Next
+                 Assert.Equal({"11", "0", "10"}, steps)
+                 Assert.Equal(Format(unit_Timer1(2)), Main().time_value2.Text)
+             End Sub)
+    End Sub
+
+    ' Job 8: Int/Ext sets and clears bit 0x40, sent and saved; while Ext, neither the mode button
+    ' nor the focus bar does anything.
+    <Fact>
+    Public Sub ExternalChannelIgnoresModeAndFixedFire()
+        OnUi(Sub()
+                 Connected()
+                 Main().IntExt_OnOff4.PerformClick()
+                 Assert.Equal("Ext", Main().time_value4.Text)
+                 Dim mode As Integer = SentMode(4)
+                 Assert.Equal(&H40, mode And &H40)
+                 Assert.Equal(Format(mode), Saved(4)(8))
+                 Main().go_stopGo4.PerformClick()
+                 Click(Main().focus_unit4)
+                 Assert.Equal("Run", Main().go_stopGo4.Text)
+                 Assert.False(Application.OpenForms.OfType(Of FixedFire)().Any())
+                 Main().IntExt_OnOff4.PerformClick()
+                 Assert.Equal(0, SentMode(4) And &H40)
+                 Assert.Equal(Format(unit_Timer1(4)), Main().time_value4.Text)
+             End Sub)
+    End Sub
+
+    ' Job 9: a new fire time is sent and saved; a cancelled prompt or a time not above the print
+    ' delay changes nothing.
+    <Fact>
+    Public Sub TimeLabelSetsTheFireTime()
+        OnUi(Sub()
+                 Connected()
+                 Answer("800")
+                 Click(Main().time_value2)
+                 Dim frame As Byte() = Bytes(WaitSent("F0 06 96"))
+                 Assert.Equal(800, readLowHigh(frame(3), frame(4)))
+                 Assert.Equal("800", Saved(2)(1))
+                 ClearSent()
+                 Answer(Nothing)
+                 Click(Main().time_value2)
+                 Answer(Format(unit_pdelay(2)), "OK")
+                 Click(Main().time_value2)
+                 Assert.Equal("800", Main().time_value2.Text)
+                 Assert.Equal(800, unit_Timer1(2))
+                 Pump()
+                 Assert.Empty(Sent())
+                 StartAfresh()
+             End Sub)
+    End Sub
+
+    ' Job 10: a new print delay is sent and saved; "0" hides the delay and sends the channel with
+    ' bit 0x80.
+    <Fact>
+    Public Sub DelayLabelSetsOrTurnsOffTheDelay()
+        OnUi(Sub()
+                 Connected()
+                 Answer("120")
+                 Click(Main().Delay_Value2)
+                 Assert.Equal("120", Main().Delay_Value2.Text)
+                 Assert.Equal(120, SentDelay(2))
+                 Assert.Equal("120", Saved(2)(2))
+                 Answer("0")
+                 Click(Main().Delay_Value2)
+                 Assert.False(Main().Delay_Value2.Visible)
+                 Assert.Equal(&H80, Bytes(WaitSent("F0 18 81 82"))(12) And &H80)
+                 StartAfresh()
+             End Sub)
+    End Sub
+
+    ' Job 12, the focus bar opens FixedFire for its channel, and job 24, FixedFire: Send saves under
+    ' the current set-up and sends F0 07 Dn with the rate, the count (at most 9) and the fixed bit.
+    <Fact>
+    Public Sub FixedFireSavesTheCurrentSetupAndSends()
+        OnUi(Sub()
+                 Connected()
+                 Dim otherSetup As String = Get_Settings("Remote_Units4", "Unit4")
+                 Click(Main().focus_unit4)
+                 Dim form As FixedFire = Application.OpenForms.OfType(Of FixedFire)().Single()
+                 Raise(form, "OnActivated", EventArgs.Empty)
+                 Answer("300", "12")
+                 Click(form.Fixed_rate_set)
+                 Click(form.Fixed_Count_set)
+                 Click(form.Fixed_On_OFF)
+                 form.Send_Fixed_Fire.PerformClick()
+                 Dim frame As Byte() = Bytes(WaitSent("F0 07 D4"))
+                 Assert.Equal(300, readLowHigh(frame(5), frame(6)))
+                 Assert.Equal({2, 9}, {frame(4) And 2, CInt(frame(7))})
+                 Assert.Equal({"300", "9", "2"}, Saved(4).Skip(11).Take(3).ToArray())
+                 Assert.Equal(otherSetup, Get_Settings("Remote_Units4", "Unit4"))
+                 Assert.Equal("Fixed", Main().go_stopGo4.Text)
+                 Assert.Equal("300", Main().time_value4.Text)
+                 StartAfresh()
+             End Sub)
+    End Sub
+
 End Class

@@ -1,7 +1,7 @@
 Public Class NavTests
 
     ' Job 25, Navlink: Start link opens Comm2, each line's speed field reaches the main window,
-    ' a short line leaves the box blank, STOP closes the link.
+    ' a short line leaves the box blank, Run Stop Nav Link closes and reopens it, STOP closes it.
     <Fact>
     Public Sub NavLinesShowTheirSpeedField()
         OnUi(Sub()
@@ -20,6 +20,11 @@ Public Class NavTests
                  Assert.True(WaitFor(Function() Main().Nav_Ships_Speed.Text = "5.50"), Main().Nav_Ships_Speed.Text)
                  NavLine("NAV,120002")
                  Assert.True(WaitFor(Function() Main().Nav_Ships_Speed.Text = ""), Main().Nav_Ships_Speed.Text)
+                 Main().RunStopNavLinkToolStripMenuItem.PerformClick()
+                 Assert.False(Main().Comm2.PortOpen)
+                 Main().RunStopNavLinkToolStripMenuItem.PerformClick()
+                 NavLine("NAV,120003,054.9,5.10,K")
+                 Assert.True(WaitFor(Function() Main().Nav_Ships_Speed.Text = "5.10"), Main().Nav_Ships_Speed.Text)
                  nav.Button2.PerformClick()
                  Assert.False(Main().Comm2.PortOpen)
              End Sub)

@@ -93,6 +93,7 @@ Public Module Rig
     ''' <summary>Queues answers for the next modal dialogs: the text to type into an InputBox
     ''' (Nothing cancels it), or the caption of the MsgBox button to press.</summary>
     Public Sub Answer(ParamArray answers As String())
+        If answers Is Nothing Then answers = {Nothing}
         For Each a As String In answers
             replies.Enqueue(a)
         Next
@@ -195,6 +196,13 @@ Public Module Rig
         Main().Show()
         If Get_Settings("General", "Company") <> "The Company" Then Answer("OK", "3")
         Raise(Main(), "OnActivated", EventArgs.Empty)
+    End Sub
+
+    ''' <summary>Ends a test that leaves the set-up changed: the next Connected starts the program
+    ''' from the defaults.</summary>
+    Public Sub StartAfresh()
+        If Global.Trigger4_version4.My.MyProject.Forms.m_Trig4_form IsNot Nothing Then Main().Close()
+        ClearRegistry()
     End Sub
 
     Public Sub ClearRegistry()

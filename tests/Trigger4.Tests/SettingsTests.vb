@@ -1,7 +1,8 @@
 Public Class SettingsTests
 
     ' Job 14, Sonar Unit, and job 13's F-keys on it: the sonar channel is saved where the loader
-    ' reads it, is still the sonar channel after a restart, and F3 from Stop sends Run.
+    ' reads it, is still the sonar channel after a restart, F3 from Stop sends Run, and its range
+    ' set in Setup_Form shows on its own channel.
     <Fact>
     Public Sub SonarChannelIsKeptAfterARestart()
         OnUi(Sub()
@@ -19,8 +20,18 @@ Public Class SettingsTests
                  Assert.True(WaitFor(Function() Sent().Where(Function(f) f.StartsWith("F0 03 93")).Count() = 2))
                  Dim mode As String = Sent().Last(Function(f) f.StartsWith("F0 03 93"))
                  Assert.True((Convert.ToByte(mode.Substring(9, 2), 16) And RUN_STOP) = RUN_STOP, String.Join(", ", Sent()))
+                 ' Setup_Form's range prompt for channel 3 shows on channel 3.
+                 Dim form As Setup_Form = Global.Trigger4_version4.My.MyProject.Forms.Setup_Form
+                 form.Show()
+                 Raise(form, "OnActivated", EventArgs.Empty)
+                 Answer("300")
+                 Click(form.time_base3)
+                 Assert.Equal("300", Main().time_value3.Text)
+                 Assert.NotEqual("300", Main().time_value2.Text)
+                 form.Close()
                  Main().KillSonarUnitStripMenuItem.PerformClick()
                  Assert.Equal(0, sonar_use(3))
+                 StartAfresh()
              End Sub)
     End Sub
 
@@ -46,6 +57,24 @@ Public Class SettingsTests
                  Dim frame As String() = WaitSent("F0 18 81 83").Split(" "c)
                  Assert.Equal({"00", "65"}, {frame(18), frame(19)})
                  form.Close()
+             End Sub)
+    End Sub
+
+    ' Job 21, File > Exit: Cancel keeps the window; OK saves the channels and closes it.
+    <Fact>
+    Public Sub ExitSavesTheChannels()
+        OnUi(Sub()
+                 Connected()
+                 Dim window As Trig4_form = Main()
+                 unit_Timer1(4) += 1
+                 Answer("Cancel")
+                 window.ExitToolStripMenuItem.PerformClick()
+                 Assert.True(window.Visible)
+                 Answer("OK")
+                 window.ExitToolStripMenuItem.PerformClick()
+                 Assert.True(window.IsDisposed)
+                 Assert.Equal(Format(unit_Timer1(4)), Get_Settings("Remote_Units" & this_setup, "Unit4").Split("/"c)(1))
+                 StartAfresh()
              End Sub)
     End Sub
 

@@ -29,4 +29,44 @@ Public Class StartTests
              End Sub)
     End Sub
 
+    ' Job 5, Shooting: the start packet opens the shooting panel and locks the menus, event frames
+    ' show the time and speed, B9 frames the extra time, the block and filter clicks send the BA
+    ' frame, and AF stops it.
+    <Fact>
+    Public Sub ShootingShowsEventsAndSendsBlockAndFilter()
+        OnUi(Sub()
+                 Connected()
+                 Device.Play("92 92 7F")
+                 Assert.True(WaitFor(Function() Main().shooting_panel.Visible))
+                 Assert.False(Main().HardWareToolStripMenuItem.Enabled)
+                 Device.Play("BC BC 35 30 30 30 7F")
+                 Assert.True(WaitFor(Function() Main().event_label.Text = "5000"))
+                 Assert.Contains("Vessel Speed as 4.860 kts", Main().ToolStripStatusLabel1.Text)
+                 Device.Play("B9 B9 31 30 30 30 31 33 30 30 7F")
+                 Assert.True(WaitFor(Function() Main().event_label.Text = "1300"))
+                 Assert.Equal("1000", Main().extra_time_label.Text)
+                 Answer("150", "3")
+                 Click(Main().blocking_time)
+                 Assert.NotNull(WaitSent("F0 05 BA 00 97 "))
+                 Click(Main().Label4)
+                 Assert.NotNull(WaitSent("F0 05 BA 00 97 02 0A"))
+                 Device.Play("AF AF 7F")
+                 Assert.True(WaitFor(Function() Not Main().shooting_panel.Visible))
+                 Assert.True(Main().HardWareToolStripMenuItem.Enabled)
+                 StartAfresh()
+             End Sub)
+    End Sub
+
+    ' Job 6: a click on the version label asks the box again and shows its answer.
+    <Fact>
+    Public Sub VersionLabelAsksTheBox()
+        OnUi(Sub()
+                 Connected()
+                 Main().Version_label.Text = ""
+                 Click(Main().Version_label)
+                 Assert.NotNull(WaitSent("F0 02 BE 0A"))
+                 Assert.True(WaitFor(Function() Main().Version_label.Text.Contains("Box Ver 4:" & Box.Version)))
+             End Sub)
+    End Sub
+
 End Class

@@ -35,4 +35,70 @@ Public Class WindowTests
              End Sub)
     End Sub
 
+    Private Shared Function Bytes(frame As String) As Byte()
+        Return frame.Split(" "c).Select(Function(h) Convert.ToByte(h, 16)).ToArray()
+    End Function
+
+    ' Job 22, Setup_Form's prompts and check boxes: the ident, fire rate, print delay (cut to just
+    ' under the fire rate) and standby prompts and the HV box all reach the channel frame, the
+    ' saved record and the main window on Send.
+    <Fact>
+    Public Sub SetupFormPromptsAndCheckBoxesReachTheChannelFrame()
+        OnUi(Sub()
+                 Connected()
+                 this_trig = 2
+                 Dim form As Setup_Form = Global.Trigger4_version4.My.MyProject.Forms.Setup_Form
+                 form.Show()
+                 Raise(form, "OnActivated", EventArgs.Empty)
+                 Answer("Airgun", "800", "900", "5")
+                 Click(form.Unit_Ident2)
+                 Click(form.time_base2)
+                 Click(form.Print_delay2)
+                 Click(form.standby2)
+                 Assert.Equal("798", form.Print_delay2.Text)
+                 Click(form.HV_On2)
+                 Click(form.Send_button2)
+                 Dim frame As Byte() = Bytes(WaitSent("F0 18 81 82"))
+                 Assert.Equal(800, readLowHigh(frame(4), frame(5)))
+                 Assert.Equal(798, read_PdelaysHL(frame(6), frame(7), frame(14) And &HF))
+                 Assert.Equal({5, 2}, {frame(14) >> 4, frame(12) And 2})
+                 Assert.Equal({"Airgun", "800", "798"}, Get_Settings("Remote_Units" & this_setup, "Unit2").Split("/"c).Take(3).ToArray())
+                 Assert.Equal("Airgun", Main().Unit_label2.Text)
+                 Assert.Equal("800", Main().time_value2.Text.Trim())
+                 form.Close()
+                 StartAfresh()
+             End Sub)
+    End Sub
+
+    ' Job 23, Master_form (opened with F9): a new inhibit time and the falling edge are saved and
+    ' sent on Send; Cancel after a change asks first and sends nothing.
+    <Fact>
+    Public Sub MasterFormSendsAndSavesTheMasterFrame()
+        OnUi(Sub()
+                 Connected()
+                 Key(Keys.F9)
+                 Dim form As Master_form = Application.OpenForms.OfType(Of Master_form)().Single()
+                 Answer("2500")
+                 Click(form.inhibit_value_text)
+                 Click(form.Edge_Falling0)
+                 Assert.False(form.Edge_Falling1.Checked)
+                 form.send_master.PerformClick()
+                 Dim frame As Byte() = Bytes(WaitSent("F0 0D A0"))
+                 Assert.Equal(2500, readLowHigh(frame(3), frame(4)))
+                 Assert.Equal(&H40, frame(7) And &H40)
+                 Assert.Equal({"2500", Format(Master_ExtSetUp)}, {Get_Settings("Master", "Inhibit"), Get_Settings("Master", "ExtSetup")})
+                 ClearSent()
+                 Key(Keys.F9)
+                 form = Application.OpenForms.OfType(Of Master_form)().Single()
+                 Answer("300", "Yes")
+                 Click(form.master_value)
+                 form.cancel_button.PerformClick()
+                 Assert.False(Application.OpenForms.OfType(Of Master_form)().Any())
+                 Assert.Contains(Dialogs, Function(d) d.Contains("Discard Changes"))
+                 Pump()
+                 Assert.Empty(Sent())
+                 StartAfresh()
+             End Sub)
+    End Sub
+
 End Class
