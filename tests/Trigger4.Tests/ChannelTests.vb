@@ -1,13 +1,9 @@
 Public Class ChannelTests
 
-    Private Shared Function Bytes(frame As String) As Byte()
-        Return frame.Split(" "c).Select(Function(h) Convert.ToByte(h, 16)).ToArray()
-    End Function
-
     ' The delay the box is sent in a timer frame F0 06 9n TH TL PDH PDL 0A.
     Private Shared Function SentDelay(channel As Integer) As Integer
         Dim found As String = WaitSent("F0 06 " & Hex(&H94 + channel))
-        Assert.True(found IsNot Nothing, "no timer frame for channel " & channel & ": " & String.Join(", ", Sent()) & " open " & Main().Comm12.PortOpen & " pd " & unit_pdelay(1) & " t " & unit_Timer1(1) & " tt " & this_trig)
+        Assert.True(found IsNot Nothing, "no timer frame for channel " & channel & ": " & String.Join(", ", Sent()))
         Dim frame As Byte() = Bytes(found)
         Return read_PdelaysHL(frame(5), frame(6), unit_PulseW(channel))
     End Function

@@ -152,6 +152,11 @@ Public Module Rig
         End SyncLock
     End Sub
 
+    ''' <summary>The bytes of a frame as Sent() gives it.</summary>
+    Public Function Bytes(frame As String) As Byte()
+        Return frame.Split(" "c).Select(Function(h) Convert.ToByte(h, 16)).ToArray()
+    End Function
+
     Public Function WaitSent(prefix As String, Optional seconds As Double = 5) As String
         Dim found As String = Nothing
         WaitFor(Function()
@@ -164,8 +169,8 @@ Public Module Rig
     ''' <summary>Writes a line into the far end of port 1, as the navigation system does.</summary>
     Public Sub NavLine(line As String)
         Using nav As New FileStream(Path.Combine(Folder, "nav1"), FileMode.Open, FileAccess.Write, FileShare.ReadWrite)
-            Dim bytes As Byte() = Text.Encoding.ASCII.GetBytes(line & vbCr)
-            nav.Write(bytes, 0, bytes.Length)
+            Dim data As Byte() = Text.Encoding.ASCII.GetBytes(line & vbCr)
+            nav.Write(data, 0, data.Length)
         End Using
     End Sub
 

@@ -19,7 +19,7 @@ Public Class SettingsTests
                  Assert.Equal("Run", Main().go_stopGo3.Text)
                  Assert.True(WaitFor(Function() Sent().Where(Function(f) f.StartsWith("F0 03 93")).Count() = 2))
                  Dim mode As String = Sent().Last(Function(f) f.StartsWith("F0 03 93"))
-                 Assert.True((Convert.ToByte(mode.Substring(9, 2), 16) And RUN_STOP) = RUN_STOP, String.Join(", ", Sent()))
+                 Assert.True((Bytes(mode)(3) And RUN_STOP) = RUN_STOP, String.Join(", ", Sent()))
                  ' Setup_Form's range prompt for channel 3 shows on channel 3.
                  Dim form As Setup_Form = Global.Trigger4_version4.My.MyProject.Forms.Setup_Form
                  form.Show()

@@ -35,10 +35,6 @@ Public Class WindowTests
              End Sub)
     End Sub
 
-    Private Shared Function Bytes(frame As String) As Byte()
-        Return frame.Split(" "c).Select(Function(h) Convert.ToByte(h, 16)).ToArray()
-    End Function
-
     ' Job 22, Setup_Form's prompts and check boxes: the ident, fire rate, print delay (cut to just
     ' under the fire rate) and standby prompts and the HV box all reach the channel frame, the
     ' saved record and the main window on Send.
