@@ -133,8 +133,8 @@ Public Class FixedFire
         SortLowHigh(Unit_Fixed_Rate(this_trig))
         FixedRateH(this_trig) = High_Num
         FixedRateL(this_trig) = Low_Num
-        If ((temp_opmode1 And 2) <> 0) And (temp_opmode And 0) <> 0 Then temp_opmode = temp_opmode Or &H8
-        If ((temp_opmode1 And 1) <> 0) And (temp_opmode And 0) <> 0 Then temp_opmode = temp_opmode Or &H80
+        If ((temp_opmode1 And 2) <> 0) And (temp_opmode And &H8) = 0 Then temp_opmode = temp_opmode Or &H8
+        If ((temp_opmode1 And 1) <> 0) And (temp_opmode And &H80) = 0 Then temp_opmode = temp_opmode Or &H80
         Unit_Opmode1(this_trig) = temp_opmode1
 
         ' Bit &H10 is always set in the opmode that gets stored and sent, whatever it held before.

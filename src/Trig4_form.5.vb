@@ -10,8 +10,8 @@ Partial Public Class Trig4_form
         ' section "Remote_Units2" and key "Unit3".
         topic_4 = "Remote_Units" & Format(this_setup)
         key_4 = "Unit" & Format(this_trig)
-        ' Eleven fields are stored in this order, each followed by "/", so the saved string always
-        ' ends with a slash.
+        ' Fifteen fields are stored in this order, as save_this_unit writes them, each followed by
+        ' "/", so the saved string always ends with a slash.
         Dim his_string As String = ""
         his_string = unit_ident(this_trig) & "/"
         his_string = his_string & Format(unit_Timer1(this_trig)) & "/"
@@ -24,6 +24,10 @@ Partial Public Class Trig4_form
         his_string = his_string & Format(unit_stat(this_trig)) & "/"
         his_string = his_string & Format(unit_ihbStat(this_trig)) & "/"
         his_string = his_string & Format(unit_Extcount(this_trig)) & "/"
+        his_string = his_string & Format(Unit_Fixed_Rate(this_trig)) & "/"
+        his_string = his_string & Format(Unit_FixedCount(this_trig)) & "/"
+        his_string = his_string & Format(Unit_Opmode1(this_trig)) & "/"
+        his_string = his_string & Format(Spare1(this_trig)) & "/"
         mystr_4 = his_string
         Put_Settings(topic_4, key_4, mystr_4)
 

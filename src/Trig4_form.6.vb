@@ -7,6 +7,16 @@ Partial Public Class Trig4_form
     Private Sub Trig4_form_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
 
         If key_busy <> 0 Then Exit Sub   'if a key is already grabbed and is busy working
+        ' A focused delay button has already acted on the page keys, F1 to F4, F10 and F11 in its
+        ' KeyDown. On an Ext channel it acts on none of them, and only its page keys stay dead.
+        If TypeOf ActiveControl Is Button AndAlso ActiveControl.Name Like "Delay#_*" Then
+            Select Case e.KeyCode
+                Case Keys.PageUp, Keys.PageDown
+                    Exit Sub
+                Case Keys.F1 To Keys.F4, Keys.F10, Keys.F11
+                    If Controls("time_value" & Mid(ActiveControl.Name, 6, 1)).Text <> "Ext" Then Exit Sub
+            End Select
+        End If
         ' The delay of the selected channel is read on every key release, before the key itself is
         ' looked at.
         Select Case this_trig
@@ -200,7 +210,7 @@ Partial Public Class Trig4_form
                     Exit Sub
 
             Case Keys.F8
-                    ' F8 to F11 have no Exit Sub, but nothing follows the Select, so the handler
+                    ' F8 to F12 have no Exit Sub, but nothing follows the Select, so the handler
                     ' ends after their call.
                     Setup_Form.Show()
 
@@ -214,6 +224,9 @@ Partial Public Class Trig4_form
 
             Case Keys.F11
                 change_focus()
+
+            Case Keys.F12
+                ExitToolStripMenuItem_Click(Me, EventArgs.Empty)
         End Select
 
     End Sub

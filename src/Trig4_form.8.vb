@@ -661,6 +661,12 @@ Partial Public Class Trig4_form
                     IntExt_OnOff4.Visible = True
                 End If
         End Select
+        ' The sonar bit &H20 is cleared the way set_sonar clears its bits, and the box gets the
+        ' channel's own timer and mode back.
+        this_trig = sonar_unit
+        If (unit_stat(this_trig) And &H20) Then unit_stat(this_trig) = unit_stat(this_trig) - &H20
+        Call change_timers()
+        Call change_mode()
         ' 5 is outside 1 to 4, so every Select Case on sonar_unit then matches no channel.
         ' Saving it means sort_boot_sonar marks no channel as sonar on the next start.
         sonar_unit = 5

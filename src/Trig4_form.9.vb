@@ -25,15 +25,6 @@ Partial Public Class Trig4_form
         ' now insert sonar
         If Val(clun) < 1 Or Val(clun) > 4 Then Exit Sub
 
-        ' The menus are switched before the Int/Ext check below. A refusal there returns with the
-        ' menus already switched.
-        SonarunitToolStripMenuItem.Enabled = False
-        KillSonarUnitStripMenuItem.Enabled = True
-
-        ' Processes pending window messages so the menu change is handled before any dialog opens.
-        Application.DoEvents()
-        Application.DoEvents()
-
         If Val(clun) >= 1 And Val(clun) <= 4 Then
 
             ' now is the unit internal or external
@@ -70,6 +61,13 @@ Partial Public Class Trig4_form
                 MsgBox(ans, , )
                 Exit Sub
             End If
+
+            SonarunitToolStripMenuItem.Enabled = False
+            KillSonarUnitStripMenuItem.Enabled = True
+
+            ' Processes pending window messages so the menu change is handled before any dialog opens.
+            Application.DoEvents()
+            Application.DoEvents()
 
             sonar_unit = Val(clun)
             ' Only one channel can be sonar. All flags are cleared, then the chosen one is set to
@@ -125,8 +123,6 @@ Partial Public Class Trig4_form
                     Delay1_UP.Visible = False
                     Delay_Value1.Visible = False
                     IntExt_OnOff1.Visible = False
-                    ' The current unit_Timer1 value of channel 1 is kept in old_value(1).
-                    old_value(1) = unit_Timer1(1)
 
                 Case 2
 
@@ -176,6 +172,7 @@ Partial Public Class Trig4_form
 
     Private Sub ReLoadParmaetersToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReLoadParmaetersToolStripMenuItem.Click
         make_reload()
+        Trig4_form_Activated(Me, EventArgs.Empty)
     End Sub
 
     Private Sub Big_Reset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Big_Reset.Click
@@ -707,8 +704,9 @@ Partial Public Class Trig4_form
             Master_Panel.Visible = False
             Master_Panel.Location = New System.Drawing.Point(507, 277)
             ToolStripStatusLabel1.Text = ""
-            ' Closing the master test panel also stops hware_timer.
+            ' Closing the master test panel also stops hware_timer and resets its button.
             hware_timer.Enabled = False
+            Button16.Text = "Hardware Lines"
         Else
             Master_Panel.Visible = True
             Master_Panel.Location = New System.Drawing.Point(15, 266)

@@ -659,7 +659,7 @@ again:
             TimePeriodH(this_trig) = High_Num
             TimePeriodL(this_trig) = Low_Num
         Else
-            resultmbox = InputBox("Please Enter value for unit timer  " & unit_ident(this_trig))
+            resultmbox = Val(InputBox("Please Enter value for unit timer  " & unit_ident(this_trig)))
             If (Val(resultmbox)) > 0 Then
                 unit_Timer1(this_trig) = Val(resultmbox)
                 SortLowHigh(unit_Timer1(this_trig))
@@ -1942,11 +1942,14 @@ again:
                         If (unit_stat(2) And &H10) Then unit_stat(2) = unit_stat(2) - &H10 'turns off Run bit
                         Trig4_form.time_value2.Text = Format(unit_Timer1(2), "")
                         Trig4_form.time_value2.ForeColor = Color.Red
+                        Trig4_form.Delay_Value2.ForeColor = Color.Red
                     ElseIf Trig4_form.go_stopGo2.Text = "Stop" Then
                         Trig4_form.go_stopGo2.Text = "Run"
                         unit_stat(2) = unit_stat(2) Or &H10
                         If (unit_stat(2) And 1) Then unit_stat(2) = unit_stat(2) - 1 'turising off std bit
                         Trig4_form.time_value2.Text = Format(unit_Timer1(2), "")
+                        Trig4_form.time_value2.ForeColor = Color.LimeGreen
+                        If Trig4_form.Delay_Value2.Visible Then Trig4_form.Delay_Value2.ForeColor = Trig4_form.time_value2.ForeColor
                     ElseIf Trig4_form.go_stopGo2.Text = "Run" Then
                         Trig4_form.go_stopGo2.Text = "StdBy"
                         unit_stat(2) = unit_stat(2) Or 1
@@ -1963,11 +1966,14 @@ again:
                         If (unit_stat(3) And &H10) Then unit_stat(3) = unit_stat(3) - &H10 'turns off Run bit
                         Trig4_form.time_value3.Text = Format(unit_Timer1(3), "")
                         Trig4_form.time_value3.ForeColor = Color.Red
+                        Trig4_form.Delay_Value3.ForeColor = Color.Red
                     ElseIf Trig4_form.go_stopGo3.Text = "Stop" Then
                         Trig4_form.go_stopGo3.Text = "Run"
                         unit_stat(3) = unit_stat(3) Or &H10
                         If (unit_stat(3) And 1) Then unit_stat(3) = unit_stat(3) - 1 'turising off std bit
                         Trig4_form.time_value3.Text = Format(unit_Timer1(3), "")
+                        Trig4_form.time_value3.ForeColor = Color.LimeGreen
+                        If Trig4_form.Delay_Value3.Visible Then Trig4_form.Delay_Value3.ForeColor = Trig4_form.time_value3.ForeColor
                     ElseIf Trig4_form.go_stopGo3.Text = "Run" Then
                         Trig4_form.go_stopGo3.Text = "StdBy"
                         unit_stat(3) = unit_stat(3) Or 1
@@ -1985,11 +1991,14 @@ again:
                         If (unit_stat(4) And &H10) Then unit_stat(4) = unit_stat(4) - &H10 'turns off Run bit
                         Trig4_form.time_value4.Text = Format(unit_Timer1(4), "")
                         Trig4_form.time_value4.ForeColor = Color.Red
+                        Trig4_form.Delay_Value4.ForeColor = Color.Red
                     ElseIf Trig4_form.go_stopGo4.Text = "Stop" Then
                         Trig4_form.go_stopGo4.Text = "Run"
                         unit_stat(4) = unit_stat(4) Or &H10
                         If (unit_stat(4) And 1) Then unit_stat(4) = unit_stat(4) - 1 'turising off std bit
                         Trig4_form.time_value4.Text = Format(unit_Timer1(4), "")
+                        Trig4_form.time_value4.ForeColor = Color.LimeGreen
+                        If Trig4_form.Delay_Value4.Visible Then Trig4_form.Delay_Value4.ForeColor = Trig4_form.time_value4.ForeColor
                     ElseIf Trig4_form.go_stopGo4.Text = "Run" Then
                         Trig4_form.go_stopGo4.Text = "StdBy"
                         unit_stat(4) = unit_stat(4) Or 1

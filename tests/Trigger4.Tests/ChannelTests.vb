@@ -32,6 +32,31 @@ Public Class ChannelTests
                  ClearSent()
                  Key(Keys.PageDown)
                  Assert.Equal(start, SentDelay(1))
+                 ' With the focus on a delay button, as after a click on it, one press acts once.
+                 Main().ActiveControl = Main().Delay1_UP
+                 ClearSent()
+                 Key(Keys.PageUp)
+                 Pump()
+                 Assert.Equal(start + 1, unit_pdelay(1))
+                 Assert.Single(Sent())
+                 ' On an Ext channel that button's page keys do nothing; F2 still acts, once.
+                 Main().IntExt_OnOff1.PerformClick()
+                 ClearSent()
+                 Key(Keys.PageUp)
+                 Pump()
+                 Assert.Empty(Sent())
+                 Key(Keys.F2)
+                 Assert.Equal("StdBy", Main().go_stopGo2.Text)
+                 ' PageUp from the window asks for the Ext channel's timer; Cancel sends the old one.
+                 Main().ActiveControl = Main().go_stopGo1
+                 Dim timer As Integer = unit_Timer1(1)
+                 this_trig = 1
+                 ClearSent()
+                 Answer(Nothing)
+                 Key(Keys.PageUp)
+                 Dim frame As Byte() = Bytes(WaitSent("F0 06 95"))
+                 Assert.Equal(timer, readLowHigh(frame(3), frame(4)))
+                 StartAfresh()
              End Sub)
     End Sub
 
@@ -164,7 +189,13 @@ Public Class ChannelTests
                  form.Send_Fixed_Fire.PerformClick()
                  Dim frame As Byte() = Bytes(WaitSent("F0 07 D4"))
                  Assert.Equal(300, readLowHigh(frame(5), frame(6)))
-                 Assert.Equal({2, 9}, {frame(4) And 2, CInt(frame(7))})
+                 Assert.Equal({2, 9, 8}, {frame(4) And 2, CInt(frame(7)), frame(3) And 8})
+                 Assert.Equal({"300", "9", "2"}, Saved(4).Skip(11).Take(3).ToArray())
+                 ' A delay step saves the whole record, the fixed fields too.
+                 Dim press As New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)
+                 Raise(Main().Delay4_UP, "OnMouseDown", press)
+                 Raise(Main().Delay4_UP, "OnMouseUp", press)
+                 Assert.Equal(unit_pdelay(4), SentDelay(4))
                  Assert.Equal({"300", "9", "2"}, Saved(4).Skip(11).Take(3).ToArray())
                  Assert.Equal(otherSetup, Get_Settings("Remote_Units4", "Unit4"))
                  Assert.Equal("Fixed", Main().go_stopGo4.Text)

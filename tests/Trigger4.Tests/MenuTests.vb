@@ -13,6 +13,10 @@ Public Class MenuTests
                  Key(Keys.F7)
                  Assert.NotNull(WaitSent("F0 03 83 91 0A"))
                  Assert.Equal({&H11, &H11, &H11, &H11}, Modes())
+                 Key(Keys.F2)
+                 Assert.Equal({"Stop", Drawing.Color.Red.Name}, {Main().go_stopGo2.Text, Main().Delay_Value2.ForeColor.Name})
+                 Key(Keys.F2)
+                 Assert.Equal({"Run", Drawing.Color.LimeGreen.Name}, {Main().go_stopGo2.Text, Main().time_value2.ForeColor.Name})
                  Key(Keys.F5)
                  Assert.NotNull(WaitSent("F0 03 83 90 0A"))
                  Assert.Equal({0, 0, 0, 0}, Modes())
@@ -63,16 +67,16 @@ Public Class MenuTests
                  Assert.NotNull(WaitSent("F0 03 87 C2 0A"))
                  Main().TestMasterChToolStripMenuItem1.PerformClick()
                  Assert.False(Main().hware_timer.Enabled)
+                 Assert.Equal("Hardware Lines", Main().Button16.Text)
              End Sub)
     End Sub
 
-    ' Job 16, Re Load Parameters: the next activation sends every channel and the master again.
+    ' Job 16, Re Load Parameters: sends every channel and the master again.
     <Fact>
     Public Sub ReloadSendsTheWholeSetupAgain()
         OnUi(Sub()
                  Connected()
                  Main().ReLoadParmaetersToolStripMenuItem.PerformClick()
-                 Raise(Main(), "OnActivated", EventArgs.Empty)
                  Assert.True(WaitFor(Function() Sent().Any(Function(f) f.StartsWith("F0 0D A0")), 15), String.Join(", ", Sent()))
                  Assert.True(WaitFor(Function() Main().ToolStripStatusLabel1.Text = "Box Fully Setup"))
                  Dim channels As String() = Sent().Where(Function(f) f.StartsWith("F0 18 81")).Select(Function(f) f.Substring(9, 2)).ToArray()

@@ -16,7 +16,6 @@ Public Module Rig
     Private ReadOnly frames As New List(Of String)
     Private ReadOnly replies As New Queue(Of String)
     Private ReadOnly jobs As New BlockingCollection(Of Action)
-    Private ReadOnly links As New List(Of Process)
     Private booted As Boolean
 
     Private Class FrameLog
@@ -30,8 +29,8 @@ Public Module Rig
     End Class
 
     Private Sub Link(ours As String, theirs As String)
-        Dim socat As Process = Process.Start(New ProcessStartInfo("socat", "pty,raw,echo=0,link=" & Path.Combine(Folder, ours) & " pty,raw,echo=0,link=" & Path.Combine(Folder, theirs)) With {.UseShellExecute = False})
-        links.Add(socat)
+        ' The shell ends socat once this test process has gone, however the run ends.
+        Process.Start(New ProcessStartInfo("sh", "-c ""socat pty,raw,echo=0,link=" & Path.Combine(Folder, ours) & " pty,raw,echo=0,link=" & Path.Combine(Folder, theirs) & " & while kill -0 " & Process.GetCurrentProcess().Id & " 2>/dev/null; do sleep 1; done; kill $!""") With {.UseShellExecute = False})
         For i As Integer = 1 To 100
             If File.Exists(Path.Combine(Folder, ours)) AndAlso File.Exists(Path.Combine(Folder, theirs)) Then Return
             Thread.Sleep(50)
@@ -45,11 +44,6 @@ Public Module Rig
         ' before any use: the rig points it at its own folder.
         GetType(Microsoft.Win32.Registry).Assembly.GetType("Microsoft.Win32.KeyHandler").GetField("user_store", BindingFlags.Static Or BindingFlags.NonPublic).SetValue(Nothing, Path.Combine(Folder, "registry"))
         Environment.SetEnvironmentVariable("COMM64_PORTS", Path.Combine(Folder, "port"))
-        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub()
-                                                            For Each p As Process In links
-                                                                If Not p.HasExited Then p.Kill()
-                                                            Next
-                                                        End Sub
         Link("port3", "box3")
         Link("port1", "nav1")
         Dim box3 As String = Path.Combine(Folder, "box3")
@@ -188,7 +182,10 @@ Public Module Rig
         Raise(target, "OnClick", EventArgs.Empty)
     End Sub
 
+    ''' <summary>A key press: KeyDown reaches the focused control, then KeyUp the main window,
+    ''' which previews the keys.</summary>
     Public Sub Key(k As Keys)
+        If Main().ActiveControl IsNot Nothing Then Raise(Main().ActiveControl, "OnKeyDown", New KeyEventArgs(k))
         Raise(Main(), "OnKeyUp", New KeyEventArgs(k))
     End Sub
 

@@ -29,8 +29,25 @@ Public Class SettingsTests
                  Assert.Equal("300", Main().time_value3.Text)
                  Assert.NotEqual("300", Main().time_value2.Text)
                  form.Close()
+                 ClearSent()
                  Main().KillSonarUnitStripMenuItem.PerformClick()
                  Assert.Equal(0, sonar_use(3))
+                 ' Kill gives the box the channel's own timer back, and a mode without the sonar bit.
+                 Dim frame As Byte() = Bytes(WaitSent("F0 06 97"))
+                 Assert.Equal(Format(readLowHigh(frame(3), frame(4))), Main().time_value3.Text)
+                 Assert.Equal(0, Bytes(WaitSent("F0 03 93"))(3) And &H20)
+                 ' Channel 1 gets its own time back too.
+                 Dim time1 As String = Main().time_value1.Text
+                 Answer("1", "200", Nothing)
+                 Main().SonarunitToolStripMenuItem.PerformClick()
+                 Main().KillSonarUnitStripMenuItem.PerformClick()
+                 Assert.Equal(time1, Main().time_value1.Text)
+                 ' A channel refused as sonar leaves the menus as they were.
+                 Main().IntExt_OnOff2.PerformClick()
+                 Answer("2", "OK")
+                 Main().SonarunitToolStripMenuItem.PerformClick()
+                 Assert.True(Main().SonarunitToolStripMenuItem.Enabled)
+                 Assert.False(Main().KillSonarUnitStripMenuItem.Enabled)
                  StartAfresh()
              End Sub)
     End Sub
@@ -60,7 +77,7 @@ Public Class SettingsTests
              End Sub)
     End Sub
 
-    ' Job 21, File > Exit: Cancel keeps the window; OK saves the channels and closes it.
+    ' Job 21, File > Exit and F12: Cancel keeps the window; OK saves the channels and closes it.
     <Fact>
     Public Sub ExitSavesTheChannels()
         OnUi(Sub()
@@ -71,7 +88,7 @@ Public Class SettingsTests
                  window.ExitToolStripMenuItem.PerformClick()
                  Assert.True(window.Visible)
                  Answer("OK")
-                 window.ExitToolStripMenuItem.PerformClick()
+                 Key(Keys.F12)
                  Assert.True(window.IsDisposed)
                  Assert.Equal(Format(unit_Timer1(4)), Get_Settings("Remote_Units" & this_setup, "Unit4").Split("/"c)(1))
                  StartAfresh()
