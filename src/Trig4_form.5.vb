@@ -6,30 +6,9 @@ Partial Public Class Trig4_form
 
     Private Sub save_timers()
         Console.WriteLine("save timers")
-        ' The key path depends on this_setup and this_trig, for example setup 2, unit 3 gives
-        ' section "Remote_Units2" and key "Unit3".
-        topic_4 = "Remote_Units" & Format(this_setup)
-        key_4 = "Unit" & Format(this_trig)
-        ' Fifteen fields are stored in this order, as save_this_unit writes them, each followed by
-        ' "/", so the saved string always ends with a slash.
-        Dim his_string As String = ""
-        his_string = unit_ident(this_trig) & "/"
-        his_string = his_string & Format(unit_Timer1(this_trig)) & "/"
-        his_string = his_string & Format(unit_pdelay(this_trig)) & "/"
-        his_string = his_string & Format(unit_EarlySt(this_trig)) & "/"
-        his_string = his_string & Format(unit_PulseW(this_trig)) & "/"
-        his_string = his_string & Format(unit_PullRate(this_trig)) & "/"
-        his_string = his_string & Format(unit_Mesh(this_trig)) & "/"
-        his_string = his_string & Format(unit_Stdby(this_trig)) & "/"
-        his_string = his_string & Format(unit_stat(this_trig)) & "/"
-        his_string = his_string & Format(unit_ihbStat(this_trig)) & "/"
-        his_string = his_string & Format(unit_Extcount(this_trig)) & "/"
-        his_string = his_string & Format(Unit_Fixed_Rate(this_trig)) & "/"
-        his_string = his_string & Format(Unit_FixedCount(this_trig)) & "/"
-        his_string = his_string & Format(Unit_Opmode1(this_trig)) & "/"
-        his_string = his_string & Format(Spare1(this_trig)) & "/"
-        mystr_4 = his_string
-        Put_Settings(topic_4, key_4, mystr_4)
+        ' The channel's record goes under the current set-up, all fifteen fields, as
+        ' save_this_unit writes it.
+        save_this_unit(this_trig)
 
     End Sub
 

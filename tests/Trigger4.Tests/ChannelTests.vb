@@ -14,15 +14,12 @@ Public Class ChannelTests
         OnUi(Sub()
                  Connected()
                  Dim start As Integer = unit_pdelay(1)
-                 Dim press As New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)
-                 Raise(Main().Delay1_UP, "OnMouseDown", press)
-                 Raise(Main().Delay1_UP, "OnMouseUp", press)
+                 Press(Main().Delay1_UP)
                  Assert.Equal(Format(start + 1), Main().Delay_Value1.Text)
                  Assert.Equal(start + 1, unit_pdelay(1))
                  Assert.Equal(start + 1, SentDelay(1))
                  ClearSent()
-                 Raise(Main().Delay1_DWN, "OnMouseDown", press)
-                 Raise(Main().Delay1_DWN, "OnMouseUp", press)
+                 Press(Main().Delay1_DWN)
                  Assert.Equal(start, SentDelay(1))
                  ClearSent()
                  this_trig = 1
@@ -84,6 +81,13 @@ Public Class ChannelTests
         ClearSent()
         Return mode
     End Function
+
+    ' A mouse click on a button, pressed and released.
+    Private Shared Sub Press(button As Control)
+        Dim args As New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)
+        Raise(button, "OnMouseDown", args)
+        Raise(button, "OnMouseUp", args)
+    End Sub
 
     ' The fields of a channel's saved record under the current set-up.
     Private Shared Function Saved(channel As Integer) As String()
@@ -192,9 +196,7 @@ Public Class ChannelTests
                  Assert.Equal({2, 9, 8}, {frame(4) And 2, CInt(frame(7)), frame(3) And 8})
                  Assert.Equal({"300", "9", "2"}, Saved(4).Skip(11).Take(3).ToArray())
                  ' A delay step saves the whole record, the fixed fields too.
-                 Dim press As New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)
-                 Raise(Main().Delay4_UP, "OnMouseDown", press)
-                 Raise(Main().Delay4_UP, "OnMouseUp", press)
+                 Press(Main().Delay4_UP)
                  Assert.Equal(unit_pdelay(4), SentDelay(4))
                  Assert.Equal({"300", "9", "2"}, Saved(4).Skip(11).Take(3).ToArray())
                  Assert.Equal(otherSetup, Get_Settings("Remote_Units4", "Unit4"))
