@@ -105,8 +105,8 @@ Module Trigger4_module
     Public sonar_range As Integer
     Public sonar_string As String
     ''' <summary>
-    ''' Entries are either 0 or -1 (&amp;HFFFFFFFF), because change_timers and sort_keycodes test
-    ''' them with bitwise Not.
+    ''' Entries are either 0 or -1 (&amp;HFFFFFFFF), because sort_keycodes tests them with bitwise
+    ''' Not.
     ''' </summary>
     Public sonar_use(4) As Integer
     Public MHbtH As Byte
@@ -614,33 +614,25 @@ again:
 
     ''' <summary>
     ''' Sends only the timer and print-delay bytes for this_trig, as command &amp;H94 + n in an
-    ''' 8-byte frame. A sonar channel takes its timer from sonar_range times Mili_Meter instead of
-    ''' the text box; for example, 100 gives 133.
+    ''' 8-byte frame. A sonar channel takes its timer from sonar_range times Mili_Meter; for
+    ''' example, 100 gives 133. The other channels keep the unit_Timer1 that their callers set.
     ''' </summary>
     Public Sub change_timers()
-        ' sonar_use must hold 0 or -1, because Not is bitwise. Only those two behave as false and
-        ' true here; a value of 1 would give Not 1 = -2, which still counts as true.
-        If Not (sonar_use(1)) Then
-            unit_Timer1(1) = Val(Trig4_form.time_value1.Text)
-        Else
+        ' The time labels are not read back: they can show the standby figure, the fixed rate or
+        ' "Ext" instead of the channel's timer.
+        If sonar_use(1) Then
             unit_Timer1(1) = sonar_range * Mili_Meter
         End If
 
-        If Not (sonar_use(2)) Then
-            unit_Timer1(2) = Val(Trig4_form.time_value2.Text)
-        Else
+        If sonar_use(2) Then
             unit_Timer1(2) = sonar_range * Mili_Meter
         End If
 
-        If Not (sonar_use(3)) Then
-            unit_Timer1(3) = Val(Trig4_form.time_value3.Text)
-        Else
+        If sonar_use(3) Then
             unit_Timer1(3) = sonar_range * Mili_Meter
         End If
 
-        If Not (sonar_use(4)) Then
-            unit_Timer1(4) = Val(Trig4_form.time_value4.Text)
-        Else
+        If sonar_use(4) Then
             unit_Timer1(4) = sonar_range * Mili_Meter
         End If
 

@@ -37,6 +37,7 @@ Public Class ChannelTests
                  Assert.Equal(start + 1, unit_pdelay(1))
                  Assert.Single(Sent())
                  ' On an Ext channel that button's page keys do nothing; F2 still acts, once.
+                 Dim timer1 As Integer = unit_Timer1(1), timer2 As Integer = unit_Timer1(2)
                  Main().IntExt_OnOff1.PerformClick()
                  ClearSent()
                  Key(Keys.PageUp)
@@ -44,15 +45,20 @@ Public Class ChannelTests
                  Assert.Empty(Sent())
                  Key(Keys.F2)
                  Assert.Equal("StdBy", Main().go_stopGo2.Text)
-                 ' PageUp from the window asks for the Ext channel's timer; Cancel sends the old one.
+                 ' PageUp from the window sends the Ext channel's own timer, with no prompt.
                  Main().ActiveControl = Main().go_stopGo1
-                 Dim timer As Integer = unit_Timer1(1)
                  this_trig = 1
                  ClearSent()
-                 Answer(Nothing)
+                 Dialogs.Clear()
                  Key(Keys.PageUp)
                  Dim frame As Byte() = Bytes(WaitSent("F0 06 95"))
-                 Assert.Equal(timer, readLowHigh(frame(3), frame(4)))
+                 Assert.Equal(timer1, readLowHigh(frame(3), frame(4)))
+                 Assert.Empty(Dialogs)
+                 ' A delay step on the StdBy channel sends its own timer, not the standby figure.
+                 ClearSent()
+                 Press(Main().Delay2_UP)
+                 frame = Bytes(WaitSent("F0 06 96"))
+                 Assert.Equal(timer2, readLowHigh(frame(3), frame(4)))
                  StartAfresh()
              End Sub)
     End Sub
