@@ -1,10 +1,19 @@
 Public Class ChannelTests
 
-    ' The delay the box is sent in a timer frame F0 06 9n TH TL PDH PDL 0A.
-    Private Shared Function SentDelay(channel As Integer) As Integer
+    ' A timer frame F0 06 9n TH TL PDH PDL 0A sent for a channel.
+    Private Shared Function TimerFrame(channel As Integer) As Byte()
         Dim found As String = WaitSent("F0 06 " & Hex(&H94 + channel))
         Assert.True(found IsNot Nothing, "no timer frame for channel " & channel & ": " & String.Join(", ", Sent()))
-        Dim frame As Byte() = Bytes(found)
+        Return Bytes(found)
+    End Function
+
+    Private Shared Function SentTimer(channel As Integer) As Integer
+        Dim frame As Byte() = TimerFrame(channel)
+        Return readLowHigh(frame(3), frame(4))
+    End Function
+
+    Private Shared Function SentDelay(channel As Integer) As Integer
+        Dim frame As Byte() = TimerFrame(channel)
         Return read_PdelaysHL(frame(5), frame(6), unit_PulseW(channel))
     End Function
 
@@ -51,14 +60,12 @@ Public Class ChannelTests
                  ClearSent()
                  Dialogs.Clear()
                  Key(Keys.PageUp)
-                 Dim frame As Byte() = Bytes(WaitSent("F0 06 95"))
-                 Assert.Equal(timer1, readLowHigh(frame(3), frame(4)))
+                 Assert.Equal(timer1, SentTimer(1))
                  Assert.Empty(Dialogs)
                  ' A delay step on the StdBy channel sends its own timer, not the standby figure.
                  ClearSent()
                  Press(Main().Delay2_UP)
-                 frame = Bytes(WaitSent("F0 06 96"))
-                 Assert.Equal(timer2, readLowHigh(frame(3), frame(4)))
+                 Assert.Equal(timer2, SentTimer(2))
                  StartAfresh()
              End Sub)
     End Sub
@@ -147,8 +154,7 @@ Public Class ChannelTests
                  Connected()
                  Answer("800")
                  Click(Main().time_value2)
-                 Dim frame As Byte() = Bytes(WaitSent("F0 06 96"))
-                 Assert.Equal(800, readLowHigh(frame(3), frame(4)))
+                 Assert.Equal(800, SentTimer(2))
                  Assert.Equal("800", Saved(2)(1))
                  ClearSent()
                  Answer(Nothing)
