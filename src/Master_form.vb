@@ -97,12 +97,12 @@ Public Class Master_form
             Edge_Falling3.Checked = False
         End If
 
-        If (BlockTime > 1000 Or BlockTime < 0) Then
+        If (BlockTime > 2000 Or BlockTime < 0) Then
             BlockTime = 200
         End If
         Block_time_text.Text = Format(BlockTime)
 
-        If (system_vessel_speed > 9 Or system_vessel_speed < 0) Then
+        If (system_vessel_speed > 10 Or system_vessel_speed < 0) Then
             system_vessel_speed = 4.9
         End If
         vessel_speed_text.Text = Format(system_vessel_speed)

@@ -140,6 +140,7 @@ Public Class Navlink
         resultmbox = Val(InputBox("Enter the positon of the Speed value within the nav link string", "Set String Position for Speed Value"))
         If resultmbox > 0 Then
             str_posn.Text = Str(resultmbox)
+            NavPosn = resultmbox
         End If
     End Sub
 
@@ -296,6 +297,12 @@ Public Class Navlink
 
     Private Sub Combo_SpeedScale_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Combo_SpeedScale.SelectedIndexChanged
 
+    End Sub
+
+    Private Sub separator_combo_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles separator_combo.SelectedIndexChanged
+        If first_in Then Exit Sub
+        ' Same order as the items: comma, space, tab.
+        NaVSpacer = Choose(separator_combo.SelectedIndex + 1, ",", " ", Convert.ToChar(9))
     End Sub
 
     Private Sub Combo_SpeedScale_SelectedValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Combo_SpeedScale.SelectedValueChanged

@@ -133,15 +133,15 @@ Partial Public Class Setup_Form
         Trig4_form.Delay_Value4.ForeColor = Trig4_form.time_value4.ForeColor
 
         ' Bit &H40 (external) is applied after run and standby, so "EXT" in red replaces the time
-        ' text. When the bit is clear, only the text is rewritten, and the colour chosen above
-        ' stays.
+        ' text. When the bit is clear, only the time text of a channel out of standby is
+        ' rewritten, and the colour chosen above stays.
         If (unit_stat(1) And &H40) <> 0 Then
             Trig4_form.time_value1.Text = "EXT"
             Trig4_form.time_value1.ForeColor = Color.Red
             Trig4_form.IntExt_OnOff1.Text = "Ext"
             Trig4_form.ms_Label1.Visible = False
         Else
-            Trig4_form.time_value1.Text = Format(unit_Timer1(1), "")
+            If (unit_stat(1) And 1) = 0 Then Trig4_form.time_value1.Text = Format(unit_Timer1(1), "")
             Trig4_form.IntExt_OnOff1.Text = "Int"
             Trig4_form.ms_Label1.Visible = True
         End If
@@ -151,7 +151,7 @@ Partial Public Class Setup_Form
             Trig4_form.IntExt_OnOff2.Text = "Ext"
             Trig4_form.ms_Label2.Visible = False
         Else
-            Trig4_form.time_value2.Text = Format(unit_Timer1(2), "")
+            If (unit_stat(2) And 1) = 0 Then Trig4_form.time_value2.Text = Format(unit_Timer1(2), "")
             Trig4_form.IntExt_OnOff2.Text = "Int"
             Trig4_form.ms_Label2.Visible = True
         End If
@@ -161,7 +161,7 @@ Partial Public Class Setup_Form
             Trig4_form.IntExt_OnOff3.Text = "Ext"
             Trig4_form.ms_Label3.Visible = False
         Else
-            Trig4_form.time_value3.Text = Format(unit_Timer1(3), "")
+            If (unit_stat(3) And 1) = 0 Then Trig4_form.time_value3.Text = Format(unit_Timer1(3), "")
             Trig4_form.IntExt_OnOff3.Text = "Int"
             Trig4_form.ms_Label3.Visible = True
         End If
@@ -171,7 +171,7 @@ Partial Public Class Setup_Form
             Trig4_form.IntExt_OnOff4.Text = "Ext"
             Trig4_form.ms_Label4.Visible = False
         Else
-            Trig4_form.time_value4.Text = Format(unit_Timer1(4), "")
+            If (unit_stat(4) And 1) = 0 Then Trig4_form.time_value4.Text = Format(unit_Timer1(4), "")
             Trig4_form.IntExt_OnOff4.Text = "Int"
             Trig4_form.ms_Label4.Visible = True
         End If
@@ -246,14 +246,14 @@ Partial Public Class Setup_Form
 
         ' Both menu items are shared by all four units. Any unit with sonar_use set disables the
         ' sonar option and enables the kill option, and setupsonar can run once for each such
-        ' unit. A unit without sonar on internal triggering (bit &H40 clear) has its timer text
-        ' written once more.
+        ' unit. A unit without sonar on internal triggering (bit &H40 clear) and out of standby
+        ' has its timer text written once more.
         If sonar_use(1) <> 0 Then
             Trig4_form.SonarunitToolStripMenuItem.Enabled = False
             Trig4_form.KillSonarUnitStripMenuItem.Enabled = True
             setupsonar()
         ElseIf ((Not unit_stat(1)) And &H40) <> 0 Then
-            Trig4_form.time_value1.Text = Format(unit_Timer1(1), "")
+            If (unit_stat(1) And 1) = 0 Then Trig4_form.time_value1.Text = Format(unit_Timer1(1), "")
         End If
 
         If sonar_use(2) <> 0 Then
@@ -261,7 +261,7 @@ Partial Public Class Setup_Form
             Trig4_form.KillSonarUnitStripMenuItem.Enabled = True
             setupsonar()
         ElseIf ((Not unit_stat(2)) And &H40) <> 0 Then
-            Trig4_form.time_value2.Text = Format(unit_Timer1(2), "")
+            If (unit_stat(2) And 1) = 0 Then Trig4_form.time_value2.Text = Format(unit_Timer1(2), "")
         End If
 
 
@@ -270,7 +270,7 @@ Partial Public Class Setup_Form
             Trig4_form.KillSonarUnitStripMenuItem.Enabled = True
             setupsonar()
         ElseIf ((Not unit_stat(3)) And &H40) <> 0 Then
-            Trig4_form.time_value3.Text = Format(unit_Timer1(3), "")
+            If (unit_stat(3) And 1) = 0 Then Trig4_form.time_value3.Text = Format(unit_Timer1(3), "")
         End If
 
 
@@ -279,7 +279,7 @@ Partial Public Class Setup_Form
             Trig4_form.KillSonarUnitStripMenuItem.Enabled = True
             setupsonar()
         ElseIf ((Not unit_stat(4)) And &H40) <> 0 Then
-            Trig4_form.time_value4.Text = Format(unit_Timer1(4), "")
+            If (unit_stat(4) And 1) = 0 Then Trig4_form.time_value4.Text = Format(unit_Timer1(4), "")
         End If
 
         ' Only units with a positive Unit_Opmode1 get sort_fixed_fire. Zero or negative modes are

@@ -112,6 +112,8 @@ Partial Public Class Setup_Form
             Trig4_form.IntExt_OnOff2.Enabled = False
         Else
             Trig4_form.time_value2.Text = Format(unit_Timer1(2), "")
+            Trig4_form.go_stopGo2.Enabled = True
+            Trig4_form.IntExt_OnOff2.Enabled = True
         End If
         Trig4_form.Delay_Value2.Text = Format(unit_pdelay(2), "")
         If (Not Unit_Opmode1(2) And 2) Then
@@ -172,6 +174,8 @@ Partial Public Class Setup_Form
             Trig4_form.IntExt_OnOff3.Enabled = False
         Else
             Trig4_form.time_value3.Text = Format(unit_Timer1(3), "")
+            Trig4_form.go_stopGo3.Enabled = True
+            Trig4_form.IntExt_OnOff3.Enabled = True
         End If
 
         Trig4_form.Delay_Value3.Text = Format(unit_pdelay(3), "")
@@ -235,6 +239,8 @@ Partial Public Class Setup_Form
             Trig4_form.IntExt_OnOff4.Enabled = False
         Else
             Trig4_form.time_value4.Text = Format(unit_Timer1(4), "")
+            Trig4_form.go_stopGo4.Enabled = True
+            Trig4_form.IntExt_OnOff4.Enabled = True
         End If
 
         Trig4_form.Delay_Value4.Text = Format(unit_pdelay(4), "")

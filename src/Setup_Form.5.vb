@@ -411,7 +411,7 @@ fin:
         If firstload Then Exit Sub
 
         resultmbox = Val(InputBox("Enter the Standby time in Seconds" & vbLf & " Seconds added on to normal time for Standby Mode" & vbLf & "Maximum is 16 seconds", "Change The Standby mode Time for  Ch1", Str(unit_Stdby(1))))
-        If resultmbox < 1 Then resultmbox = 1
+        If resultmbox <= 0 Then Exit Sub ' Cancel, zero or non-numeric entries change nothing
         ' Example: an entry of 20 is stored as 16.
         If resultmbox > 16 Then resultmbox = 16 ' testing shows thiscauses a long wait even at these high values
         standby1.Text = Str(resultmbox)

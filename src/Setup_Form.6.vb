@@ -355,9 +355,9 @@ Partial Public Class Setup_Form
 
         resultmbox = Val(InputBox("Enter the External Trigger Count for Ch 1" & vbLf & "Sets Every How Many external triggers occur ,before a trigger is accepted" & vbLf & "Normally set to 1", "Change Ext Trig Count For Ch1", Str(unit_Extcount(1))))
 
-        ' This runs before the <= 0 test. An entry that parses to 0 therefore sets the count to 1
-        ' and marks Ch1 as changed, instead of leaving the setting alone.
-        If resultmbox = 0 Then resultmbox = 1
+        ' Cancel, zero or non-numeric entries (Val gives 0) leave the setting alone, and so do
+        ' negative ones, as on channels 2 to 4.
+        If resultmbox = 0 Then Exit Sub
         If resultmbox <= 0 Then Exit Sub
         ' On Ch1, anything over 255 falls back to 1. Channels 2 to 4 use 254.
         If resultmbox > 255 Then resultmbox = 1

@@ -232,6 +232,7 @@ Partial Public Class Trig4_form
 
                 trigger_count += 1
                 If Not shooting Then
+                    shooting = True
                     shooting_panel.Visible = True
 
                     message(1) = "Shooting has Commenced"

@@ -20,8 +20,8 @@ Partial Public Class Trig4_form
     End Sub
 
     ''' <summary>
-    ''' This handler uses the same formula as calculate_shouldbe but never adds Master_Sod, so the
-    ''' two can show different results when bit &amp;H80 is set.
+    ''' This handler uses the same formula as calculate_shouldbe, including the Master_Sod added
+    ''' back when bit &amp;H80 is set.
     ''' </summary>
     Private Sub blocking_time_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles blocking_time.TextChanged
         Dim value2 As Integer
@@ -41,6 +41,9 @@ Partial Public Class Trig4_form
         'value = vesselextra time from BST
 
         result = value2 - (Master_Ihbt + value3)
+        If (Master_ExtSetUp And &H80) <> 0 Then
+            result = result + Master_Sod    'dual pulse steer field selected so compensate by adding SOD time to extra time 
+        End If
 
         shouldbe.Text = Format(Val(result), "")
 

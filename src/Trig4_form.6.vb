@@ -319,13 +319,13 @@ Partial Public Class Trig4_form
             If (unit_stat(this_trig) And 64) <> 0 Then unit_stat(this_trig) = unit_stat(this_trig) - 64
 
             ' Bit 1 decides the restored display: standby shows the combined standby figure in
-            ' yellow, otherwise unit_Timer1 is shown in green.
+            ' yellow, otherwise unit_Timer1, green when running (bit 16) and red when stopped.
             If (unit_stat(this_trig) And 1) <> 0 Then
                 Me.time_value1.Text = Format(unit_Stdby(this_trig) * 1000 + unit_Timer1(this_trig), "")
                 Me.time_value1.ForeColor = Color.Yellow
             Else
                 Me.time_value1.Text = Format(unit_Timer1(this_trig), "")
-                Me.time_value1.ForeColor = Color.LimeGreen
+                Me.time_value1.ForeColor = If((unit_stat(this_trig) And 16) <> 0, Color.LimeGreen, Color.Red)
             End If
 
             Me.ms_Label1.Visible = True

@@ -231,13 +231,13 @@ Partial Class Trig4_form
 
             ' On return to internal, the display is rebuilt from the flags and timers, not from
             ' old_value. With bit 1 set it shows the standby form in yellow, otherwise the fire
-            ' time in green.
+            ' time, green when running (bit 16) and red when stopped.
             If (unit_stat(this_trig) And 1) Then
                 time_value2.Text = Format(((unit_Stdby(this_trig) * 1000) + unit_Timer1(this_trig)), "")
                 time_value2.ForeColor = Color.Yellow
             Else
                 time_value2.Text = Format((unit_Timer1(this_trig)), "")
-                time_value2.ForeColor = Color.LimeGreen
+                time_value2.ForeColor = If((unit_stat(this_trig) And 16) <> 0, Color.LimeGreen, Color.Red)
             End If
 
             ms_Label2.Visible = True
@@ -280,7 +280,7 @@ Partial Class Trig4_form
                 time_value3.ForeColor = Color.Yellow
             Else
                 time_value3.Text = Format((unit_Timer1(this_trig)), "")
-                time_value3.ForeColor = Color.LimeGreen
+                time_value3.ForeColor = If((unit_stat(this_trig) And 16) <> 0, Color.LimeGreen, Color.Red)
             End If
 
             ms_Label3.Visible = True
@@ -327,7 +327,7 @@ Partial Class Trig4_form
                 time_value4.ForeColor = Color.Yellow
             Else
                 time_value4.Text = Format((unit_Timer1(this_trig)), "")
-                time_value4.ForeColor = Color.LimeGreen
+                time_value4.ForeColor = If((unit_stat(this_trig) And 16) <> 0, Color.LimeGreen, Color.Red)
             End If
 
             ms_Label4.Visible = True

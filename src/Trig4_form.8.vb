@@ -380,7 +380,7 @@ Partial Public Class Trig4_form
             Application.DoEvents()
             System.Threading.Thread.Sleep(200)
         End If
-        Comm12.CommPort = CInt(Val(COMPortsBox1.Text))
+        Comm12.CommPort = GetNumberFromStringUsingSB(COMPortsBox1.Text)
         ' 19200 baud, no parity, 8 data bits, 1 stop bit.
         Comm12.Settings = "19200,n,8,1"
         Dim myport As String

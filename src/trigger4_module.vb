@@ -741,11 +741,12 @@ again:
         Dim zippy, pdremainers
         zippy = xvals
         pdremainers = xvals - yvals 'these are the counters
+        ' Callers copy these results into Byte arrays, so a delay below the pulse width (a blank
+        ' or zero delay box) counts as no time past the pulse rather than a negative one.
+        If pdremainers < 0 Then pdremainers = 0
 
         ' The test is on the delay itself, not on the difference. Below a delay of 16 the whole
-        ' difference goes into the nibble and the count is 0. Callers copy these results into Byte
-        ' arrays, so the difference must not drop below zero, which is what happens when the pulse
-        ' width is larger than the delay.
+        ' difference goes into the nibble and the count is 0.
         If zippy >= 16 Then 'this deals with the whole number
             morenrs = True
             unit_pdcount = Fix(pdremainers / 10)

@@ -107,7 +107,8 @@ Public Class ChannelTests
         Return Get_Settings("Remote_Units" & this_setup, "Unit" & channel).Split("/"c)
     End Function
 
-    ' Job 7: Run, StdBy, Stop and Run again, each sent and saved.
+    ' Job 7: Run, StdBy, Stop and Run again, each sent and saved; a StdBy channel starts again
+    ' in StdBy, showing its standby figure.
     <Fact>
     Public Sub ModeButtonCyclesRunStandbyStop()
         OnUi(Sub()
@@ -122,11 +123,15 @@ Public Class ChannelTests
                  Next
                  Assert.Equal({"11", "0", "10"}, steps)
                  Assert.Equal(Format(unit_Timer1(2)), Main().time_value2.Text)
+                 Main().go_stopGo2.PerformClick()
+                 Restart(keepBox:=True)
+                 Assert.Equal({"StdBy", Format(unit_Stdby(2) * 1000 + unit_Timer1(2))}, {Main().go_stopGo2.Text, Main().time_value2.Text})
+                 StartAfresh()
              End Sub)
     End Sub
 
     ' Job 8: Int/Ext sets and clears bit 0x40, sent and saved; while Ext, neither the mode button
-    ' nor the focus bar does anything.
+    ' nor the focus bar does anything; a stopped channel comes back from Ext in Stop red.
     <Fact>
     Public Sub ExternalChannelIgnoresModeAndFixedFire()
         OnUi(Sub()
@@ -143,6 +148,12 @@ Public Class ChannelTests
                  Main().IntExt_OnOff4.PerformClick()
                  Assert.Equal(0, SentMode(4) And &H40)
                  Assert.Equal(Format(unit_Timer1(4)), Main().time_value4.Text)
+                 Main().go_stopGo4.PerformClick()
+                 Main().go_stopGo4.PerformClick()
+                 Main().IntExt_OnOff4.PerformClick()
+                 Main().IntExt_OnOff4.PerformClick()
+                 Assert.Equal(Drawing.Color.Red.Name, Main().time_value4.ForeColor.Name)
+                 StartAfresh()
              End Sub)
     End Sub
 

@@ -1,7 +1,8 @@
 Public Class NavTests
 
     ' Job 25, Navlink: Start link opens Comm2, each line's speed field reaches the main window,
-    ' a short line leaves the box blank, Run Stop Nav Link closes and reopens it, STOP closes it.
+    ' a short line leaves the box blank, Run Stop Nav Link closes and reopens it, a new position
+    ' and separator take effect at once, STOP closes it.
     <Fact>
     Public Sub NavLinesShowTheirSpeedField()
         OnUi(Sub()
@@ -25,6 +26,13 @@ Public Class NavTests
                  Main().RunStopNavLinkToolStripMenuItem.PerformClick()
                  NavLine("NAV,120003,054.9,5.10,K")
                  Assert.True(WaitFor(Function() Main().Nav_Ships_Speed.Text = "5.10"), Main().Nav_Ships_Speed.Text)
+                 Answer("3")
+                 Click(nav.str_posn)
+                 NavLine("NAV,120004,055.0,5.10,K")
+                 Assert.True(WaitFor(Function() Main().Nav_Ships_Speed.Text = "055.0"), Main().Nav_Ships_Speed.Text)
+                 nav.separator_combo.SelectedIndex = 1
+                 NavLine("NAV 120005 055.1 5.10 K")
+                 Assert.True(WaitFor(Function() Main().Nav_Ships_Speed.Text = "055.1"), Main().Nav_Ships_Speed.Text)
                  nav.Button2.PerformClick()
                  Assert.False(Main().Comm2.PortOpen)
              End Sub)

@@ -27,7 +27,8 @@ Public Class RuleTests
     End Sub
 
     ' A print delay goes out as tens and units (units in the high nibble) less the pulse width,
-    ' and read_PdelaysHL gives it back, below 16 ms and from 16 ms up.
+    ' and read_PdelaysHL gives it back, below 16 ms and from 16 ms up; a zero delay gives no
+    ' negative byte.
     <Fact>
     Public Sub PrintDelaySplitsIntoTensAndUnitsAndReadsBack()
         Sort_PdelaysHL(60, 1)
@@ -36,6 +37,8 @@ Public Class RuleTests
         Sort_PdelaysHL(12, 2)
         Assert.Equal({0, &HA0}, {unit_pdcount, unit_pdremain})
         Assert.Equal(12, read_PdelaysHL(CByte(unit_pdcount), CByte(unit_pdremain), 2))
+        Sort_PdelaysHL(0, 1)
+        Assert.Equal({0, 0}, {unit_pdcount, unit_pdremain})
     End Sub
 
     ' Standby in the high nibble, pulse width in the low one, and back.

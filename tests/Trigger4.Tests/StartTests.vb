@@ -29,15 +29,19 @@ Public Class StartTests
              End Sub)
     End Sub
 
-    ' Job 5, Shooting: the start packet opens the shooting panel and locks the menus, event frames
-    ' show the time and speed, B9 frames the extra time, the block and filter clicks send the BA
-    ' frame, and AF stops it.
+    ' Job 5, Shooting: an external trigger (B7) while idle starts shooting, the start packet opens
+    ' the shooting panel and locks the menus, event frames show the time and speed, B9 frames the
+    ' extra time, the block click sends the BA frame and updates the expected extra time as
+    ' calculate_shouldbe does, the filter click sends it too, and AF stops it.
     <Fact>
     Public Sub ShootingShowsEventsAndSendsBlockAndFilter()
         OnUi(Sub()
                  Connected()
+                 Device.Play("B7 B7 7F")
+                 Assert.True(WaitFor(Function() Main().ToolStripStatusLabel1.Text = "External trigger received"))
+                 Assert.True(Main().shooting_panel.Visible And shooting)
                  Device.Play("92 92 7F")
-                 Assert.True(WaitFor(Function() Main().shooting_panel.Visible))
+                 Assert.True(WaitFor(Function() Main().ToolStripStatusLabel1.Text.StartsWith("Shooting has Commenced")))
                  Assert.False(Main().HardWareToolStripMenuItem.Enabled)
                  Device.Play("BC BC 35 30 30 30 7F")
                  Assert.True(WaitFor(Function() Main().event_label.Text = "5000"))
@@ -48,6 +52,8 @@ Public Class StartTests
                  Answer("150", "3")
                  Click(Main().blocking_time)
                  Assert.NotNull(WaitSent("F0 05 BA 00 97 "))
+                 Assert.Equal(&H80, Master_ExtSetUp And &H80)
+                 Assert.Equal(Format(1300 - (Master_Ihbt + 150) + Master_Sod), Main().shouldbe.Text)
                  Click(Main().Label4)
                  Assert.NotNull(WaitSent("F0 05 BA 00 97 02 0A"))
                  Device.Play("AF AF 7F")

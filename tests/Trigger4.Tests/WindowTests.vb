@@ -37,11 +37,13 @@ Public Class WindowTests
 
     ' Job 22, Setup_Form's prompts and check boxes: the ident, fire rate, print delay (cut to just
     ' under the fire rate) and standby prompts and the HV box all reach the channel frame, the
-    ' saved record and the main window on Send.
+    ' saved record and the main window on Send; cancelled prompts change nothing; Close repaints
+    ' a standby channel with its standby figure.
     <Fact>
     Public Sub SetupFormPromptsAndCheckBoxesReachTheChannelFrame()
         OnUi(Sub()
                  Connected()
+                 Main().go_stopGo1.PerformClick()
                  this_trig = 2
                  Dim form As Setup_Form = Global.Trigger4_version4.My.MyProject.Forms.Setup_Form
                  form.Show()
@@ -61,31 +63,43 @@ Public Class WindowTests
                  Assert.Equal({"Airgun", "800", "798"}, Get_Settings("Remote_Units" & this_setup, "Unit2").Split("/"c).Take(3).ToArray())
                  Assert.Equal("Airgun", Main().Unit_label2.Text)
                  Assert.Equal("800", Main().time_value2.Text.Trim())
-                 form.Close()
+                 form.range56.SelectedIndex = 0
+                 Answer(Nothing, Nothing)
+                 Click(form.standby1)
+                 Click(form.Every_Count1)
+                 Assert.False(form.Send_button1.Visible)
+                 form.Close_button1.PerformClick()
+                 Assert.Equal(Format(unit_Stdby(1) * 1000 + unit_Timer1(1)), Main().time_value1.Text)
                  StartAfresh()
              End Sub)
     End Sub
 
     ' Job 23, Master_form (opened with F9): a new inhibit time and the falling edge are saved and
-    ' sent on Send; Cancel after a change asks first and sends nothing.
+    ' sent on Send, a block time and speed the entries take are still shown on reopening; Cancel
+    ' after a change asks first and sends nothing.
     <Fact>
     Public Sub MasterFormSendsAndSavesTheMasterFrame()
         OnUi(Sub()
                  Connected()
                  Key(Keys.F9)
                  Dim form As Master_form = Application.OpenForms.OfType(Of Master_form)().Single()
-                 Answer("2500")
+                 Answer("2500", "1500", "9.5")
                  Click(form.inhibit_value_text)
                  Click(form.Edge_Falling0)
                  Assert.False(form.Edge_Falling1.Checked)
+                 Click(form.Block_time_text)
+                 Click(form.vessel_speed_text)
                  form.send_master.PerformClick()
                  Dim frame As Byte() = Bytes(WaitSent("F0 0D A0"))
                  Assert.Equal(2500, readLowHigh(frame(3), frame(4)))
                  Assert.Equal(&H40, frame(7) And &H40)
                  Assert.Equal({"2500", Format(Master_ExtSetUp)}, {Get_Settings("Master", "Inhibit"), Get_Settings("Master", "ExtSetup")})
+                 ' The speed entry sent the frame once already.
+                 Assert.True(WaitFor(Function() Sent().Where(Function(f) f.StartsWith("F0 0D A0")).Count() = 2))
                  ClearSent()
                  Key(Keys.F9)
                  form = Application.OpenForms.OfType(Of Master_form)().Single()
+                 Assert.Equal({"1500", "9.5"}, {form.Block_time_text.Text, form.vessel_speed_text.Text})
                  Answer("300", "Yes")
                  Click(form.master_value)
                  form.cancel_button.PerformClick()
