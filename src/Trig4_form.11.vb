@@ -511,7 +511,7 @@ Partial Public Class Trig4_form
 
         Catch ex As Exception
             'it failed
-
+            Console.WriteLine("sort_commands_input failed: " & ex.Message)
         End Try
 
         busy_sorting = False

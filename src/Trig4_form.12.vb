@@ -131,7 +131,7 @@ Partial Public Class Trig4_form
                 Dim subkey As String = "Software\VB and VBA Program Settings\SmarTTrigger"
                 ' Closing saves every setting (FormClosing), so the settings are deleted after it.
                 Me.Close()
-                My.Computer.Registry.CurrentUser.DeleteSubKeyTree(subkey)
+                My.Computer.Registry.CurrentUser.DeleteSubKeyTree(subkey, False)
             Case DialogResult.No
                 Exit Sub
         End Select

@@ -85,11 +85,11 @@ Partial Public Class Trig4_form
             Key_4 = "Range"
 
             ' The current range is offered as the default. Cancel applies the current range
-            ' through set_sonar and skips the factor prompt.
+            ' through set_sonar and skips the factor prompt, then hides the delay controls.
             clun = InputBox("Enter Sonar Range in Meters ", "Set Sonar Range", Format(sonar_range, ""))
             If clun = "" Then
                 set_sonar()
-                Exit Sub
+                GoTo hide_delay
             End If
 
             ' Values outside 50 to 500 meters are ignored without a message. The previous range is
@@ -115,6 +115,7 @@ Partial Public Class Trig4_form
 
             ' The sonar channel's delay cannot be edited by hand, so its step buttons, value label
             ' and Int/Ext button are hidden.
+hide_delay:
             Select Case sonar_unit
 
                 Case 1

@@ -36,10 +36,12 @@ Public Class SettingsTests
                  Dim frame As Byte() = Bytes(WaitSent("F0 06 97"))
                  Assert.Equal(Format(readLowHigh(frame(3), frame(4))), Main().time_value3.Text)
                  Assert.Equal(0, Bytes(WaitSent("F0 03 93"))(3) And &H20)
-                 ' Channel 1 gets its own time back too.
+                 ' Channel 1 gets its own time back too; a cancelled range prompt keeps the range and
+                 ' still hides the delay controls.
                  Dim time1 As String = Main().time_value1.Text
-                 Answer("1", "200", Nothing)
+                 Answer("1", Nothing)
                  Main().SonarunitToolStripMenuItem.PerformClick()
+                 Assert.False(Main().Delay_Value1.Visible)
                  Main().KillSonarUnitStripMenuItem.PerformClick()
                  Assert.Equal(time1, Main().time_value1.Text)
                  ' A channel refused as sonar leaves the menus as they were.
