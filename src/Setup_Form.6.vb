@@ -357,7 +357,6 @@ Partial Public Class Setup_Form
 
         ' Cancel, zero or non-numeric entries (Val gives 0) leave the setting alone, and so do
         ' negative ones, as on channels 2 to 4.
-        If resultmbox = 0 Then Exit Sub
         If resultmbox <= 0 Then Exit Sub
         ' On Ch1, anything over 255 falls back to 1. Channels 2 to 4 use 254.
         If resultmbox > 255 Then resultmbox = 1

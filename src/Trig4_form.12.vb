@@ -20,33 +20,11 @@ Partial Public Class Trig4_form
     End Sub
 
     ''' <summary>
-    ''' This handler uses the same formula as calculate_shouldbe, including the Master_Sod added
-    ''' back when bit &amp;H80 is set.
+    ''' A new block time recalculates the expected extra time, Master_Sod included when bit
+    ''' &amp;H80 is set, through calculate_shouldbe.
     ''' </summary>
     Private Sub blocking_time_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles blocking_time.TextChanged
-        Dim value2 As Integer
-        Dim value3 As Integer
-        Dim result As Integer
-
-        If shooting = False Then Exit Sub
-        If blocking_time.Text = "" Then Exit Sub
-
-        value2 = Val(event_label.Text) 'delay time as calculated from last firing
-        If value2 = 0 Then Exit Sub
-
-        value3 = Val(blocking_time.Text)
-
-        If value3 = 0 Then Exit Sub
-
-        'value = vesselextra time from BST
-
-        result = value2 - (Master_Ihbt + value3)
-        If (Master_ExtSetUp And &H80) <> 0 Then
-            result = result + Master_Sod    'dual pulse steer field selected so compensate by adding SOD time to extra time 
-        End If
-
-        shouldbe.Text = Format(Val(result), "")
-
+        calculate_shouldbe()
     End Sub
 
     Private Sub shouldbe_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles shouldbe.Click
