@@ -1,4 +1,0 @@
-Partial Public Class Trig4_form
-    Inherits System.Windows.Forms.Form
-
-End Class
