@@ -5,17 +5,11 @@ Partial Public Class Trig4_form
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
-        ' The Try/Finally makes sure the base form is still torn down when disposing the
-        ' components container throws.
         Try
-            ' When disposing is False the call comes from the finalizer, so managed objects such
-            ' as the container must not be touched. Only the base class cleanup runs in that case.
             If disposing AndAlso components IsNot Nothing Then
                 components.Dispose()
             End If
         Finally
-            ' This has to run in both paths. Skipping it would leave the window handle and the
-            ' child controls undisposed.
             MyBase.Dispose(disposing)
         End Try
     End Sub
@@ -23,11 +17,6 @@ Partial Public Class Trig4_form
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
-    ''' <summary>
-    ''' The fields are WithEvents so that Handles clauses can attach to these controls. Assigning a
-    ''' new instance to a field moves its handlers from the old object to the new one. Renaming a
-    ''' field here means renaming every Handles clause that names it.
-    ''' </summary>
     Friend WithEvents Unit_label1 As System.Windows.Forms.Label
     Friend WithEvents go_stopGo1 As System.Windows.Forms.Button
     Friend WithEvents go_stopGo2 As System.Windows.Forms.Button
@@ -48,10 +37,6 @@ Partial Public Class Trig4_form
     Friend WithEvents IntExt_OnOff2 As System.Windows.Forms.Button
     Friend WithEvents IntExt_OnOff3 As System.Windows.Forms.Button
     Friend WithEvents IntExt_OnOff4 As System.Windows.Forms.Button
-    ''' <summary>
-    ''' Power Packs shapes are not controls. LineShape1 can only be drawn while it sits inside this
-    ''' ShapeContainer.
-    ''' </summary>
     Friend WithEvents ShapeContainer1 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
     Friend WithEvents LineShape1 As Microsoft.VisualBasic.PowerPacks.LineShape
     Friend WithEvents Delay_Value1 As System.Windows.Forms.Label
@@ -110,10 +95,6 @@ Partial Public Class Trig4_form
     Friend WithEvents PrintToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents PrintSetupToPrinterToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Big_Reset As System.Windows.Forms.Button
-    ''' <summary>
-    ''' A Windows Forms Timer raises Tick on the UI thread, so its handler can update labels
-    ''' directly. A long handler, however, freezes the whole panel until it returns.
-    ''' </summary>
     Friend WithEvents Set_Time As System.Windows.Forms.Timer
     Friend WithEvents Serial_Panel1 As System.Windows.Forms.Panel
     Friend WithEvents Refresh_ports As System.Windows.Forms.Button
@@ -121,16 +102,7 @@ Partial Public Class Trig4_form
     Friend WithEvents num_portsLabel As System.Windows.Forms.Label
     Friend WithEvents PictureBox2 As System.Windows.Forms.PictureBox
     Friend WithEvents topic_label As System.Windows.Forms.Label
-    ''' <summary>
-    ''' This timer shares the UI thread with Set_Time and with every button click. The two ticks
-    ''' never run at the same time, but each waits for the other to finish.
-    ''' </summary>
     Friend WithEvents hware_timer As System.Windows.Forms.Timer
-    ''' <summary>
-    ''' Comm1, Comm2 and Comm12 are WithEvents, so any Handles clauses on their events follow
-    ''' whichever instance the field currently holds. Setting a field to Nothing stops its events
-    ''' from reaching this form.
-    ''' </summary>
     Friend WithEvents Comm1 As Comm64.Comm
     Friend WithEvents serial_port_text As System.Windows.Forms.TextBox
     Friend WithEvents trig4_event As System.Windows.Forms.TextBox
@@ -172,10 +144,6 @@ Partial Public Class Trig4_form
     Friend WithEvents Comm12 As Comm64.Comm
     Friend WithEvents ihbt_label4 As System.Windows.Forms.Label
 
-    ''' <summary>
-    ''' These private fields keep their values for the whole life of the form. Their state carries
-    ''' over from one timer tick or event to the next until code resets it.
-    ''' </summary>
     Private errox As Boolean
     Public mystring As String
     Private timcount As Integer
@@ -191,10 +159,6 @@ Partial Public Class Trig4_form
     Private topic_4 As String
     Private key_4 As String
     Public mystr_new As String
-    ''' <summary>
-    ''' Array fields declared without a size stay Nothing until code assigns one. Indexing them
-    ''' earlier throws NullReferenceException.
-    ''' </summary>
     Public build_string As Byte()
     Private mystr_4 As String
 
@@ -237,10 +201,6 @@ Partial Public Class Trig4_form
     Public buf4_count2 As Integer
     Public mycount As Integer
     Public mycount2 As Integer
-    ''' <summary>
-    ''' These flags are plain Booleans on the form. They only guard work that runs on the same
-    ''' thread that reads and writes them.
-    ''' </summary>
     Public busy_sorting As Boolean
     Public busy_sorting2 As Boolean
     Public conteryq As Integer
