@@ -54,7 +54,7 @@ Partial Public Class Setup_Form
 
         ' Bit &H10 chooses Run or Stop. The standby and external sections below may replace this
         ' text and colour.
-        If (unit_stat(1) And &H10) <> 0 Then
+        If (unit_stat(1) And RUN_STOP) <> 0 Then
             Trig4_form.go_stopGo1.Text = "Run"
             Trig4_form.time_value1.Text = Format(unit_Timer1(1), "")
             Trig4_form.time_value1.ForeColor = Color.LimeGreen
@@ -64,7 +64,7 @@ Partial Public Class Setup_Form
             Trig4_form.time_value1.ForeColor = Color.Red
         End If
 
-        If (unit_stat(2) And &H10) <> 0 Then
+        If (unit_stat(2) And RUN_STOP) <> 0 Then
             Trig4_form.go_stopGo2.Text = "Run"
             Trig4_form.time_value2.Text = Format(unit_Timer1(2), "")
             Trig4_form.time_value2.ForeColor = Color.LimeGreen
@@ -74,7 +74,7 @@ Partial Public Class Setup_Form
             Trig4_form.time_value2.ForeColor = Color.Red
         End If
 
-        If (unit_stat(3) And &H10) <> 0 Then
+        If (unit_stat(3) And RUN_STOP) <> 0 Then
             Trig4_form.go_stopGo3.Text = "Run"
             Trig4_form.time_value3.Text = Format(unit_Timer1(3), "")
             Trig4_form.time_value3.ForeColor = Color.LimeGreen
@@ -84,7 +84,7 @@ Partial Public Class Setup_Form
             Trig4_form.time_value3.ForeColor = Color.Red
         End If
 
-        If (unit_stat(4) And &H10) <> 0 Then
+        If (unit_stat(4) And RUN_STOP) <> 0 Then
             Trig4_form.go_stopGo4.Text = "Run"
             Trig4_form.time_value4.Text = Format(unit_Timer1(4), "")
             Trig4_form.time_value4.ForeColor = Color.LimeGreen
@@ -135,7 +135,7 @@ Partial Public Class Setup_Form
         ' Bit &H40 (external) is applied after run and standby, so "EXT" in red replaces the time
         ' text. When the bit is clear, only the time text of a channel out of standby is
         ' rewritten, and the colour chosen above stays.
-        If (unit_stat(1) And &H40) <> 0 Then
+        If (unit_stat(1) And EXT_INT) <> 0 Then
             Trig4_form.time_value1.Text = "EXT"
             Trig4_form.time_value1.ForeColor = Color.Red
             Trig4_form.IntExt_OnOff1.Text = "Ext"
@@ -145,7 +145,7 @@ Partial Public Class Setup_Form
             Trig4_form.IntExt_OnOff1.Text = "Int"
             Trig4_form.ms_Label1.Visible = True
         End If
-        If (unit_stat(2) And &H40) <> 0 Then
+        If (unit_stat(2) And EXT_INT) <> 0 Then
             Trig4_form.time_value2.Text = "EXT"
             Trig4_form.time_value2.ForeColor = Color.Red
             Trig4_form.IntExt_OnOff2.Text = "Ext"
@@ -155,7 +155,7 @@ Partial Public Class Setup_Form
             Trig4_form.IntExt_OnOff2.Text = "Int"
             Trig4_form.ms_Label2.Visible = True
         End If
-        If (unit_stat(3) And &H40) <> 0 Then
+        If (unit_stat(3) And EXT_INT) <> 0 Then
             Trig4_form.time_value3.Text = "EXT"
             Trig4_form.time_value3.ForeColor = Color.Red
             Trig4_form.IntExt_OnOff3.Text = "Ext"
@@ -165,7 +165,7 @@ Partial Public Class Setup_Form
             Trig4_form.IntExt_OnOff3.Text = "Int"
             Trig4_form.ms_Label3.Visible = True
         End If
-        If (unit_stat(4) And &H40) <> 0 Then
+        If (unit_stat(4) And EXT_INT) <> 0 Then
             Trig4_form.time_value4.Text = "EXT"
             Trig4_form.time_value4.ForeColor = Color.Red
             Trig4_form.IntExt_OnOff4.Text = "Ext"
@@ -178,7 +178,7 @@ Partial Public Class Setup_Form
 
         ' Bit &H80 hides the delay value together with its up and down buttons. When the bit is
         ' clear, all three are shown again.
-        If (unit_stat(1) And &H80) <> 0 Then
+        If (unit_stat(1) And ALL_SPLIT) <> 0 Then
             Trig4_form.Delay_Value1.Visible = False
             Trig4_form.Delay1_UP.Visible = False
             Trig4_form.Delay1_DWN.Visible = False
@@ -187,7 +187,7 @@ Partial Public Class Setup_Form
             Trig4_form.Delay1_UP.Visible = True
             Trig4_form.Delay1_DWN.Visible = True
         End If
-        If (unit_stat(2) And &H80) <> 0 Then
+        If (unit_stat(2) And ALL_SPLIT) <> 0 Then
             Trig4_form.Delay_Value2.Visible = False
             Trig4_form.Delay2_UP.Visible = False
             Trig4_form.Delay2_DWN.Visible = False
@@ -196,7 +196,7 @@ Partial Public Class Setup_Form
             Trig4_form.Delay2_UP.Visible = True
             Trig4_form.Delay2_DWN.Visible = True
         End If
-        If (unit_stat(3) And &H80) <> 0 Then
+        If (unit_stat(3) And ALL_SPLIT) <> 0 Then
             Trig4_form.Delay_Value3.Visible = False
             Trig4_form.Delay3_UP.Visible = False
             Trig4_form.Delay3_DWN.Visible = False
@@ -205,7 +205,7 @@ Partial Public Class Setup_Form
             Trig4_form.Delay3_UP.Visible = True
             Trig4_form.Delay3_DWN.Visible = True
         End If
-        If (unit_stat(4) And &H80) <> 0 Then
+        If (unit_stat(4) And ALL_SPLIT) <> 0 Then
             Trig4_form.Delay_Value4.Visible = False
             Trig4_form.Delay4_UP.Visible = False
             Trig4_form.Delay4_DWN.Visible = False
@@ -252,7 +252,7 @@ Partial Public Class Setup_Form
             Trig4_form.SonarunitToolStripMenuItem.Enabled = False
             Trig4_form.KillSonarUnitStripMenuItem.Enabled = True
             setupsonar()
-        ElseIf ((Not unit_stat(1)) And &H40) <> 0 Then
+        ElseIf ((Not unit_stat(1)) And EXT_INT) <> 0 Then
             If (unit_stat(1) And 1) = 0 Then Trig4_form.time_value1.Text = Format(unit_Timer1(1), "")
         End If
 
@@ -260,7 +260,7 @@ Partial Public Class Setup_Form
             Trig4_form.SonarunitToolStripMenuItem.Enabled = False
             Trig4_form.KillSonarUnitStripMenuItem.Enabled = True
             setupsonar()
-        ElseIf ((Not unit_stat(2)) And &H40) <> 0 Then
+        ElseIf ((Not unit_stat(2)) And EXT_INT) <> 0 Then
             If (unit_stat(2) And 1) = 0 Then Trig4_form.time_value2.Text = Format(unit_Timer1(2), "")
         End If
 
@@ -269,7 +269,7 @@ Partial Public Class Setup_Form
             Trig4_form.SonarunitToolStripMenuItem.Enabled = False
             Trig4_form.KillSonarUnitStripMenuItem.Enabled = True
             setupsonar()
-        ElseIf ((Not unit_stat(3)) And &H40) <> 0 Then
+        ElseIf ((Not unit_stat(3)) And EXT_INT) <> 0 Then
             If (unit_stat(3) And 1) = 0 Then Trig4_form.time_value3.Text = Format(unit_Timer1(3), "")
         End If
 
@@ -278,7 +278,7 @@ Partial Public Class Setup_Form
             Trig4_form.SonarunitToolStripMenuItem.Enabled = False
             Trig4_form.KillSonarUnitStripMenuItem.Enabled = True
             setupsonar()
-        ElseIf ((Not unit_stat(4)) And &H40) <> 0 Then
+        ElseIf ((Not unit_stat(4)) And EXT_INT) <> 0 Then
             If (unit_stat(4) And 1) = 0 Then Trig4_form.time_value4.Text = Format(unit_Timer1(4), "")
         End If
 

@@ -54,7 +54,7 @@ Partial Public Class Trig4_form
             ' The status bits are tested in a fixed order and later tests overwrite earlier ones:
             ' &H10 sets Run or Stop, &H1 overrides with StdBy, &H40 overrides the time text with
             ' Ext.
-            If unit_stat(1) And &H10 Then              ' io go
+            If unit_stat(1) And RUN_STOP Then              ' io go
                 go_stopGo1.Text = "Run"
                 time_value1.Text = Format(unit_Timer1(1))
                 time_value1.ForeColor = Color.LimeGreen
@@ -64,7 +64,7 @@ Partial Public Class Trig4_form
                 time_value1.ForeColor = Color.Red
             End If
 
-            If unit_stat(2) And &H10 Then              ' io go
+            If unit_stat(2) And RUN_STOP Then              ' io go
                 go_stopGo2.Text = "Run"
                 time_value2.Text = Format(unit_Timer1(2))
                 time_value2.ForeColor = Color.LimeGreen
@@ -74,7 +74,7 @@ Partial Public Class Trig4_form
                 time_value2.ForeColor = Color.Red
             End If
 
-            If unit_stat(3) And &H10 Then              ' io go
+            If unit_stat(3) And RUN_STOP Then              ' io go
                 go_stopGo3.Text = "Run"
                 time_value3.Text = Format(unit_Timer1(3))
                 time_value3.ForeColor = Color.LimeGreen
@@ -84,7 +84,7 @@ Partial Public Class Trig4_form
                 time_value3.ForeColor = Color.Red
             End If
 
-            If unit_stat(4) And &H10 Then              ' io go
+            If unit_stat(4) And RUN_STOP Then              ' io go
                 go_stopGo4.Text = "Run"
                 time_value4.Text = Format(unit_Timer1(4))
                 time_value4.ForeColor = Color.LimeGreen
@@ -93,7 +93,7 @@ Partial Public Class Trig4_form
                 time_value4.Text = Format(unit_Timer1(4))
                 time_value4.ForeColor = Color.Red
             End If
-            If unit_stat(1) And &H1 Then
+            If unit_stat(1) And STDBY Then
                 go_stopGo1.Text = "StdBy"
                 ' Standby shows the standby count in thousands plus the timer, so a standby of 2
                 ' and a timer of 150 displays 2150.
@@ -105,7 +105,7 @@ Partial Public Class Trig4_form
             ' follows Run, Stop or StdBy and not the Ext red.
             Delay_Value1.ForeColor = time_value1.ForeColor
 
-            If unit_stat(2) And &H1 Then
+            If unit_stat(2) And STDBY Then
                 go_stopGo2.Text = "StdBy"
                 time_value2.Text = Format(unit_Stdby(2) * 1000 + unit_Timer1(2))
                 time_value2.ForeColor = Color.Yellow
@@ -113,7 +113,7 @@ Partial Public Class Trig4_form
             Delay_Value2.Text = Format(unit_pdelay(2))
             Delay_Value2.ForeColor = time_value2.ForeColor
 
-            If unit_stat(3) And &H1 Then
+            If unit_stat(3) And STDBY Then
                 go_stopGo3.Text = "StdBy"
                 time_value3.Text = Format(unit_Stdby(3) * 1000 + unit_Timer1(3))
                 time_value3.ForeColor = Color.Yellow
@@ -121,7 +121,7 @@ Partial Public Class Trig4_form
             Delay_Value3.Text = Format(unit_pdelay(3))
             Delay_Value3.ForeColor = time_value3.ForeColor
 
-            If unit_stat(4) And &H1 Then
+            If unit_stat(4) And STDBY Then
                 go_stopGo4.Text = "StdBy"
                 time_value4.Text = Format(unit_Stdby(4) * 1000 + unit_Timer1(4))
                 time_value4.ForeColor = Color.Yellow
@@ -131,7 +131,7 @@ Partial Public Class Trig4_form
 
             ' An external trigger replaces the time with "Ext" and hides the ms unit label,
             ' because no internal interval applies.
-            If unit_stat(1) And &H40 Then
+            If unit_stat(1) And EXT_INT Then
                 time_value1.Text = "Ext"
                 time_value1.ForeColor = Color.Red
                 IntExt_OnOff1.Text = "Ext"
@@ -143,7 +143,7 @@ Partial Public Class Trig4_form
 
             End If
 
-            If unit_stat(2) And &H40 Then
+            If unit_stat(2) And EXT_INT Then
                 time_value2.Text = "Ext"
                 time_value2.ForeColor = Color.Red
                 IntExt_OnOff2.Text = "Ext"
@@ -154,7 +154,7 @@ Partial Public Class Trig4_form
                 ms_Label2.Visible = True
             End If
 
-            If unit_stat(3) And &H40 Then
+            If unit_stat(3) And EXT_INT Then
                 time_value3.Text = "Ext"
                 time_value3.ForeColor = Color.Red
                 IntExt_OnOff3.Text = "Ext"
@@ -165,7 +165,7 @@ Partial Public Class Trig4_form
                 ms_Label3.Visible = True
             End If
 
-            If unit_stat(4) And &H40 Then
+            If unit_stat(4) And EXT_INT Then
                 time_value4.Text = "Ext"
                 time_value4.ForeColor = Color.Red
                 IntExt_OnOff4.Text = "Ext"
@@ -177,7 +177,7 @@ Partial Public Class Trig4_form
             End If
 
             ' The &H80 bit hides the delay value and its up and down buttons.
-            If unit_stat(1) And &H80 Then
+            If unit_stat(1) And ALL_SPLIT Then
                 Delay_Value1.Visible = False            'ext
                 Delay1_UP.Visible = False
                 Delay1_DWN.Visible = False
@@ -187,7 +187,7 @@ Partial Public Class Trig4_form
                 Delay1_DWN.Visible = True
             End If
 
-            If unit_stat(2) And &H80 Then
+            If unit_stat(2) And ALL_SPLIT Then
                 Delay_Value2.Visible = False            'ext
                 Delay2_UP.Visible = False
                 Delay2_DWN.Visible = False
@@ -197,7 +197,7 @@ Partial Public Class Trig4_form
                 Delay2_DWN.Visible = True
             End If
 
-            If unit_stat(3) And &H80 Then
+            If unit_stat(3) And ALL_SPLIT Then
                 Delay_Value3.Visible = False            'ext
                 Delay3_UP.Visible = False
                 Delay3_DWN.Visible = False
@@ -208,7 +208,7 @@ Partial Public Class Trig4_form
 
             End If
 
-            If unit_stat(4) And &H80 Then
+            If unit_stat(4) And ALL_SPLIT Then
                 Delay_Value4.Visible = False            'ext
                 Delay4_UP.Visible = False
                 Delay4_DWN.Visible = False
@@ -224,22 +224,22 @@ Partial Public Class Trig4_form
             Unit_label4.Text = unit_ident(4)
 
             ' The &H8 bit controls only whether the ihbt label is visible.
-            If unit_stat(1) And &H8 Then                               'ihbt charge 
+            If unit_stat(1) And IHBT_ONOFF Then                               'ihbt charge 
                 ihbt_label1.Visible = True
             Else
                 ihbt_label1.Visible = False
             End If
-            If unit_stat(2) And &H8 Then                               'ihbt charge 
+            If unit_stat(2) And IHBT_ONOFF Then                               'ihbt charge 
                 ihbt_label2.Visible = True
             Else
                 ihbt_label2.Visible = False
             End If
-            If unit_stat(3) And &H8 Then                               'ihbt charge 
+            If unit_stat(3) And IHBT_ONOFF Then                               'ihbt charge 
                 ihbt_label3.Visible = True
             Else
                 ihbt_label3.Visible = False
             End If
-            If unit_stat(4) And &H8 Then                               'ihbt charge 
+            If unit_stat(4) And IHBT_ONOFF Then                               'ihbt charge 
                 ihbt_label4.Visible = True
             Else
                 ihbt_label4.Visible = False
@@ -254,7 +254,7 @@ Partial Public Class Trig4_form
             Else
                 ' Not applies to unit_stat before And, so this is true only when the &H40 bit is
                 ' clear, and an "Ext" display is left as it is; so is a standby figure.
-                If Not unit_stat(1) And &H40 Then
+                If Not unit_stat(1) And EXT_INT Then
                     If (unit_stat(1) And 1) = 0 Then time_value1.Text = Format(unit_Timer1(1))
                 End If
             End If
@@ -264,7 +264,7 @@ Partial Public Class Trig4_form
                 KillSonarUnitStripMenuItem.Enabled = True
                 sort_boot_sonar()
             Else
-                If Not unit_stat(2) And &H40 Then
+                If Not unit_stat(2) And EXT_INT Then
                     If (unit_stat(2) And 1) = 0 Then time_value2.Text = Format(unit_Timer1(2))
                 End If
             End If
@@ -274,7 +274,7 @@ Partial Public Class Trig4_form
                 KillSonarUnitStripMenuItem.Enabled = True
                 sort_boot_sonar()
             Else
-                If Not unit_stat(3) And &H40 Then
+                If Not unit_stat(3) And EXT_INT Then
                     If (unit_stat(3) And 1) = 0 Then time_value3.Text = Format(unit_Timer1(3))
                 End If
             End If
@@ -284,7 +284,7 @@ Partial Public Class Trig4_form
                 KillSonarUnitStripMenuItem.Enabled = True
                 sort_boot_sonar()
             Else
-                If Not unit_stat(4) And &H40 Then
+                If Not unit_stat(4) And EXT_INT Then
                     If (unit_stat(4) And 1) = 0 Then time_value4.Text = Format(unit_Timer1(4))
                 End If
             End If

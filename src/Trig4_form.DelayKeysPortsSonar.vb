@@ -547,15 +547,15 @@ Partial Public Class Trig4_form
 
         ' Bits &H8, &H80 and &H1 are cleared only when already set, so the subtraction cannot
         ' borrow into other bits. The result is the same as And Not.
-        If (unit_stat(this_trig) And &H8) Then unit_stat(this_trig) = unit_stat(this_trig) - &H8
-        If (unit_stat(this_trig) And &H80) Then unit_stat(this_trig) = unit_stat(this_trig) - &H80
-        If (unit_stat(this_trig) And &H1) Then unit_stat(this_trig) = unit_stat(this_trig) - &H1
+        If (unit_stat(this_trig) And IHBT_ONOFF) Then unit_stat(this_trig) = unit_stat(this_trig) - IHBT_ONOFF
+        If (unit_stat(this_trig) And ALL_SPLIT) Then unit_stat(this_trig) = unit_stat(this_trig) - ALL_SPLIT
+        If (unit_stat(this_trig) And STDBY) Then unit_stat(this_trig) = unit_stat(this_trig) - STDBY
 
         ' Bit &H20 marks this channel's status for sonar. It is set before Do_SonarRange and
         ' change_mode run, so both see the new status.
-        unit_stat(this_trig) = (unit_stat(this_trig) Or &H20)
+        unit_stat(this_trig) = (unit_stat(this_trig) Or EVENT_ONOFF)
 
-        If (unit_stat(this_trig) And &H40) Then unit_stat(this_trig) = unit_stat(this_trig) - &H40
+        If (unit_stat(this_trig) And EXT_INT) Then unit_stat(this_trig) = unit_stat(this_trig) - EXT_INT
 
         Call Do_SonarRange()
         Call change_mode()
@@ -606,7 +606,7 @@ Partial Public Class Trig4_form
                 time_value1.Text = Format(unit_Timer1(1))
                 ' (Not x) And &H80 is nonzero only when bit &H80 of the status is clear. Only
                 ' then are the delay controls and the Int/Ext switch shown again.
-                If ((Not unit_stat(1)) And &H80) Then
+                If ((Not unit_stat(1)) And ALL_SPLIT) Then
                     Delay1_DWN.Visible = True
                     Delay1_UP.Visible = True
                     Delay_Value1.Visible = True
@@ -622,7 +622,7 @@ Partial Public Class Trig4_form
                 Unit_label2.Visible = True
                 unit_Timer1(2) = old_value(2)
                 time_value2.Text = Format(unit_Timer1(2))
-                If ((Not unit_stat(2)) And &H80) Then
+                If ((Not unit_stat(2)) And ALL_SPLIT) Then
                     Delay2_DWN.Visible = True
                     Delay2_UP.Visible = True
                     Delay_Value2.Visible = True
@@ -638,7 +638,7 @@ Partial Public Class Trig4_form
                 Unit_label3.Visible = True
                 unit_Timer1(3) = old_value(3)
                 time_value3.Text = Format(unit_Timer1(3))
-                If ((Not unit_stat(3)) And &H80) Then
+                If ((Not unit_stat(3)) And ALL_SPLIT) Then
                     Delay3_DWN.Visible = True
                     Delay3_UP.Visible = True
                     Delay_Value3.Visible = True
@@ -654,7 +654,7 @@ Partial Public Class Trig4_form
                 Unit_label4.Visible = True
                 unit_Timer1(4) = old_value(4)
                 time_value4.Text = Format(unit_Timer1(4))
-                If ((Not unit_stat(4)) And &H80) Then
+                If ((Not unit_stat(4)) And ALL_SPLIT) Then
                     Delay4_DWN.Visible = True
                     Delay4_UP.Visible = True
                     Delay_Value4.Visible = True
@@ -664,7 +664,7 @@ Partial Public Class Trig4_form
         ' The sonar bit &H20 is cleared the way set_sonar clears its bits, and the box gets the
         ' channel's own timer and mode back.
         this_trig = sonar_unit
-        If (unit_stat(this_trig) And &H20) Then unit_stat(this_trig) = unit_stat(this_trig) - &H20
+        If (unit_stat(this_trig) And EVENT_ONOFF) Then unit_stat(this_trig) = unit_stat(this_trig) - EVENT_ONOFF
         Call change_timers()
         Call change_mode()
         ' 5 is outside 1 to 4, so every Select Case on sonar_unit then matches no channel.

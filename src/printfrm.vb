@@ -18,7 +18,7 @@ Public Class printfrm
         Else
             lines = lines & "Fire time" & vbTab & Format(unit_Timer1(ch)) & " mS" & vbLf
         End If
-        If unit_stat(ch) And &H80 Then
+        If unit_stat(ch) And ALL_SPLIT Then
             lines = lines & "Print delay" & vbTab & "off" & vbLf
         Else
             lines = lines & "Print delay" & vbTab & Format(unit_pdelay(ch)) & " mS" & vbLf

@@ -1086,7 +1086,7 @@ again:
                 Trig4_form.Delay_Value3.Text = Format(unit_pdelay(3), "")
                 Trig4_form.Delay_Value4.Text = Format(unit_pdelay(4), "")
 
-                If (unit_stat(1) And &H40) Then
+                If (unit_stat(1) And EXT_INT) Then
                     Trig4_form.time_value1.Text = "EXT"
                     Trig4_form.IntExt_OnOff1.Text = "Ext"
                     Trig4_form.ms_Label1.Visible = False
@@ -1097,7 +1097,7 @@ again:
 
                 End If
 
-                If (unit_stat(2) And &H40) Then
+                If (unit_stat(2) And EXT_INT) Then
                     Trig4_form.time_value2.Text = "EXT"
                     Trig4_form.IntExt_OnOff2.Text = "Ext"
                     Trig4_form.ms_Label2.Visible = False
@@ -1109,7 +1109,7 @@ again:
 
                 End If
 
-                If (unit_stat(3) And &H40) Then
+                If (unit_stat(3) And EXT_INT) Then
                     Trig4_form.time_value3.Text = "EXT"
                     Trig4_form.IntExt_OnOff3.Text = "Ext"
                     Trig4_form.ms_Label3.Visible = False
@@ -1121,7 +1121,7 @@ again:
 
                 End If
 
-                If (unit_stat(4) And &H40) Then
+                If (unit_stat(4) And EXT_INT) Then
                     Trig4_form.time_value4.Text = "EXT"
                     Trig4_form.IntExt_OnOff4.Text = "Ext"
                     Trig4_form.ms_Label4.Visible = False
@@ -1133,7 +1133,7 @@ again:
 
                 End If
 
-                If (unit_stat(1) And &H10) Then
+                If (unit_stat(1) And RUN_STOP) Then
                     Trig4_form.go_stopGo1.Text = "Run"
                     Trig4_form.time_value1.Text = Format(unit_Timer1(1), "")
                     Trig4_form.time_value1.ForeColor = Color.LimeGreen
@@ -1143,7 +1143,7 @@ again:
                     Trig4_form.time_value1.ForeColor = Color.Red
                 End If
 
-                If (unit_stat(2) And &H10) Then
+                If (unit_stat(2) And RUN_STOP) Then
                     Trig4_form.go_stopGo2.Text = "Run"
                     Trig4_form.time_value2.Text = Format(unit_Timer1(2), "")
                     Trig4_form.time_value2.ForeColor = Color.LimeGreen
@@ -1153,7 +1153,7 @@ again:
                     Trig4_form.time_value2.ForeColor = Color.Red
                 End If
 
-                If (unit_stat(3) And &H10) Then
+                If (unit_stat(3) And RUN_STOP) Then
                     Trig4_form.go_stopGo3.Text = "Run"
                     Trig4_form.time_value3.Text = Format(unit_Timer1(3), "")
                     Trig4_form.time_value3.ForeColor = Color.LimeGreen
@@ -1163,7 +1163,7 @@ again:
                     Trig4_form.time_value3.ForeColor = Color.Red
                 End If
 
-                If (unit_stat(4) And &H10) Then
+                If (unit_stat(4) And RUN_STOP) Then
                     Trig4_form.go_stopGo4.Text = "Run"
                     Trig4_form.time_value4.Text = Format(unit_Timer1(4), "")
                     Trig4_form.time_value4.ForeColor = Color.LimeGreen
@@ -1216,7 +1216,7 @@ again:
 
                 ' &H80, the value of ALL_SPLIT, hides the delay controls, just as toggle mode does
                 ' in sort_fixed_fire.
-                If (unit_stat(1) And &H80) Then
+                If (unit_stat(1) And ALL_SPLIT) Then
                     Trig4_form.Delay_Value1.Visible = False
                     Trig4_form.Delay1_UP.Visible = False
                     Trig4_form.Delay1_DWN.Visible = False
@@ -1226,7 +1226,7 @@ again:
                     Trig4_form.Delay1_DWN.Visible = True
                 End If
 
-                If (unit_stat(2) And &H80) Then
+                If (unit_stat(2) And ALL_SPLIT) Then
                     Trig4_form.Delay_Value2.Visible = False
                     Trig4_form.Delay2_UP.Visible = False
                     Trig4_form.Delay2_DWN.Visible = False
@@ -1236,7 +1236,7 @@ again:
                     Trig4_form.Delay2_DWN.Visible = True
                 End If
 
-                If (unit_stat(3) And &H80) Then
+                If (unit_stat(3) And ALL_SPLIT) Then
                     Trig4_form.Delay_Value3.Visible = False
                     Trig4_form.Delay3_UP.Visible = False
                     Trig4_form.Delay3_DWN.Visible = False
@@ -1246,7 +1246,7 @@ again:
                     Trig4_form.Delay3_DWN.Visible = True
                 End If
 
-                If (unit_stat(4) And &H80) Then
+                If (unit_stat(4) And ALL_SPLIT) Then
                     Trig4_form.Delay_Value4.Visible = False
                     Trig4_form.Delay4_UP.Visible = False
                     Trig4_form.Delay4_DWN.Visible = False
@@ -1257,25 +1257,25 @@ again:
                 End If
 
                 ' &H8 is the IHBT_ONOFF bit.
-                If (unit_stat(1) And &H8) Then
+                If (unit_stat(1) And IHBT_ONOFF) Then
                     Trig4_form.ihbt_label1.Visible = True
                 Else
                     Trig4_form.ihbt_label1.Visible = False
                 End If
 
-                If (unit_stat(2) And &H8) Then
+                If (unit_stat(2) And IHBT_ONOFF) Then
                     Trig4_form.ihbt_label2.Visible = True
                 Else
                     Trig4_form.ihbt_label2.Visible = False
                 End If
 
-                If (unit_stat(3) And &H8) Then
+                If (unit_stat(3) And IHBT_ONOFF) Then
                     Trig4_form.ihbt_label3.Visible = True
                 Else
                     Trig4_form.ihbt_label3.Visible = False
                 End If
 
-                If (unit_stat(4) And &H8) Then
+                If (unit_stat(4) And IHBT_ONOFF) Then
                     Trig4_form.ihbt_label4.Visible = True
                 Else
                     Trig4_form.ihbt_label4.Visible = False
@@ -1372,7 +1372,7 @@ again:
         unit_stat(ids) = Val(xxan(8))
         OppMode(ids) = unit_stat(ids)
         System.Console.WriteLine("Opmode " & Str(ids) & " =" & Hex(unit_stat(ids)))
-        If OppMode(ids) And &H10 Then
+        If OppMode(ids) And RUN_STOP Then
             System.Console.WriteLine("Unit " & Str(ids) & " RUN")
         Else
             System.Console.WriteLine("Unit " & Str(ids) & " STOP")
@@ -1546,7 +1546,7 @@ again:
         OppMode(xtgr) = unit_stat(xtgr)
         System.Console.WriteLine("Opmode " & Str(xtgr) & " =" & Hex(unit_stat(xtgr)))
 
-        If OppMode(xtgr) And &H10 Then
+        If OppMode(xtgr) And RUN_STOP Then
             System.Console.WriteLine("Unit " & Str(xtgr) & " RUN")
         Else
             System.Console.WriteLine("Unit " & Str(xtgr) & " STOP")
@@ -1894,7 +1894,7 @@ again:
                         ' A bit is cleared by subtraction only after it has been tested.
                         ' Subtracting a bit that is not set would borrow from the bits above it.
                         If (unit_stat(1) And 1) Then unit_stat(1) = unit_stat(1) - 1 'turins off std bit
-                        If (unit_stat(1) And &H10) Then unit_stat(1) = unit_stat(1) - &H10 'turns off Run bit
+                        If (unit_stat(1) And RUN_STOP) Then unit_stat(1) = unit_stat(1) - RUN_STOP 'turns off Run bit
 
                         Trig4_form.time_value1.Text = Format(unit_Timer1(1), "")
                         Trig4_form.time_value1.ForeColor = Color.Red
@@ -1911,7 +1911,7 @@ again:
                         If Trig4_form.Delay_Value1.Visible() Then Trig4_form.Delay_Value1.ForeColor = Trig4_form.time_value1.ForeColor
                     ElseIf Trig4_form.go_stopGo1.Text = "Stop" Then
                         Trig4_form.go_stopGo1.Text = "Run"
-                        unit_stat(1) = unit_stat(1) Or &H10
+                        unit_stat(1) = unit_stat(1) Or RUN_STOP
                         If (unit_stat(1) And 1) Then unit_stat(1) = unit_stat(1) - 1 'turising off std bit
                         Trig4_form.time_value1.Text = Format(unit_Timer1(1), "")
                         Trig4_form.time_value1.ForeColor = Color.LimeGreen
@@ -1919,7 +1919,7 @@ again:
                     ElseIf Trig4_form.go_stopGo1.Text = "Stop" Then
                         Trig4_form.go_stopGo1.Text = "StdBy"
                         unit_stat(1) = unit_stat(1) Or 1
-                        unit_stat(1) = unit_stat(1) Or &H10
+                        unit_stat(1) = unit_stat(1) Or RUN_STOP
                         Trig4_form.focus_unit1.Visible = True
                         Trig4_form.time_value1.Text = Format(unit_Stdby(1) * 1000 + unit_Timer1(1), "")
                         Trig4_form.time_value1.ForeColor = Color.Yellow
@@ -1932,13 +1932,13 @@ again:
                     If Trig4_form.go_stopGo2.Text = "StdBy" Then
                         Trig4_form.go_stopGo2.Text = "Stop"
                         If (unit_stat(2) And 1) Then unit_stat(2) = unit_stat(2) - 1 'turins off std bit
-                        If (unit_stat(2) And &H10) Then unit_stat(2) = unit_stat(2) - &H10 'turns off Run bit
+                        If (unit_stat(2) And RUN_STOP) Then unit_stat(2) = unit_stat(2) - RUN_STOP 'turns off Run bit
                         Trig4_form.time_value2.Text = Format(unit_Timer1(2), "")
                         Trig4_form.time_value2.ForeColor = Color.Red
                         Trig4_form.Delay_Value2.ForeColor = Color.Red
                     ElseIf Trig4_form.go_stopGo2.Text = "Stop" Then
                         Trig4_form.go_stopGo2.Text = "Run"
-                        unit_stat(2) = unit_stat(2) Or &H10
+                        unit_stat(2) = unit_stat(2) Or RUN_STOP
                         If (unit_stat(2) And 1) Then unit_stat(2) = unit_stat(2) - 1 'turising off std bit
                         Trig4_form.time_value2.Text = Format(unit_Timer1(2), "")
                         Trig4_form.time_value2.ForeColor = Color.LimeGreen
@@ -1956,13 +1956,13 @@ again:
                     If Trig4_form.go_stopGo3.Text = "StdBy" Then
                         Trig4_form.go_stopGo3.Text = "Stop"
                         If (unit_stat(3) And 1) Then unit_stat(3) = unit_stat(3) - 1 'turins off std bit
-                        If (unit_stat(3) And &H10) Then unit_stat(3) = unit_stat(3) - &H10 'turns off Run bit
+                        If (unit_stat(3) And RUN_STOP) Then unit_stat(3) = unit_stat(3) - RUN_STOP 'turns off Run bit
                         Trig4_form.time_value3.Text = Format(unit_Timer1(3), "")
                         Trig4_form.time_value3.ForeColor = Color.Red
                         Trig4_form.Delay_Value3.ForeColor = Color.Red
                     ElseIf Trig4_form.go_stopGo3.Text = "Stop" Then
                         Trig4_form.go_stopGo3.Text = "Run"
-                        unit_stat(3) = unit_stat(3) Or &H10
+                        unit_stat(3) = unit_stat(3) Or RUN_STOP
                         If (unit_stat(3) And 1) Then unit_stat(3) = unit_stat(3) - 1 'turising off std bit
                         Trig4_form.time_value3.Text = Format(unit_Timer1(3), "")
                         Trig4_form.time_value3.ForeColor = Color.LimeGreen
@@ -1981,13 +1981,13 @@ again:
                     If Trig4_form.go_stopGo4.Text = "StdBy" Then
                         Trig4_form.go_stopGo4.Text = "Stop"
                         If (unit_stat(4) And 1) Then unit_stat(4) = unit_stat(4) - 1 'turins off std bit
-                        If (unit_stat(4) And &H10) Then unit_stat(4) = unit_stat(4) - &H10 'turns off Run bit
+                        If (unit_stat(4) And RUN_STOP) Then unit_stat(4) = unit_stat(4) - RUN_STOP 'turns off Run bit
                         Trig4_form.time_value4.Text = Format(unit_Timer1(4), "")
                         Trig4_form.time_value4.ForeColor = Color.Red
                         Trig4_form.Delay_Value4.ForeColor = Color.Red
                     ElseIf Trig4_form.go_stopGo4.Text = "Stop" Then
                         Trig4_form.go_stopGo4.Text = "Run"
-                        unit_stat(4) = unit_stat(4) Or &H10
+                        unit_stat(4) = unit_stat(4) Or RUN_STOP
                         If (unit_stat(4) And 1) Then unit_stat(4) = unit_stat(4) - 1 'turising off std bit
                         Trig4_form.time_value4.Text = Format(unit_Timer1(4), "")
                         Trig4_form.time_value4.ForeColor = Color.LimeGreen
@@ -2015,12 +2015,12 @@ again:
 
                     If Trig4_form.go_stopGo1.Text = "Run" Then
                         Trig4_form.go_stopGo1.Text = "Stop"
-                        If (unit_stat(1) And &H10) Then unit_stat(1) = unit_stat(1) - &H10 'turns off Run bit
+                        If (unit_stat(1) And RUN_STOP) Then unit_stat(1) = unit_stat(1) - RUN_STOP 'turns off Run bit
                         Trig4_form.time_value1.Text = Format(sonar_range, "")
                         Trig4_form.time_value1.ForeColor = Color.Red
                         If Trig4_form.Delay_Value1.Visible() Then Trig4_form.Delay_Value1.ForeColor = Trig4_form.time_value1.ForeColor
                     Else
-                        unit_stat(1) = unit_stat(1) Or &H10 'turns on Run bit
+                        unit_stat(1) = unit_stat(1) Or RUN_STOP 'turns on Run bit
 
                         Trig4_form.time_value1.ForeColor = Color.LimeGreen
                         Trig4_form.go_stopGo1.Text = "Run"
@@ -2030,12 +2030,12 @@ again:
 
                     If Trig4_form.go_stopGo2.Text = "Run" Then
                         Trig4_form.go_stopGo2.Text = "Stop"
-                        If (unit_stat(2) And &H10) Then unit_stat(2) = unit_stat(2) - &H10 'turns off Run bit
+                        If (unit_stat(2) And RUN_STOP) Then unit_stat(2) = unit_stat(2) - RUN_STOP 'turns off Run bit
                         Trig4_form.time_value2.Text = Format(sonar_range, "")
                         Trig4_form.time_value2.ForeColor = Color.Red
                         If Trig4_form.Delay_Value2.Visible() Then Trig4_form.Delay_Value2.ForeColor = Trig4_form.time_value2.ForeColor
                     Else
-                        unit_stat(2) = unit_stat(2) Or &H10 'turns on Run bit
+                        unit_stat(2) = unit_stat(2) Or RUN_STOP 'turns on Run bit
                         Trig4_form.time_value2.ForeColor = Color.LimeGreen
                         Trig4_form.go_stopGo2.Text = "Run"
                         If Trig4_form.Delay_Value2.Visible Then Trig4_form.Delay_Value2.ForeColor = Trig4_form.time_value2.ForeColor
@@ -2043,12 +2043,12 @@ again:
                 Case 3
                     If Trig4_form.go_stopGo3.Text = "Run" Then
                         Trig4_form.go_stopGo3.Text = "Stop"
-                        If (unit_stat(3) And &H10) Then unit_stat(3) = unit_stat(3) - &H10 'turns off Run bit
+                        If (unit_stat(3) And RUN_STOP) Then unit_stat(3) = unit_stat(3) - RUN_STOP 'turns off Run bit
                         Trig4_form.time_value3.Text = Format(sonar_range, "")
                         Trig4_form.time_value3.ForeColor = Color.Red
                         If Trig4_form.Delay_Value3.Visible() Then Trig4_form.Delay_Value3.ForeColor = Trig4_form.time_value3.ForeColor
                     Else
-                        unit_stat(3) = unit_stat(3) Or &H10 'turns on Run bit
+                        unit_stat(3) = unit_stat(3) Or RUN_STOP 'turns on Run bit
                         Trig4_form.time_value3.ForeColor = Color.LimeGreen
                         Trig4_form.go_stopGo3.Text = "Run"
                         If Trig4_form.Delay_Value3.Visible Then Trig4_form.Delay_Value3.ForeColor = Trig4_form.time_value3.ForeColor
@@ -2057,12 +2057,12 @@ again:
                 Case 4
                     If Trig4_form.go_stopGo4.Text = "Run" Then
                         Trig4_form.go_stopGo4.Text = "Stop"
-                        If (unit_stat(4) And &H10) Then unit_stat(4) = unit_stat(4) - &H10 'turns off Run bit
+                        If (unit_stat(4) And RUN_STOP) Then unit_stat(4) = unit_stat(4) - RUN_STOP 'turns off Run bit
                         Trig4_form.time_value4.Text = Format(sonar_range, "")
                         Trig4_form.time_value4.ForeColor = Color.Red
                         If Trig4_form.Delay_Value4.Visible() Then Trig4_form.Delay_Value4.ForeColor = Trig4_form.time_value4.ForeColor
                     Else
-                        unit_stat(4) = unit_stat(4) Or &H10 'turns on Run bit
+                        unit_stat(4) = unit_stat(4) Or RUN_STOP 'turns on Run bit
                         Trig4_form.time_value4.ForeColor = Color.LimeGreen
                         Trig4_form.go_stopGo4.Text = "Run"
                         If Trig4_form.Delay_Value4.Visible Then Trig4_form.Delay_Value4.ForeColor = Trig4_form.time_value4.ForeColor
@@ -2352,10 +2352,10 @@ again:
     ''' </summary>
     Public Sub Do_singleStop()
 
-        If (unit_stat(1) And &H10) Then unit_stat(1) = unit_stat(1) - &H10 'turns off Run bit
-        If (unit_stat(2) And &H10) Then unit_stat(2) = unit_stat(2) - &H10 'turns off Run bit
-        If (unit_stat(3) And &H10) Then unit_stat(3) = unit_stat(3) - &H10 'turns off Run bit
-        If (unit_stat(4) And &H10) Then unit_stat(4) = unit_stat(4) - &H10 'turns off Run bit
+        If (unit_stat(1) And RUN_STOP) Then unit_stat(1) = unit_stat(1) - RUN_STOP 'turns off Run bit
+        If (unit_stat(2) And RUN_STOP) Then unit_stat(2) = unit_stat(2) - RUN_STOP 'turns off Run bit
+        If (unit_stat(3) And RUN_STOP) Then unit_stat(3) = unit_stat(3) - RUN_STOP 'turns off Run bit
+        If (unit_stat(4) And RUN_STOP) Then unit_stat(4) = unit_stat(4) - RUN_STOP 'turns off Run bit
 
         If (unit_stat(1) And 1) Then unit_stat(1) = unit_stat(1) - 1 'turising off std bit
         If (unit_stat(2) And 1) Then unit_stat(2) = unit_stat(2) - 1 'turising off std bit
@@ -2385,15 +2385,15 @@ again:
     ''' </summary>
     Public Sub Do_singleStby()
 
-        unit_stat(1) = unit_stat(1) Or &H1
-        unit_stat(2) = unit_stat(2) Or &H1
-        unit_stat(3) = unit_stat(3) Or &H1
-        unit_stat(4) = unit_stat(4) Or &H1
+        unit_stat(1) = unit_stat(1) Or STDBY
+        unit_stat(2) = unit_stat(2) Or STDBY
+        unit_stat(3) = unit_stat(3) Or STDBY
+        unit_stat(4) = unit_stat(4) Or STDBY
 
-        unit_stat(1) = unit_stat(1) Or &H10
-        unit_stat(2) = unit_stat(2) Or &H10
-        unit_stat(3) = unit_stat(3) Or &H10
-        unit_stat(4) = unit_stat(4) Or &H10
+        unit_stat(1) = unit_stat(1) Or RUN_STOP
+        unit_stat(2) = unit_stat(2) Or RUN_STOP
+        unit_stat(3) = unit_stat(3) Or RUN_STOP
+        unit_stat(4) = unit_stat(4) Or RUN_STOP
 
         ReDim outers(4)
         outers(0) = &HF0
@@ -2416,14 +2416,14 @@ again:
     ''' &amp;H10 alone.
     ''' </summary>
     Public Sub Do_singleRun()
-        If (unit_stat(1) And &H1) Then unit_stat(1) = unit_stat(1) - 1 'turning off std bit
-        If (unit_stat(2) And &H1) Then unit_stat(2) = unit_stat(2) - 1 'turning off std bit
-        If (unit_stat(3) And &H1) Then unit_stat(3) = unit_stat(3) - 1 'turning off std bit
-        If (unit_stat(4) And &H1) Then unit_stat(4) = unit_stat(4) - 1 'turning off std bit
-        unit_stat(1) = unit_stat(1) Or &H10
-        unit_stat(2) = unit_stat(2) Or &H10
-        unit_stat(3) = unit_stat(3) Or &H10
-        unit_stat(4) = unit_stat(4) Or &H10
+        If (unit_stat(1) And STDBY) Then unit_stat(1) = unit_stat(1) - 1 'turning off std bit
+        If (unit_stat(2) And STDBY) Then unit_stat(2) = unit_stat(2) - 1 'turning off std bit
+        If (unit_stat(3) And STDBY) Then unit_stat(3) = unit_stat(3) - 1 'turning off std bit
+        If (unit_stat(4) And STDBY) Then unit_stat(4) = unit_stat(4) - 1 'turning off std bit
+        unit_stat(1) = unit_stat(1) Or RUN_STOP
+        unit_stat(2) = unit_stat(2) Or RUN_STOP
+        unit_stat(3) = unit_stat(3) Or RUN_STOP
+        unit_stat(4) = unit_stat(4) Or RUN_STOP
         ReDim outers(4)
         outers(0) = &HF0
         outers(1) = &H3
@@ -2919,13 +2919,13 @@ again:
                     ' Not binds tighter than And, so this reads as (Not unit_stat(1)) And &H80. It
                     ' is true only when &H80 is clear, so the addition cannot carry into other
                     ' bits.
-                    If Not unit_stat(1) And &H80 Then unit_stat(1) = unit_stat(1) + &H80
+                    If Not unit_stat(1) And ALL_SPLIT Then unit_stat(1) = unit_stat(1) + ALL_SPLIT
                 Else
                     Trig4_form.Delay_Value1.Visible = True
                     Trig4_form.Delay1_DWN.Visible = True
                     Trig4_form.Delay1_UP.Visible = True
                     Trig4_form.Toggle1_label.Visible = False
-                    If (unit_stat(1) And &H80) Then unit_stat(1) = unit_stat(1) - &H80
+                    If (unit_stat(1) And ALL_SPLIT) Then unit_stat(1) = unit_stat(1) - ALL_SPLIT
                 End If
 
             Case 2
@@ -2955,13 +2955,13 @@ again:
                     Trig4_form.Delay2_DWN.Visible = False
                     Trig4_form.Delay2_UP.Visible = False
                     Trig4_form.Toggle2_label.Visible = True
-                    If Not unit_stat(2) And &H80 Then unit_stat(2) = unit_stat(2) + &H80
+                    If Not unit_stat(2) And ALL_SPLIT Then unit_stat(2) = unit_stat(2) + ALL_SPLIT
                 Else
                     Trig4_form.Delay_Value2.Visible = True
                     Trig4_form.Delay2_DWN.Visible = True
                     Trig4_form.Delay2_UP.Visible = True
                     Trig4_form.Toggle2_label.Visible = False
-                    If (unit_stat(2) And &H80) Then unit_stat(2) = unit_stat(2) - &H80
+                    If (unit_stat(2) And ALL_SPLIT) Then unit_stat(2) = unit_stat(2) - ALL_SPLIT
                 End If
             Case 3
                 If (Unit_Opmode1(3) And &H2) Then
@@ -2990,13 +2990,13 @@ again:
                     Trig4_form.Delay3_DWN.Visible = False
                     Trig4_form.Delay3_UP.Visible = False
                     Trig4_form.Toggle3_label.Visible = True
-                    If Not unit_stat(3) And &H80 Then unit_stat(3) = unit_stat(3) + &H80
+                    If Not unit_stat(3) And ALL_SPLIT Then unit_stat(3) = unit_stat(3) + ALL_SPLIT
                 Else
                     Trig4_form.Delay_Value3.Visible = True
                     Trig4_form.Delay3_DWN.Visible = True
                     Trig4_form.Delay3_UP.Visible = True
                     Trig4_form.Toggle3_label.Visible = False
-                    If (unit_stat(3) And &H80) Then unit_stat(3) = unit_stat(3) - &H80
+                    If (unit_stat(3) And ALL_SPLIT) Then unit_stat(3) = unit_stat(3) - ALL_SPLIT
                 End If
             Case 4
                 If (Unit_Opmode1(4) And &H2) Then
@@ -3025,13 +3025,13 @@ again:
                     Trig4_form.Delay4_DWN.Visible = False
                     Trig4_form.Delay4_UP.Visible = False
                     Trig4_form.Toggle4_label.Visible = True
-                    If Not unit_stat(4) And &H80 Then unit_stat(4) = unit_stat(4) + &H80
+                    If Not unit_stat(4) And ALL_SPLIT Then unit_stat(4) = unit_stat(4) + ALL_SPLIT
                 Else
                     Trig4_form.Delay_Value4.Visible = True
                     Trig4_form.Delay4_DWN.Visible = True
                     Trig4_form.Delay4_UP.Visible = True
                     Trig4_form.Toggle4_label.Visible = False
-                    If (unit_stat(4) And &H80) Then unit_stat(4) = unit_stat(4) - &H80
+                    If (unit_stat(4) And ALL_SPLIT) Then unit_stat(4) = unit_stat(4) - ALL_SPLIT
                 End If
         End Select
     End Sub
@@ -3104,7 +3104,7 @@ again:
         OppMode(this_trig) = unit_stat(this_trig)
         System.Console.WriteLine("Opmode " & Str(this_trig) & " =" & Hex(unit_stat(this_trig)))
 
-        If OppMode(this_trig) And &H10 Then
+        If OppMode(this_trig) And RUN_STOP Then
             System.Console.WriteLine("Unit " & Str(this_trig) & " RUN")
         Else
             System.Console.WriteLine("Unit " & Str(this_trig) & " STOP")
