@@ -1,7 +1,7 @@
 Partial Public Class Setup_Form
     Inherits System.Windows.Forms.Form
 
-    Private Sub Last_butto4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Last_button4.Click
+    Private Sub Last_button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Last_button4.Click
         ' A hidden Send button means nothing is pending for channel 4, so the tab moves without
         ' asking.
         If Send_button4.Visible = False Then

@@ -125,7 +125,7 @@ Partial Public Class Setup_Form
 
         'add items to the INI file
         topic_setfrm = "Remote_Units" & Format(this_setup, "")
-        ket_setfrm = "Unit" & Format(xtr, "")
+        key_setfrm = "Unit" & Format(xtr, "")
         Dim unit_str As String = ""
         ' The record is 15 fields, each followed by "/", so it ends with a trailing separator. A
         ' reader splitting on "/" depends on this field order, and an ident containing "/" would
@@ -147,7 +147,7 @@ Partial Public Class Setup_Form
         unit_str = unit_str & Format(Spare1(xtr), "") & "/"
 
         mystr_setfrm = unit_str
-        Put_Settings(topic_setfrm, ket_setfrm, mystr_setfrm)
+        Put_Settings(topic_setfrm, key_setfrm, mystr_setfrm)
         topic = "DropShots"
         For x As Integer = 1 To 4
             key = "Unit" & Format(x, "")

@@ -39,7 +39,7 @@ Partial Class Setup_Form
     Private need_save4 As Boolean
     Private busy_count As Integer
 
-    Private topic_setfrm, ket_setfrm, mystr_setfrm As String
+    Private topic_setfrm, key_setfrm, mystr_setfrm As String
     Private local_trig As Integer
 
     Public loading, changeset1, changeset2, changeset3, changeset4 As Boolean

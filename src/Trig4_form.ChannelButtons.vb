@@ -339,7 +339,7 @@ Partial Class Trig4_form
 
     End Sub
 
-    Private Sub Label1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Unit_label1.Click
+    Private Sub Unit_label1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Unit_label1.Click
 
     End Sub
     ''' <summary>

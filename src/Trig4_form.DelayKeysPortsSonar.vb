@@ -90,7 +90,7 @@ Partial Public Class Trig4_form
         this_trig = 1
         ' Val returns 0 for text with no leading number, so a blank or non-numeric box starts
         ' from a delay of 0.
-        timex = CInt(Val(Delay_Value1.Text))
+        timex = Val(Delay_Value1.Text)
 
         ' PageDown and PageUp set the direction whichever button has focus, so the UP and DWN
         ' buttons handle keys the same way.
@@ -125,7 +125,7 @@ Partial Public Class Trig4_form
 
         If (key_busy <> 0) Then Exit Sub
         this_trig = 2
-        timex = CInt(Val(Delay_Value2.Text))
+        timex = Val(Delay_Value2.Text)
 
         Select Case eventArgs.KeyCode
             Case System.Windows.Forms.Keys.PageDown
@@ -156,7 +156,7 @@ Partial Public Class Trig4_form
 
         If (key_busy <> 0) Then Exit Sub
         this_trig = 3
-        timex = CInt(Val(Delay_Value3.Text))
+        timex = Val(Delay_Value3.Text)
 
         Select Case eventArgs.KeyCode
 
@@ -195,7 +195,7 @@ Partial Public Class Trig4_form
 
         If (key_busy <> 0) Then Exit Sub
         this_trig = 4
-        timex = CInt(Val(Delay_Value4.Text))
+        timex = Val(Delay_Value4.Text)
 
         Select Case eventArgs.KeyCode
 
@@ -229,7 +229,7 @@ Partial Public Class Trig4_form
 
         If (key_busy <> 0) Then Exit Sub
         this_trig = 1
-        timex = CInt(Val(Delay_Value1.Text))
+        timex = Val(Delay_Value1.Text)
 
         Select Case eventArgs.KeyCode
             Case System.Windows.Forms.Keys.PageDown
@@ -260,7 +260,7 @@ Partial Public Class Trig4_form
 
         If (key_busy <> 0) Then Exit Sub
         this_trig = 2
-        timex = CInt(Val(Delay_Value2.Text))
+        timex = Val(Delay_Value2.Text)
 
         Select Case eventArgs.KeyCode
             Case System.Windows.Forms.Keys.PageDown
@@ -291,7 +291,7 @@ Partial Public Class Trig4_form
 
         If (key_busy <> 0) Then Exit Sub
         this_trig = 3
-        timex = CInt(Val(Delay_Value3.Text))
+        timex = Val(Delay_Value3.Text)
 
         Select Case eventArgs.KeyCode
             Case System.Windows.Forms.Keys.PageDown
@@ -322,7 +322,7 @@ Partial Public Class Trig4_form
 
         If (key_busy <> 0) Then Exit Sub
         this_trig = 4
-        timex = CInt(Val(Delay_Value4.Text))
+        timex = Val(Delay_Value4.Text)
 
         Select Case eventArgs.KeyCode
             Case System.Windows.Forms.Keys.PageDown

@@ -341,7 +341,7 @@ Partial Public Class Trig4_form
     ''' <summary>
     ''' Steps channel 1 to its next mode on each click and makes it the selected channel.
     ''' </summary>
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles go_stopGo1.Click
+    Private Sub go_stopGo1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles go_stopGo1.Click
         ' Mode clicks are ignored while the channel is on external timing; the Int/Ext button has
         ' to switch it back first.
         If Me.IntExt_OnOff1.Text = "Ext" Then Exit Sub
