@@ -17,7 +17,7 @@ Public Class ChannelTests
         Return read_PdelaysHL(frame(5), frame(6), unit_PulseW(channel))
     End Function
 
-    ' Job 11: >> and << step the print delay by 1 ms and send it; PageUp and PageDown too.
+    ' >> and << step the print delay by 1 ms and send it; PageUp and PageDown too.
     <Fact>
     Public Sub DelayButtonsAndPageKeysStepByOneAndSend()
         OnUi(Sub()
@@ -70,7 +70,7 @@ Public Class ChannelTests
              End Sub)
     End Sub
 
-    ' Job 3: choosing a port in the serial port panel reopens Comm12 on its number, saves it and
+    ' Choosing a port in the serial port panel reopens Comm12 on its number, saves it and
     ' probes.
     <Fact>
     Public Sub SerialPanelReopensOnTheChosenPortNumber()
@@ -107,7 +107,7 @@ Public Class ChannelTests
         Return Get_Settings("Remote_Units" & this_setup, "Unit" & channel).Split("/"c)
     End Function
 
-    ' Job 7: Run, StdBy, Stop and Run again, each sent and saved; a StdBy channel starts again
+    ' Run, StdBy, Stop and Run again, each sent and saved; a StdBy channel starts again
     ' in StdBy, showing its standby figure.
     <Fact>
     Public Sub ModeButtonCyclesRunStandbyStop()
@@ -130,7 +130,7 @@ Public Class ChannelTests
              End Sub)
     End Sub
 
-    ' Job 8: Int/Ext sets and clears bit 0x40, sent and saved; while Ext, neither the mode button
+    ' Int/Ext sets and clears bit 0x40, sent and saved; while Ext, neither the mode button
     ' nor the focus bar does anything; a stopped channel comes back from Ext in Stop red.
     <Fact>
     Public Sub ExternalChannelIgnoresModeAndFixedFire()
@@ -157,7 +157,7 @@ Public Class ChannelTests
              End Sub)
     End Sub
 
-    ' Job 9: a new fire time is sent and saved; a cancelled prompt or a time not above the print
+    ' A new fire time is sent and saved; a cancelled prompt or a time not above the print
     ' delay changes nothing.
     <Fact>
     Public Sub TimeLabelSetsTheFireTime()
@@ -180,7 +180,7 @@ Public Class ChannelTests
              End Sub)
     End Sub
 
-    ' Job 10: a new print delay is sent and saved; "0" hides the delay and sends the channel with
+    ' A new print delay is sent and saved; "0" hides the delay and sends the channel with
     ' bit 0x80.
     <Fact>
     Public Sub DelayLabelSetsOrTurnsOffTheDelay()
@@ -199,7 +199,7 @@ Public Class ChannelTests
              End Sub)
     End Sub
 
-    ' Job 12, the focus bar opens FixedFire for its channel, and job 24, FixedFire: Send saves under
+    ' The focus bar opens FixedFire for its channel, and FixedFire's Send saves under
     ' the current set-up and sends F0 07 Dn with the rate, the count (at most 9) and the fixed bit.
     <Fact>
     Public Sub FixedFireSavesTheCurrentSetupAndSends()

@@ -4,7 +4,7 @@ Public Class MenuTests
         Return Enumerable.Range(1, 4).Select(Function(n) unit_stat(n) And (RUN_STOP Or 1)).ToArray()
     End Function
 
-    ' Job 13: F7, F5 and the Run Stop menu put every channel in standby, stop and run; F10 and
+    ' F7, F5 and the Run Stop menu put every channel in standby, stop and run; F10 and
     ' the Reset button send the reset; F11 moves the focus; F8 opens Setup_Form.
     <Fact>
     Public Sub GroupKeysAndMenusChangeEveryChannel()
@@ -39,7 +39,7 @@ Public Class MenuTests
              End Sub)
     End Sub
 
-    ' Job 15: the slave test panel drives the LEDs and outputs of the channel it names, and the
+    ' The slave test panel drives the LEDs and outputs of the channel it names, and the
     ' master test panel sends a bad character, a probe and the hardware-lines pattern.
     <Fact>
     Public Sub TestPanelsExerciseTheBox()
@@ -71,7 +71,7 @@ Public Class MenuTests
              End Sub)
     End Sub
 
-    ' Job 16, Re Load Parameters: sends every channel and the master again.
+    ' Re Load Parameters: sends every channel and the master again.
     <Fact>
     Public Sub ReloadSendsTheWholeSetupAgain()
         OnUi(Sub()
@@ -84,7 +84,7 @@ Public Class MenuTests
              End Sub)
     End Sub
 
-    ' Job 17: Stop Beep and Start Beep toggle the beeper.
+    ' Stop Beep and Start Beep toggle the beeper.
     <Fact>
     Public Sub BeepMenuTogglesTheBeeper()
         OnUi(Sub()
@@ -98,7 +98,7 @@ Public Class MenuTests
              End Sub)
     End Sub
 
-    ' Job 18, Test DTR: the line is toggled by hand, pulsed at the period entered, and left low
+    ' Test DTR: the line is toggled by hand, pulsed at the period entered, and left low
     ' when the window closes.
     <Fact>
     Public Sub DtrTestTogglesTheLine()
@@ -119,7 +119,7 @@ Public Class MenuTests
              End Sub)
     End Sub
 
-    ' Job 20, Load Setup and Save Setup: set-up 2 is shown, chosen and loaded and sent; it is
+    ' Load Setup and Save Setup: set-up 2 is shown, chosen and loaded and sent; it is
     ' named (a name of two letters is not taken), saved to the box, and the box is cleared.
     <Fact>
     Public Sub SetupDialogLoadsNamesSavesAndClears()

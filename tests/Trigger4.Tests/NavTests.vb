@@ -1,6 +1,6 @@
 Public Class NavTests
 
-    ' Job 25, Navlink: Start link opens Comm2, each line's speed field reaches the main window,
+    ' Navlink: Start link opens Comm2, each line's speed field reaches the main window,
     ' a short line leaves the box blank, Run Stop Nav Link closes and reopens it, a new position
     ' and separator take effect at once, STOP closes it.
     <Fact>

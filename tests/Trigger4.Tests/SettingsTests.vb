@@ -1,6 +1,6 @@
 Public Class SettingsTests
 
-    ' Job 14, Sonar Unit, and job 13's F-keys on it: the sonar channel is saved where the loader
+    ' Sonar Unit, and the F-keys on it: the sonar channel is saved where the loader
     ' reads it, is still the sonar channel after a restart, F3 from Stop sends Run, and its range
     ' set in Setup_Form shows on its own channel.
     <Fact>
@@ -54,7 +54,7 @@ Public Class SettingsTests
              End Sub)
     End Sub
 
-    ' Job 22, Setup_Form: Next from CH 1 shows CH 2; Send for channel 3 saves under the current
+    ' Setup_Form: Next from CH 1 shows CH 2; Send for channel 3 saves under the current
     ' set-up only, touches no other setting, and sends the block time as SortInteger does.
     <Fact>
     Public Sub SetupFormSendSavesTheCurrentSetupOnly()
@@ -79,7 +79,7 @@ Public Class SettingsTests
              End Sub)
     End Sub
 
-    ' Job 21, File > Exit and F12: Cancel keeps the window; OK saves the channels and closes it.
+    ' File > Exit and F12: Cancel keeps the window; OK saves the channels and closes it.
     <Fact>
     Public Sub ExitSavesTheChannels()
         OnUi(Sub()
@@ -97,7 +97,7 @@ Public Class SettingsTests
              End Sub)
     End Sub
 
-    ' Job 21, File > Exit clear Registry: the next start begins from the defaults.
+    ' File > Exit clear Registry: the next start begins from the defaults.
     <Fact>
     Public Sub ExitClearRegistryLeavesNoSettings()
         OnUi(Sub()
@@ -111,7 +111,7 @@ Public Class SettingsTests
              End Sub)
     End Sub
 
-    ' Job 5's packets: a BF spare-time packet while not shooting, with another packet in the
+    ' Shooting packets: a BF spare-time packet while not shooting, with another packet in the
     ' same batch, leaves the window working.
     <Fact>
     Public Sub SparePacketWhileIdleDoesNotStopTheNextPacket()

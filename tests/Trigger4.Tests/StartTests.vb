@@ -2,7 +2,7 @@ Imports Trig4Box
 
 Public Class StartTests
 
-    ' Job 1, Start (first run on an empty registry).
+    ' Start (first run on an empty registry).
     <Fact>
     Public Sub FirstRunWritesDefaultsAndPaintsTheChannels()
         OnUi(Sub()
@@ -17,7 +17,7 @@ Public Class StartTests
              End Sub)
     End Sub
 
-    ' Job 2, Connect: probe, version, channels 4 to 1, master, each acknowledged by the box.
+    ' Connect: probe, version, channels 4 to 1, master, each acknowledged by the box.
     <Fact>
     Public Sub ConnectDownloadsEveryChannelThenTheMaster()
         OnUi(Sub()
@@ -29,7 +29,7 @@ Public Class StartTests
              End Sub)
     End Sub
 
-    ' Job 5, Shooting: an external trigger (B7) while idle starts shooting, the start packet opens
+    ' Shooting: an external trigger (B7) while idle starts shooting, the start packet opens
     ' the shooting panel and locks the menus, event frames show the time and speed, B9 frames the
     ' extra time, the block click sends the BA frame and updates the expected extra time as
     ' calculate_shouldbe does, the filter click sends it too, and AF stops it.
@@ -63,7 +63,7 @@ Public Class StartTests
              End Sub)
     End Sub
 
-    ' Job 6: a click on the version label asks the box again and shows its answer.
+    ' A click on the version label asks the box again and shows its answer.
     <Fact>
     Public Sub VersionLabelAsksTheBox()
         OnUi(Sub()

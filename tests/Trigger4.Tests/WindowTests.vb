@@ -1,6 +1,6 @@
 Public Class WindowTests
 
-    ' Job 26, Msg_form, and job 4, read-back: a 4F status shows its two lines, asks for a
+    ' Msg_form, and read-back: a 4F status shows its two lines, asks for a
     ' read-back, and the B1..B5 frames reload the channels (a 60 ms delay comes back as 60).
     <Fact>
     Public Sub Status4FShowsMsgFormAndReadsTheBoxBack()
@@ -19,7 +19,7 @@ Public Class WindowTests
              End Sub)
     End Sub
 
-    ' Job 19, Show > Show Setup for Ch...: printfrm shows the chosen channel.
+    ' Show > Show Setup for Ch...: printfrm shows the chosen channel.
     <Fact>
     Public Sub PrintfrmShowsTheChosenChannel()
         OnUi(Sub()
@@ -35,7 +35,7 @@ Public Class WindowTests
              End Sub)
     End Sub
 
-    ' Job 22, Setup_Form's prompts and check boxes: the ident, fire rate, print delay (cut to just
+    ' Setup_Form's prompts and check boxes: the ident, fire rate, print delay (cut to just
     ' under the fire rate) and standby prompts and the HV box all reach the channel frame, the
     ' saved record and the main window on Send; cancelled prompts change nothing; Close repaints
     ' a standby channel with its standby figure.
@@ -74,7 +74,7 @@ Public Class WindowTests
              End Sub)
     End Sub
 
-    ' Job 23, Master_form (opened with F9): a new inhibit time and the falling edge are saved and
+    ' Master_form (opened with F9): a new inhibit time and the falling edge are saved and
     ' sent on Send, a block time and speed the entries take are still shown on reopening; Cancel
     ' after a change asks first and sends nothing.
     <Fact>
