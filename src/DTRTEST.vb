@@ -22,7 +22,6 @@ Public Class DTRTEST
         resultmbox = CInt(entry)
         If resultmbox > 0 Then
             DTR_line_timer.Interval = resultmbox
-            ' Str puts a leading space before positive numbers, so 250 shows as " 250".
             time_period.Text = Str(resultmbox)
         End If
     End Sub

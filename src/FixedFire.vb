@@ -20,10 +20,10 @@ Public Class FixedFire
             Fixed_Count_set.Text = Format(Unit_FixedCount(this_trig), "")
 
             ' In the modifier, bit 1 is toggle fire and bit 2 is fixed fire.
-            If ((temp_opmode1 And 1) <> 0) Then
+            If ((temp_opmode1 And TOGGLE) <> 0) Then
                 Toggle_On_Off.Checked = True
             End If
-            If ((temp_opmode1 And 2) <> 0) Then
+            If ((temp_opmode1 And FIXED_FIRE) <> 0) Then
                 Fixed_On_OFF.Checked = True
             End If
             loading = False
@@ -133,12 +133,12 @@ Public Class FixedFire
         SortLowHigh(Unit_Fixed_Rate(this_trig))
         FixedRateH(this_trig) = High_Num
         FixedRateL(this_trig) = Low_Num
-        If ((temp_opmode1 And 2) <> 0) And (temp_opmode And &H8) = 0 Then temp_opmode = temp_opmode Or &H8
-        If ((temp_opmode1 And 1) <> 0) And (temp_opmode And &H80) = 0 Then temp_opmode = temp_opmode Or &H80
+        If ((temp_opmode1 And FIXED_FIRE) <> 0) And (temp_opmode And IHBT_ONOFF) = 0 Then temp_opmode = temp_opmode Or IHBT_ONOFF
+        If ((temp_opmode1 And TOGGLE) <> 0) And (temp_opmode And ALL_SPLIT) = 0 Then temp_opmode = temp_opmode Or ALL_SPLIT
         Unit_Opmode1(this_trig) = temp_opmode1
 
         ' Bit &H10 is always set in the opmode that gets stored and sent, whatever it held before.
-        If (Not (temp_opmode) And &H10) <> 0 Then temp_opmode = (temp_opmode) Or &H10
+        If (Not (temp_opmode) And RUN_STOP) <> 0 Then temp_opmode = (temp_opmode) Or RUN_STOP
 
         unit_stat(this_trig) = temp_opmode
         Console.WriteLine("Exit Fix Form Unit Stat = " & Hex(unit_stat(this_trig)))
@@ -173,18 +173,18 @@ Public Class FixedFire
     Private Sub Fixed_On_OFF_CheckStateChanged(sender As Object, e As System.EventArgs) Handles Fixed_On_OFF.CheckStateChanged
         If (loading = True) Then Exit Sub
         If Fixed_On_OFF.Checked = True Then
-            temp_opmode1 = temp_opmode1 Or 2
-        ElseIf (temp_opmode1 And 2) <> 0 Then
-            temp_opmode1 = temp_opmode1 - 2
+            temp_opmode1 = temp_opmode1 Or FIXED_FIRE
+        ElseIf (temp_opmode1 And FIXED_FIRE) <> 0 Then
+            temp_opmode1 = temp_opmode1 - FIXED_FIRE
         End If
     End Sub
 
     Private Sub Toggle_On_Off_CheckStateChanged(sender As Object, e As System.EventArgs) Handles Toggle_On_Off.CheckStateChanged
         If (loading = True) Then Exit Sub
         If Toggle_On_Off.Checked = True Then
-            temp_opmode1 = temp_opmode1 Or 1
-        ElseIf (temp_opmode1 And 1) <> 0 Then
-            temp_opmode1 = temp_opmode1 - 1
+            temp_opmode1 = temp_opmode1 Or TOGGLE
+        ElseIf (temp_opmode1 And TOGGLE) <> 0 Then
+            temp_opmode1 = temp_opmode1 - TOGGLE
         End If
     End Sub
 End Class

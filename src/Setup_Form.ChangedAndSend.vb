@@ -439,11 +439,9 @@ Partial Public Class Setup_Form
                     unit_Timer1(1) = Val(time_base1.Text)
                     ' When bit value 2 of the mode is set, the main display shows the fixed rate
                     ' instead of the timer value.
-                    If Unit_Opmode1(1) And 2 Then
+                    If Unit_Opmode1(1) And FIXED_FIRE Then
                         Trig4_form.time_value1.Text = Format(Unit_Fixed_Rate(1), "")
                     Else
-                        ' Str puts a leading space before a positive number, for example " 500",
-                        ' whereas Format above does not.
                         Trig4_form.time_value1.Text = Str(unit_Timer1(1))
                     End If
                 Else
@@ -461,7 +459,7 @@ Partial Public Class Setup_Form
                 If Not sonar_use(2) Then 'this unit does NOT have ranging so one less control
 
                     unit_Timer1(2) = Val(time_base2.Text)
-                    If Unit_Opmode1(2) And 2 Then
+                    If Unit_Opmode1(2) And FIXED_FIRE Then
                         Trig4_form.time_value2.Text = Format(Unit_Fixed_Rate(2), "")
                     Else
                         Trig4_form.time_value2.Text = Str(unit_Timer1(2))
@@ -477,7 +475,7 @@ Partial Public Class Setup_Form
                 If Not sonar_use(3) Then 'this unit does NOT have ranging so one less control
 
                     unit_Timer1(3) = Val(time_base3.Text)
-                    If Unit_Opmode1(3) And 2 Then
+                    If Unit_Opmode1(3) And FIXED_FIRE Then
                         Trig4_form.time_value3.Text = Format(Unit_Fixed_Rate(3), "")
                     Else
                         Trig4_form.time_value3.Text = Str(unit_Timer1(3))
@@ -494,7 +492,7 @@ Partial Public Class Setup_Form
                 If Not sonar_use(4) Then 'this unit does NOT have ranging so one less control
 
                     unit_Timer1(4) = Val(time_base4.Text)
-                    If Unit_Opmode1(4) And 2 Then
+                    If Unit_Opmode1(4) And FIXED_FIRE Then
                         Trig4_form.time_value4.Text = Format(Unit_Fixed_Rate(4), "")
                     Else
                         Trig4_form.time_value4.Text = Str(unit_Timer1(4))

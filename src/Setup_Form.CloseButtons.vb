@@ -26,7 +26,7 @@ Partial Public Class Setup_Form
         unit_Extcount(1) = Val(Every_Count1.Text) ' cycle run second or fourth 
         ' Bit 2 of the mode word selects fixed rate: the value shows Unit_Fixed_Rate in blue and
         ' the run and Int/Ext buttons are disabled.
-        If Unit_Opmode1(1) And 2 Then
+        If Unit_Opmode1(1) And FIXED_FIRE Then
             Trig4_form.time_value1.ForeColor = Color.Blue ' fixed rate trigger mode of operation
             Trig4_form.time_value1.Text = Format(Unit_Fixed_Rate(1), "")
             Trig4_form.go_stopGo1.Text = "Fixed"
@@ -45,7 +45,7 @@ Partial Public Class Setup_Form
         Trig4_form.Delay_Value1.Text = Format(unit_pdelay(1), "")
         ' Not is applied before And, so this is nonzero only when bit 2 is clear, the exact
         ' complement of the fixed-rate test above.
-        If (Not Unit_Opmode1(1) And 2) Then
+        If (Not Unit_Opmode1(1) And FIXED_FIRE) Then
             ' Bit 64 marks external triggering: the button reads Ext and the ms label is hidden.
             If (unit_stat(1) And 64) Then
                 Trig4_form.time_value1.Text = "EXT"
@@ -103,7 +103,7 @@ Partial Public Class Setup_Form
         unit_EarlySt(2) = Val(EarlyStart2.Text)
         unit_PullRate(2) = Val(Pull_rate2.Text)
         unit_Extcount(2) = Val(Every_Count2.Text) ' cycle run second or fourth 
-        If Unit_Opmode1(2) And 2 Then
+        If Unit_Opmode1(2) And FIXED_FIRE Then
             Trig4_form.time_value2.Text = Format(Unit_Fixed_Rate(2), "")
             Trig4_form.time_value2.ForeColor = Color.Blue
             Trig4_form.go_stopGo2.Text = "Fixed"
@@ -116,7 +116,7 @@ Partial Public Class Setup_Form
             Trig4_form.IntExt_OnOff2.Enabled = True
         End If
         Trig4_form.Delay_Value2.Text = Format(unit_pdelay(2), "")
-        If (Not Unit_Opmode1(2) And 2) Then
+        If (Not Unit_Opmode1(2) And FIXED_FIRE) Then
             If (unit_stat(2) And 64) Then
                 Trig4_form.time_value2.Text = "EXT"
                 Trig4_form.IntExt_OnOff2.Text = "Ext"
@@ -165,7 +165,7 @@ Partial Public Class Setup_Form
         unit_EarlySt(3) = Val(EarlyStart3.Text)
         unit_PullRate(3) = Val(Pull_rate3.Text)
         unit_Extcount(3) = Val(Every_Count3.Text) ' cycle run second or fourth 
-        If Unit_Opmode1(3) And 2 Then
+        If Unit_Opmode1(3) And FIXED_FIRE Then
             Trig4_form.time_value3.Text = Format(Unit_Fixed_Rate(3), "")
             Trig4_form.time_value3.ForeColor = Color.Blue
             Trig4_form.go_stopGo3.Text = "Fixed"
@@ -179,7 +179,7 @@ Partial Public Class Setup_Form
         End If
 
         Trig4_form.Delay_Value3.Text = Format(unit_pdelay(3), "")
-        If (Not Unit_Opmode1(3) And 2) Then
+        If (Not Unit_Opmode1(3) And FIXED_FIRE) Then
             If (unit_stat(3) And 64) Then
                 Trig4_form.time_value3.Text = "EXT"
                 Trig4_form.IntExt_OnOff3.Text = "Ext"
@@ -230,7 +230,7 @@ Partial Public Class Setup_Form
         unit_EarlySt(4) = Val(EarlyStart4.Text)
         unit_PullRate(4) = Val(Pull_rate4.Text)
         unit_Extcount(4) = Val(Every_Count4.Text) ' cycle run second or fourth 
-        If Unit_Opmode1(4) And 2 Then
+        If Unit_Opmode1(4) And FIXED_FIRE Then
             Trig4_form.time_value4.Text = Format(Unit_Fixed_Rate(4), "")
             Trig4_form.time_value4.ForeColor = Color.Blue
             Trig4_form.go_stopGo4.Text = "Fixed"
@@ -244,7 +244,7 @@ Partial Public Class Setup_Form
         End If
 
         Trig4_form.Delay_Value4.Text = Format(unit_pdelay(4), "")
-        If (Not Unit_Opmode1(4) And 2) Then
+        If (Not Unit_Opmode1(4) And FIXED_FIRE) Then
             If (unit_stat(4) And 64) Then
                 Trig4_form.time_value4.Text = "EXT"
                 Trig4_form.IntExt_OnOff4.Text = "Ext"

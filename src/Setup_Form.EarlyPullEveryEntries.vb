@@ -29,7 +29,6 @@ Partial Public Class Setup_Form
         ' For example, 120 against a minimum of 150 becomes 155.
         If resultmbox < minEarlyst Then resultmbox = minEarlyst + 5
 
-        ' Str puts a leading space before a positive number, so the box text starts with a space.
         EarlyStart1.Text = Str(resultmbox)
         ' The red text, the visible send button and need_save1 together mark Ch1 as changed. The
         ' status line shows only the latest change.

@@ -22,7 +22,7 @@ Partial Public Class Setup_Form
         Select Case xlp
             Case 1
                 ' Any nonzero result of the And counts as True, so this tests bit &H2 alone.
-                If (temp_opmode1(1) And &H2) Then
+                If (temp_opmode1(1) And FIXED_FIRE) Then
                     ' In fixed fire the time box shows the fixed rate in blue, and the Run and Int
                     ' buttons are locked.
                     Trig4_form.time_value1.ForeColor = System.Drawing.Color.Blue
@@ -52,7 +52,7 @@ Partial Public Class Setup_Form
 
                 ' Toggle mode hides the delay value and its up and down buttons and shows the
                 ' toggle label.
-                If (temp_opmode1(1) And &H1) Then
+                If (temp_opmode1(1) And TOGGLE) Then
                     Trig4_form.Delay_Value1.Visible = False
                     Trig4_form.Delay1_DWN.Visible = False
                     Trig4_form.Delay1_UP.Visible = False
@@ -93,7 +93,7 @@ Partial Public Class Setup_Form
 
             ' Cases 2 to 4 repeat the Case 1 layout with each channel's own controls and index.
             Case 2
-                If (temp_opmode1(2) And &H2) Then
+                If (temp_opmode1(2) And FIXED_FIRE) Then
                     Trig4_form.time_value2.ForeColor = System.Drawing.Color.Blue
                     Trig4_form.time_value2.Text = Format(Unit_Fixed_Rate(2), "")
                     Trig4_form.go_stopGo2.Text = "Fixed"
@@ -115,7 +115,7 @@ Partial Public Class Setup_Form
                     Trig4_form.IntExt_OnOff2.Text = "Int"
                 End If
 
-                If (temp_opmode1(2) And &H1) Then
+                If (temp_opmode1(2) And TOGGLE) Then
                     Trig4_form.Delay_Value2.Visible = False
                     Trig4_form.Delay2_DWN.Visible = False
                     Trig4_form.Delay2_UP.Visible = False
@@ -150,7 +150,7 @@ Partial Public Class Setup_Form
                 Console.WriteLine("UNIT STAT2 Local = " & Hex(unit_stat(2)))
 
             Case 3
-                If (temp_opmode1(3) And &H2) Then
+                If (temp_opmode1(3) And FIXED_FIRE) Then
                     Trig4_form.time_value3.ForeColor = System.Drawing.Color.Blue
                     Trig4_form.time_value3.Text = Format(Unit_Fixed_Rate(3), "")
                     Trig4_form.go_stopGo3.Text = "Fixed"
@@ -172,7 +172,7 @@ Partial Public Class Setup_Form
                     Trig4_form.IntExt_OnOff3.Text = "Int"
                 End If
 
-                If (temp_opmode1(3) And &H1) Then
+                If (temp_opmode1(3) And TOGGLE) Then
                     Trig4_form.Delay_Value3.Visible = False
                     Trig4_form.Delay3_DWN.Visible = False
                     Trig4_form.Delay3_UP.Visible = False
@@ -207,7 +207,7 @@ Partial Public Class Setup_Form
                 Console.WriteLine("UNIT STAT3 Local = " & Hex(unit_stat(3)))
 
             Case 4
-                If (temp_opmode1(4) And &H2) Then
+                If (temp_opmode1(4) And FIXED_FIRE) Then
                     Trig4_form.time_value4.ForeColor = System.Drawing.Color.Blue
                     Trig4_form.time_value4.Text = Format(Unit_Fixed_Rate(4), "")
                     Trig4_form.go_stopGo4.Text = "Fixed"
@@ -229,7 +229,7 @@ Partial Public Class Setup_Form
                     Trig4_form.IntExt_OnOff4.Text = "Int"
                 End If
 
-                If (temp_opmode1(4) And &H1) Then
+                If (temp_opmode1(4) And TOGGLE) Then
                     Trig4_form.Delay_Value4.Visible = False
                     Trig4_form.Delay4_DWN.Visible = False
                     Trig4_form.Delay4_UP.Visible = False
@@ -285,15 +285,12 @@ Partial Public Class Setup_Form
         If changing <> 0 Then Exit Sub
         If firstload Then Exit Sub
 
-        ' Val reads leading digits and gives 0 for a non-numeric entry, so "300ms" gives 300 and
-        ' "abc" gives 0.
         resultmbox = Val(InputBox("Enter the Fixed fire rate in mS for Channel 4 ", "Change The Fixed Fire Time for Ch4", Str(Unit_Fixed_Rate(4))))
 
         ' Only 26 to 16382 is accepted. 25 and 16383 are both refused, and a refused entry changes
         ' nothing on screen.
         If resultmbox > 25 And resultmbox < 16383 Then
 
-            ' Str puts a leading space before a positive number, so 300 shows as " 300".
             Fixed_rate4.Text = Str(resultmbox)
             ' Red marks a value not yet sent. Rate and count edits set need_save, while the mode
             ' check boxes set changeset.
@@ -349,14 +346,14 @@ Partial Public Class Setup_Form
         ' Changes made while loading leave temp_opmode1 alone and raise no send button.
         If loading Then Exit Sub
         If Fixed_fireOn1.Checked Then
-            temp_opmode1(1) = temp_opmode1(1) Or &H2
+            temp_opmode1(1) = temp_opmode1(1) Or FIXED_FIRE
             ' The inhibit box always follows fixed fire from here: on with it, off with it.
             Inhibit_On1.Checked = True
 
         Else
             ' Clearing by subtraction relies on bit &H2 being set at the moment the box is
             ' unchecked.
-            temp_opmode1(1) = temp_opmode1(1) - &H2
+            temp_opmode1(1) = temp_opmode1(1) - FIXED_FIRE
             Inhibit_On1.Checked = False
         End If
         ' Shows the send button so the new mode can be pushed to the device.
@@ -420,13 +417,13 @@ Partial Public Class Setup_Form
         If loading Then Exit Sub
 
         If Toggle_On1.Checked Then
-            temp_opmode1(1) = temp_opmode1(1) Or &H1
+            temp_opmode1(1) = temp_opmode1(1) Or TOGGLE
 
             Print_delayOn1.Checked = False
         Else
             ' Clearing by subtraction relies on bit &H1 being set at the moment the box is
             ' unchecked.
-            temp_opmode1(1) = temp_opmode1(1) - &H1
+            temp_opmode1(1) = temp_opmode1(1) - TOGGLE
             Print_delayOn1.Checked = True
         End If
         changeset1 = True  ' send button to appear to float changes to device
@@ -445,11 +442,11 @@ Partial Public Class Setup_Form
     Private Sub Toggle_On2_CheckStateChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Toggle_On2.CheckStateChanged
         If loading Then Exit Sub
         If Toggle_On2.Checked Then
-            temp_opmode1(2) = temp_opmode1(2) Or &H1
+            temp_opmode1(2) = temp_opmode1(2) Or TOGGLE
 
             Print_delayOn2.Checked = False
         Else
-            temp_opmode1(2) = temp_opmode1(2) - &H1
+            temp_opmode1(2) = temp_opmode1(2) - TOGGLE
             Print_delayOn2.Checked = True
 
         End If
@@ -470,11 +467,11 @@ Partial Public Class Setup_Form
     Private Sub Toggle_On3_CheckStateChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Toggle_On3.CheckStateChanged
         If loading Then Exit Sub
         If Toggle_On3.Checked Then
-            temp_opmode1(3) = temp_opmode1(3) Or &H1
+            temp_opmode1(3) = temp_opmode1(3) Or TOGGLE
 
             Print_delayOn3.Checked = False
         Else
-            temp_opmode1(3) = temp_opmode1(3) - &H1
+            temp_opmode1(3) = temp_opmode1(3) - TOGGLE
             Print_delayOn3.Checked = True
         End If
         changeset3 = True  ' send button to appear to float changes to device
@@ -493,12 +490,12 @@ Partial Public Class Setup_Form
     Private Sub Toggle_On4_CheckStateChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Toggle_On4.CheckStateChanged
         If loading Then Exit Sub
         If Toggle_On4.Checked Then
-            temp_opmode1(4) = temp_opmode1(4) Or &H1
+            temp_opmode1(4) = temp_opmode1(4) Or TOGGLE
 
             Print_delayOn4.Checked = False
 
         Else
-            temp_opmode1(4) = temp_opmode1(4) - &H1
+            temp_opmode1(4) = temp_opmode1(4) - TOGGLE
             Print_delayOn4.Checked = True
         End If
         changeset4 = True  ' send button to appear to float changes to device
@@ -519,11 +516,11 @@ Partial Public Class Setup_Form
     Private Sub Fixed_fireOn2_CheckStateChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Fixed_fireOn2.CheckStateChanged
         If loading Then Exit Sub
         If Fixed_fireOn2.Checked Then
-            temp_opmode1(2) = temp_opmode1(2) Or &H2
+            temp_opmode1(2) = temp_opmode1(2) Or FIXED_FIRE
             Inhibit_On2.Checked = True
 
         Else
-            temp_opmode1(2) = temp_opmode1(2) - &H2
+            temp_opmode1(2) = temp_opmode1(2) - FIXED_FIRE
             Inhibit_On2.Checked = False
         End If
         changeset2 = True  ' send button to appear to float changes to device
@@ -540,11 +537,11 @@ Partial Public Class Setup_Form
     Private Sub Fixed_fireOn3_CheckStateChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Fixed_fireOn3.CheckStateChanged
         If loading Then Exit Sub
         If Fixed_fireOn3.Checked Then
-            temp_opmode1(3) = temp_opmode1(3) Or &H2
+            temp_opmode1(3) = temp_opmode1(3) Or FIXED_FIRE
             Inhibit_On3.Checked = True
 
         Else
-            temp_opmode1(3) = temp_opmode1(3) - &H2
+            temp_opmode1(3) = temp_opmode1(3) - FIXED_FIRE
             Inhibit_On3.Checked = False
         End If
         changeset3 = True  ' send button to appear to float changes to device
@@ -561,11 +558,11 @@ Partial Public Class Setup_Form
     Private Sub Fixed_fireOn4_CheckStateChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Fixed_fireOn4.CheckStateChanged
         If loading Then Exit Sub
         If Fixed_fireOn4.Checked Then
-            temp_opmode1(4) = temp_opmode1(4) Or &H2
+            temp_opmode1(4) = temp_opmode1(4) Or FIXED_FIRE
             Inhibit_On4.Checked = True
 
         Else
-            temp_opmode1(4) = temp_opmode1(4) - &H2
+            temp_opmode1(4) = temp_opmode1(4) - FIXED_FIRE
             Inhibit_On4.Checked = False
         End If
         changeset4 = True  ' send button to appear to float changes to device

@@ -151,8 +151,7 @@ Partial Public Class Setup_Form
         topic = "DropShots"
         For x As Integer = 1 To 4
             key = "Unit" & Format(x, "")
-            ' Str puts a leading space before non-negative numbers, so 5 is stored as " 5". All
-            ' four channels' drop-shot values are rewritten on every save, not only channel xtr.
+            ' All four channels' drop-shot values are rewritten on every save, not only channel xtr.
             mystr = Str(DropShot(x))
             Put_Settings(topic, key, mystr)
         Next x

@@ -102,9 +102,8 @@ Partial Public Class Setup_Form
         Unit_ident4.Text = unit_ident(4)
 
         If sonar_use(1) <> 0 Then
-            ' Every sonar channel shows the same sonar_range, not a value of its own. Str gives a
-            ' leading space, so 50 becomes " 50". External, inhibit, drop shot and every count are
-            ' disabled for this channel.
+            ' Every sonar channel shows the same sonar_range, not a value of its own. External,
+            ' inhibit, drop shot and every count are disabled for this channel.
             time_base1.Text = Str(sonar_range)
             range1.Text = "Range"
             mslabel1.Text = "Meters"
@@ -220,7 +219,6 @@ Partial Public Class Setup_Form
         If (unit_stat(4) And 64) Then Every_Count4.Visible = True Else Every_Count4.Visible = False
 
         ' Only visible boxes are refreshed. Hidden ones keep the text set in Setup_Form_Activated.
-        ' Str puts a leading space before non-negative numbers, so 12 shows as " 12".
         If Every_Count1.Visible Then Every_Count1.Text = Str(unit_Extcount(1))
         If Every_Count2.Visible Then Every_Count2.Text = Str(unit_Extcount(2))
         If Every_Count3.Visible Then Every_Count3.Text = Str(unit_Extcount(3))
@@ -275,15 +273,15 @@ Partial Public Class Setup_Form
         If (unit_ihbStat(4) And 32) Then Early_Start_on4.Checked = True
 
         ' Bit 1 of Unit_Opmode1 is toggle and bit 2 is fixed fire.
-        If (Unit_Opmode1(1) And 1) Then Toggle_On1.Checked = True
-        If (Unit_Opmode1(2) And 1) Then Toggle_On2.Checked = True
-        If (Unit_Opmode1(3) And 1) Then Toggle_On3.Checked = True
-        If (Unit_Opmode1(4) And 1) Then Toggle_On4.Checked = True
+        If (Unit_Opmode1(1) And TOGGLE) Then Toggle_On1.Checked = True
+        If (Unit_Opmode1(2) And TOGGLE) Then Toggle_On2.Checked = True
+        If (Unit_Opmode1(3) And TOGGLE) Then Toggle_On3.Checked = True
+        If (Unit_Opmode1(4) And TOGGLE) Then Toggle_On4.Checked = True
 
-        If (Unit_Opmode1(1) And 2) Then Fixed_fireOn1.Checked = True
-        If (Unit_Opmode1(2) And 2) Then Fixed_fireOn2.Checked = True
-        If (Unit_Opmode1(3) And 2) Then Fixed_fireOn3.Checked = True
-        If (Unit_Opmode1(4) And 2) Then Fixed_fireOn4.Checked = True
+        If (Unit_Opmode1(1) And FIXED_FIRE) Then Fixed_fireOn1.Checked = True
+        If (Unit_Opmode1(2) And FIXED_FIRE) Then Fixed_fireOn2.Checked = True
+        If (Unit_Opmode1(3) And FIXED_FIRE) Then Fixed_fireOn3.Checked = True
+        If (Unit_Opmode1(4) And FIXED_FIRE) Then Fixed_fireOn4.Checked = True
 
         Fixed_Count1.Text = Format(Unit_FixedCount(1), "")
         Fixed_Count2.Text = Format(Unit_FixedCount(2), "")

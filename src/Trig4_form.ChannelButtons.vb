@@ -437,7 +437,6 @@ Partial Class Trig4_form
         End If
 
         delay_var = InputBox("Enter the New Delay " + Chr(10) + "For Channel " + Format((inty), "") + " In mSec" + Chr(10) + Chr(10) + "Enter Zero to turn off Delay ", "New Print Delay Set", Format((unit_pdelay(inty)), ""), 268, 292)
-        ' InputBox returns an empty string on cancel or on an empty entry.
         If (delay_var = "") Then Exit Sub  ''user cancelled
         ' Only the exact text "0" turns the delay off. Other entries that Val reads as 0, such as
         ' "abc", fall through to the next check and are ignored without a message.
@@ -578,7 +577,7 @@ Partial Class Trig4_form
 
         Else
             ''' unit is timer ******************************************************
-            If (Unit_Opmode1(intx) And 2) Then ''do new fixed rate if set
+            If (Unit_Opmode1(intx) And FIXED_FIRE) Then ''do new fixed rate if set
                 time_var = Val(InputBox("Enter the New Fixed fime For Channel " + Format((intx), "") + " In mSec", "New Fixed Fire Time Set", Format((Unit_Fixed_Rate(intx)), ""), 268, 292))
                 ' Cancel and non-numeric input both give 0 and leave the rate unchanged.
                 If (time_var = 0) Then

@@ -341,7 +341,6 @@ hide_delay:
         If key_busy Then Exit Sub
         ups = False
         this_trig = 1
-        ' Val reads the leading number of the label, and non-numeric text gives 0.
         timex = Val(Delay_Value1.Text)
         focus_unit1.Visible = True
         focus_unit2.Visible = False

@@ -2888,7 +2888,7 @@ again:
         System.Console.WriteLine("We are in the Sort Fixed fired in Trig4 module  " & Str(xlp))
         Select Case xlp
             Case 1
-                If (Unit_Opmode1(1) And &H2) Then
+                If (Unit_Opmode1(1) And FIXED_FIRE) Then
                     Trig4_form.time_value1.ForeColor = Color.Blue
                     Trig4_form.time_value1.Text = Format(Unit_Fixed_Rate(1), "")
                     Trig4_form.go_stopGo1.Text = "Fixed"
@@ -2911,7 +2911,7 @@ again:
                     Trig4_form.IntExt_OnOff1.Text = "Int"
                 End If
 
-                If (Unit_Opmode1(1) And &H1) Then
+                If (Unit_Opmode1(1) And TOGGLE) Then
                     Trig4_form.Delay_Value1.Visible = False
                     Trig4_form.Delay1_DWN.Visible = False
                     Trig4_form.Delay1_UP.Visible = False
@@ -2929,7 +2929,7 @@ again:
                 End If
 
             Case 2
-                If (Unit_Opmode1(2) And &H2) Then
+                If (Unit_Opmode1(2) And FIXED_FIRE) Then
                     Trig4_form.time_value2.ForeColor = Color.Blue
                     Trig4_form.time_value2.Text = Format(Unit_Fixed_Rate(2), "")
                     Trig4_form.go_stopGo2.Text = "Fixed"
@@ -2950,7 +2950,7 @@ again:
                     Trig4_form.IntExt_OnOff2.Text = "Int"
                 End If
 
-                If (Unit_Opmode1(2) And &H1) Then
+                If (Unit_Opmode1(2) And TOGGLE) Then
                     Trig4_form.Delay_Value2.Visible = False
                     Trig4_form.Delay2_DWN.Visible = False
                     Trig4_form.Delay2_UP.Visible = False
@@ -2964,7 +2964,7 @@ again:
                     If (unit_stat(2) And ALL_SPLIT) Then unit_stat(2) = unit_stat(2) - ALL_SPLIT
                 End If
             Case 3
-                If (Unit_Opmode1(3) And &H2) Then
+                If (Unit_Opmode1(3) And FIXED_FIRE) Then
                     Trig4_form.time_value3.ForeColor = Color.Blue
                     Trig4_form.time_value3.Text = Format(Unit_Fixed_Rate(3), "")
                     Trig4_form.go_stopGo3.Text = "Fixed"
@@ -2985,7 +2985,7 @@ again:
                     Trig4_form.IntExt_OnOff3.Text = "Int"
                 End If
 
-                If (Unit_Opmode1(3) And &H1) Then
+                If (Unit_Opmode1(3) And TOGGLE) Then
                     Trig4_form.Delay_Value3.Visible = False
                     Trig4_form.Delay3_DWN.Visible = False
                     Trig4_form.Delay3_UP.Visible = False
@@ -2999,7 +2999,7 @@ again:
                     If (unit_stat(3) And ALL_SPLIT) Then unit_stat(3) = unit_stat(3) - ALL_SPLIT
                 End If
             Case 4
-                If (Unit_Opmode1(4) And &H2) Then
+                If (Unit_Opmode1(4) And FIXED_FIRE) Then
                     Trig4_form.time_value4.ForeColor = Color.Blue
                     Trig4_form.time_value4.Text = Format(Unit_Fixed_Rate(4), "")
                     Trig4_form.go_stopGo4.Text = "Fixed"
@@ -3020,7 +3020,7 @@ again:
                     Trig4_form.IntExt_OnOff4.Text = "Int"
                 End If
 
-                If (Unit_Opmode1(4) And &H1) Then
+                If (Unit_Opmode1(4) And TOGGLE) Then
                     Trig4_form.Delay_Value4.Visible = False
                     Trig4_form.Delay4_DWN.Visible = False
                     Trig4_form.Delay4_UP.Visible = False
