@@ -77,21 +77,21 @@ Public Class Master_form
             Master_Sod = 50
         End If
 
-        ' Master_ExtSetUp is read as bit flags: 64 selects the falling edge (otherwise rising),
-        ' 128 turns on SOD time and 32 turns on sync on inhibit.
-        If Master_ExtSetUp And 64 Then
+        ' Master_ExtSetUp is read as bit flags: EXT_CLOCK selects the falling edge (otherwise
+        ' rising), USE_SOD turns on SOD time and IHBT_SYNC turns on sync on inhibit.
+        If Master_ExtSetUp And EXT_CLOCK Then
             Edge_Falling0.Checked = True
             Edge_Falling1.Checked = False
         Else
             Edge_Falling0.Checked = False
             Edge_Falling1.Checked = True
         End If
-        If Master_ExtSetUp And 128 Then
+        If Master_ExtSetUp And USE_SOD Then
             Edge_Falling2.Checked = True
         Else
             Edge_Falling2.Checked = False
         End If
-        If Master_ExtSetUp And 32 Then
+        If Master_ExtSetUp And IHBT_SYNC Then
             Edge_Falling3.Checked = True
         Else
             Edge_Falling3.Checked = False

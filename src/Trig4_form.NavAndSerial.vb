@@ -20,8 +20,8 @@ Partial Public Class Trig4_form
     End Sub
 
     ''' <summary>
-    ''' A new block time recalculates the expected extra time, Master_Sod included when bit
-    ''' &amp;H80 is set, through calculate_shouldbe.
+    ''' A new block time recalculates the expected extra time, Master_Sod included when USE_SOD
+    ''' is set, through calculate_shouldbe.
     ''' </summary>
     Private Sub blocking_time_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles blocking_time.TextChanged
         calculate_shouldbe()
@@ -58,8 +58,8 @@ Partial Public Class Trig4_form
 
         'value = vesselextra time from BST
         result = value2 - (Master_Ihbt + value3)
-        ' Bit &H80 of Master_ExtSetUp selects dual pulse steer, which needs SOD time added back.
-        If (Master_ExtSetUp And &H80) <> 0 Then
+        ' USE_SOD in Master_ExtSetUp selects dual pulse steer, which needs SOD time added back.
+        If (Master_ExtSetUp And USE_SOD) <> 0 Then
             result = result + Master_Sod    'dual pulse steer field selected so compensate by adding SOD time to extra time 
         End If
         shouldbe.Text = Format(Val(result), "")

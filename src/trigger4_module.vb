@@ -1795,14 +1795,13 @@ again:
     End Sub
 
     ''' <summary>
-    ''' Rebuilds Master_ExtSetUp from zero using &amp;H80, &amp;H40 and &amp;H20, the same values as
-    ''' USE_SOD, EXT_CLOCK and IHBT_SYNC.
+    ''' Rebuilds Master_ExtSetUp from zero using USE_SOD, EXT_CLOCK and IHBT_SYNC.
     ''' </summary>
     Public Sub sortExtset()
         Master_ExtSetUp = 0
-        If Master_form.Edge_Falling2.Checked = True Then Master_ExtSetUp = Master_ExtSetUp Or &H80
-        If Master_form.Edge_Falling0.Checked = True Then Master_ExtSetUp = Master_ExtSetUp Or &H40
-        If Master_form.Edge_Falling3.Checked = True Then Master_ExtSetUp = Master_ExtSetUp Or &H20
+        If Master_form.Edge_Falling2.Checked = True Then Master_ExtSetUp = Master_ExtSetUp Or USE_SOD
+        If Master_form.Edge_Falling0.Checked = True Then Master_ExtSetUp = Master_ExtSetUp Or EXT_CLOCK
+        If Master_form.Edge_Falling3.Checked = True Then Master_ExtSetUp = Master_ExtSetUp Or IHBT_SYNC
 
     End Sub
 
