@@ -47,7 +47,7 @@ Partial Public Class Setup_Form
         ' complement of the fixed-rate test above.
         If (Not Unit_Opmode1(1) And FIXED_FIRE) Then
             ' Bit 64 marks external triggering: the button reads Ext and the ms label is hidden.
-            If (unit_stat(1) And 64) Then
+            If (unit_stat(1) And EXT_INT) Then
                 Trig4_form.time_value1.Text = "EXT"
                 Trig4_form.IntExt_OnOff1.Text = "Ext"
                 Trig4_form.ms_Label1.Visible = False
@@ -57,7 +57,7 @@ Partial Public Class Setup_Form
                 Trig4_form.ms_Label1.Visible = True
             End If
             ' Bit 16 picks Run in green, otherwise Stop in red.
-            If (unit_stat(1) And 16) Then
+            If (unit_stat(1) And RUN_STOP) Then
                 Trig4_form.go_stopGo1.Text = "Run"
                 Trig4_form.time_value1.Text = Format(unit_Timer1(1), "")
                 Trig4_form.time_value1.ForeColor = Color.LimeGreen
@@ -68,7 +68,7 @@ Partial Public Class Setup_Form
             End If
             ' Tested after Run/Stop so that standby's caption, value and yellow colour take
             ' precedence. For example, unit_Stdby 2 and unit_Timer1 150 show 2150.
-            If (unit_stat(1) And 1) Then
+            If (unit_stat(1) And STDBY) Then
                 Trig4_form.go_stopGo1.Text = "StdBy"
                 Trig4_form.time_value1.Text = Format((unit_Stdby(1) * 1000) + unit_Timer1(1), "")
                 Trig4_form.time_value1.ForeColor = Color.Yellow
@@ -78,7 +78,7 @@ Partial Public Class Setup_Form
         ' well.
         Trig4_form.Delay_Value1.ForeColor = Trig4_form.time_value1.ForeColor
         ' Bit 128 hides the delay value together with its up and down buttons.
-        If (unit_stat(1) And 128) Then
+        If (unit_stat(1) And ALL_SPLIT) Then
             Trig4_form.Delay_Value1.Visible = False
             Trig4_form.Delay1_UP.Visible = False
             Trig4_form.Delay1_DWN.Visible = False
@@ -90,7 +90,7 @@ Partial Public Class Setup_Form
         Trig4_form.Unit_label1.Text = unit_ident(1)
         ' Bit 8 alone decides the inhibit label, and this runs after the fixed-mode branch, so its
         ' setting there does not survive.
-        If (unit_stat(1) And 8) Then
+        If (unit_stat(1) And IHBT_ONOFF) Then
             Trig4_form.ihbt_label1.Visible = True
         Else
             Trig4_form.ihbt_label1.Visible = False
@@ -117,7 +117,7 @@ Partial Public Class Setup_Form
         End If
         Trig4_form.Delay_Value2.Text = Format(unit_pdelay(2), "")
         If (Not Unit_Opmode1(2) And FIXED_FIRE) Then
-            If (unit_stat(2) And 64) Then
+            If (unit_stat(2) And EXT_INT) Then
                 Trig4_form.time_value2.Text = "EXT"
                 Trig4_form.IntExt_OnOff2.Text = "Ext"
                 Trig4_form.ms_Label2.Visible = False
@@ -126,7 +126,7 @@ Partial Public Class Setup_Form
                 Trig4_form.IntExt_OnOff2.Text = "Int"
                 Trig4_form.ms_Label2.Visible = True
             End If
-            If (unit_stat(2) And 16) Then
+            If (unit_stat(2) And RUN_STOP) Then
                 Trig4_form.go_stopGo2.Text = "Run"
                 Trig4_form.time_value2.Text = Format(unit_Timer1(2), "")
                 Trig4_form.time_value2.ForeColor = Color.LimeGreen
@@ -135,14 +135,14 @@ Partial Public Class Setup_Form
                 Trig4_form.time_value2.Text = Format(unit_Timer1(2), "")
                 Trig4_form.time_value2.ForeColor = Color.Red
             End If
-            If (unit_stat(2) And 1) Then
+            If (unit_stat(2) And STDBY) Then
                 Trig4_form.go_stopGo2.Text = "StdBy"
                 Trig4_form.time_value2.Text = Format((unit_Stdby(2) * 1000) + unit_Timer1(2), "")
                 Trig4_form.time_value2.ForeColor = Color.Yellow
             End If
         End If
         Trig4_form.Delay_Value2.ForeColor = Trig4_form.time_value2.ForeColor
-        If (unit_stat(2) And 128) Then
+        If (unit_stat(2) And ALL_SPLIT) Then
             Trig4_form.Delay_Value2.Visible = False
             Trig4_form.Delay2_UP.Visible = False
             Trig4_form.Delay2_DWN.Visible = False
@@ -152,7 +152,7 @@ Partial Public Class Setup_Form
             Trig4_form.Delay2_DWN.Visible = True
         End If
         Trig4_form.Unit_label2.Text = unit_ident(2)
-        If (unit_stat(2) And 8) Then
+        If (unit_stat(2) And IHBT_ONOFF) Then
             Trig4_form.ihbt_label2.Visible = True
         Else
             Trig4_form.ihbt_label2.Visible = False
@@ -180,7 +180,7 @@ Partial Public Class Setup_Form
 
         Trig4_form.Delay_Value3.Text = Format(unit_pdelay(3), "")
         If (Not Unit_Opmode1(3) And FIXED_FIRE) Then
-            If (unit_stat(3) And 64) Then
+            If (unit_stat(3) And EXT_INT) Then
                 Trig4_form.time_value3.Text = "EXT"
                 Trig4_form.IntExt_OnOff3.Text = "Ext"
                 Trig4_form.ms_Label3.Visible = False
@@ -189,7 +189,7 @@ Partial Public Class Setup_Form
                 Trig4_form.IntExt_OnOff3.Text = "Int"
                 Trig4_form.ms_Label3.Visible = True
             End If
-            If (unit_stat(3) And 16) Then
+            If (unit_stat(3) And RUN_STOP) Then
                 Trig4_form.go_stopGo3.Text = "Run"
                 Trig4_form.time_value3.Text = Format(unit_Timer1(3), "")
                 Trig4_form.time_value3.ForeColor = Color.LimeGreen
@@ -198,7 +198,7 @@ Partial Public Class Setup_Form
                 Trig4_form.time_value3.Text = Format(unit_Timer1(3), "")
                 Trig4_form.time_value3.ForeColor = Color.Red
             End If
-            If (unit_stat(3) And 1) Then
+            If (unit_stat(3) And STDBY) Then
                 Trig4_form.go_stopGo3.Text = "StdBy"
                 Trig4_form.time_value3.Text = Format((unit_Stdby(3) * 1000) + unit_Timer1(3), "")
                 Trig4_form.time_value3.ForeColor = Color.Yellow
@@ -206,7 +206,7 @@ Partial Public Class Setup_Form
         End If
         Trig4_form.Delay_Value3.ForeColor = Trig4_form.time_value3.ForeColor
 
-        If (unit_stat(3) And 128) Then
+        If (unit_stat(3) And ALL_SPLIT) Then
             Trig4_form.Delay_Value3.Visible = False
             Trig4_form.Delay3_UP.Visible = False
             Trig4_form.Delay3_DWN.Visible = False
@@ -218,7 +218,7 @@ Partial Public Class Setup_Form
 
         Trig4_form.Unit_label3.Text = unit_ident(3)
 
-        If (unit_stat(3) And 8) Then
+        If (unit_stat(3) And IHBT_ONOFF) Then
             Trig4_form.ihbt_label3.Visible = True
         Else
             Trig4_form.ihbt_label3.Visible = False
@@ -245,7 +245,7 @@ Partial Public Class Setup_Form
 
         Trig4_form.Delay_Value4.Text = Format(unit_pdelay(4), "")
         If (Not Unit_Opmode1(4) And FIXED_FIRE) Then
-            If (unit_stat(4) And 64) Then
+            If (unit_stat(4) And EXT_INT) Then
                 Trig4_form.time_value4.Text = "EXT"
                 Trig4_form.IntExt_OnOff4.Text = "Ext"
                 Trig4_form.ms_Label4.Visible = False
@@ -254,7 +254,7 @@ Partial Public Class Setup_Form
                 Trig4_form.IntExt_OnOff4.Text = "Int"
                 Trig4_form.ms_Label4.Visible = True
             End If
-            If (unit_stat(4) And 16) Then
+            If (unit_stat(4) And RUN_STOP) Then
                 Trig4_form.go_stopGo4.Text = "Run"
                 Trig4_form.time_value4.Text = Format(unit_Timer1(4), "")
                 Trig4_form.time_value4.ForeColor = Color.LimeGreen
@@ -263,7 +263,7 @@ Partial Public Class Setup_Form
                 Trig4_form.time_value4.Text = Format(unit_Timer1(4), "")
                 Trig4_form.time_value4.ForeColor = Color.Red
             End If
-            If (unit_stat(4) And 1) Then
+            If (unit_stat(4) And STDBY) Then
                 Trig4_form.go_stopGo4.Text = "StdBy"
                 Trig4_form.time_value4.Text = Format((unit_Stdby(4) * 1000) + unit_Timer1(4), "")
                 Trig4_form.time_value4.ForeColor = Color.Yellow
@@ -271,7 +271,7 @@ Partial Public Class Setup_Form
         End If
 
         Trig4_form.Delay_Value4.ForeColor = Trig4_form.time_value4.ForeColor
-        If (unit_stat(4) And 128) Then
+        If (unit_stat(4) And ALL_SPLIT) Then
             Trig4_form.Delay_Value4.Visible = False
             Trig4_form.Delay4_UP.Visible = False
             Trig4_form.Delay4_DWN.Visible = False
@@ -283,7 +283,7 @@ Partial Public Class Setup_Form
 
         Trig4_form.Unit_label4.Text = unit_ident(4)
 
-        If (unit_stat(4) And 8) Then
+        If (unit_stat(4) And IHBT_ONOFF) Then
             Trig4_form.ihbt_label4.Visible = True
         Else
             Trig4_form.ihbt_label4.Visible = False

@@ -36,7 +36,7 @@ Partial Public Class Setup_Form
                     ' Not flips every bit, so this is nonzero only while bit 8 is clear; bit 8
                     ' then gets set.
                     If ((Not unit_stat(1)) And 8) Then
-                        unit_stat(1) = unit_stat(1) Or 8
+                        unit_stat(1) = unit_stat(1) Or IHBT_ONOFF
                     End If
 
                 Else
@@ -60,7 +60,7 @@ Partial Public Class Setup_Form
                     ' Sets bit 128 of the channel status while it is clear, the same way bit 8 is
                     ' set above.
                     If ((Not unit_stat(1)) And 128) Then
-                        unit_stat(1) = unit_stat(1) Or 128
+                        unit_stat(1) = unit_stat(1) Or ALL_SPLIT
                     End If
                 Else
 
@@ -68,13 +68,13 @@ Partial Public Class Setup_Form
                     ' shown while it is clear. This method only ever sets bit 128, so the controls
                     ' come back only once that bit has been cleared.
                     Trig4_form.Toggle1_label.Visible = False
-                    If (unit_stat(1) And 128) Then
+                    If (unit_stat(1) And ALL_SPLIT) Then
                         Trig4_form.Delay_Value1.Visible = False
                     End If
-                    If (unit_stat(1) And 128) Then
+                    If (unit_stat(1) And ALL_SPLIT) Then
                         Trig4_form.Delay1_DWN.Visible = False
                     End If
-                    If (unit_stat(1) And 128) Then
+                    If (unit_stat(1) And ALL_SPLIT) Then
                         Trig4_form.Delay1_UP.Visible = False
                     End If
                     If ((Not unit_stat(1)) And 128) Then
@@ -103,7 +103,7 @@ Partial Public Class Setup_Form
                     Trig4_form.IntExt_OnOff2.Enabled = False
                     Trig4_form.ihbt_label2.Visible = True
                     If ((Not unit_stat(2)) And 8) Then
-                        unit_stat(2) = unit_stat(2) Or 8
+                        unit_stat(2) = unit_stat(2) Or IHBT_ONOFF
                     End If
 
                 Else
@@ -121,18 +121,18 @@ Partial Public Class Setup_Form
                     Trig4_form.Delay2_UP.Visible = False
                     Trig4_form.Toggle2_label.Visible = True
                     If ((Not unit_stat(2)) And 128) Then
-                        unit_stat(2) = unit_stat(2) Or 128
+                        unit_stat(2) = unit_stat(2) Or ALL_SPLIT
                     End If
                 Else
 
                     Trig4_form.Toggle2_label.Visible = False
-                    If (unit_stat(2) And 128) Then
+                    If (unit_stat(2) And ALL_SPLIT) Then
                         Trig4_form.Delay_Value2.Visible = False
                     End If
-                    If (unit_stat(2) And 128) Then
+                    If (unit_stat(2) And ALL_SPLIT) Then
                         Trig4_form.Delay2_DWN.Visible = False
                     End If
-                    If (unit_stat(2) And 128) Then
+                    If (unit_stat(2) And ALL_SPLIT) Then
                         Trig4_form.Delay2_UP.Visible = False
                     End If
                     If ((Not unit_stat(2)) And 128) Then
@@ -160,7 +160,7 @@ Partial Public Class Setup_Form
                     Trig4_form.IntExt_OnOff3.Enabled = False
                     Trig4_form.ihbt_label3.Visible = True
                     If ((Not unit_stat(3)) And 8) Then
-                        unit_stat(3) = unit_stat(3) Or 8
+                        unit_stat(3) = unit_stat(3) Or IHBT_ONOFF
                     End If
 
                 Else
@@ -178,18 +178,18 @@ Partial Public Class Setup_Form
                     Trig4_form.Delay3_UP.Visible = False
                     Trig4_form.Toggle3_label.Visible = True
                     If ((Not unit_stat(3)) And 128) Then
-                        unit_stat(3) = unit_stat(3) Or 128
+                        unit_stat(3) = unit_stat(3) Or ALL_SPLIT
                     End If
                 Else
 
                     Trig4_form.Toggle3_label.Visible = False
-                    If (unit_stat(3) And 128) Then
+                    If (unit_stat(3) And ALL_SPLIT) Then
                         Trig4_form.Delay_Value3.Visible = False
                     End If
-                    If (unit_stat(3) And 128) Then
+                    If (unit_stat(3) And ALL_SPLIT) Then
                         Trig4_form.Delay3_DWN.Visible = False
                     End If
-                    If (unit_stat(3) And 128) Then
+                    If (unit_stat(3) And ALL_SPLIT) Then
                         Trig4_form.Delay3_UP.Visible = False
                     End If
                     If ((Not unit_stat(3)) And 128) Then
@@ -217,7 +217,7 @@ Partial Public Class Setup_Form
                     Trig4_form.IntExt_OnOff4.Enabled = False
                     Trig4_form.ihbt_label4.Visible = True
                     If ((Not unit_stat(4)) And 8) Then
-                        unit_stat(4) = unit_stat(4) Or 8
+                        unit_stat(4) = unit_stat(4) Or IHBT_ONOFF
                     End If
 
                 Else
@@ -235,18 +235,18 @@ Partial Public Class Setup_Form
                     Trig4_form.Delay4_UP.Visible = False
                     Trig4_form.Toggle4_label.Visible = True
                     If ((Not unit_stat(4)) And 128) Then
-                        unit_stat(4) = unit_stat(4) Or 128
+                        unit_stat(4) = unit_stat(4) Or ALL_SPLIT
                     End If
                 Else
 
                     Trig4_form.Toggle4_label.Visible = False
-                    If (unit_stat(4) And 128) Then
+                    If (unit_stat(4) And ALL_SPLIT) Then
                         Trig4_form.Delay_Value4.Visible = False
                     End If
-                    If (unit_stat(4) And 128) Then
+                    If (unit_stat(4) And ALL_SPLIT) Then
                         Trig4_form.Delay4_DWN.Visible = False
                     End If
-                    If (unit_stat(4) And 128) Then
+                    If (unit_stat(4) And ALL_SPLIT) Then
                         Trig4_form.Delay4_UP.Visible = False
                     End If
                     If ((Not unit_stat(4)) And 128) Then

@@ -96,7 +96,7 @@ Partial Public Class Setup_Form
 
         ' Bit 1 comes after Run/Stop, so standby wins the label and turns the colour yellow. For
         ' example, unit_Stdby(1) = 2 and unit_Timer1(1) = 500 give 2 * 1000 + 500 = 2500.
-        If (unit_stat(1) And 1) <> 0 Then
+        If (unit_stat(1) And STDBY) <> 0 Then
             Trig4_form.go_stopGo1.Text = "StdBy"
             Trig4_form.time_value1.Text = Format(unit_Stdby(1) * 1000 + unit_Timer1(1), "")
             Trig4_form.time_value1.ForeColor = Color.Yellow
@@ -107,7 +107,7 @@ Partial Public Class Setup_Form
         ' therefore keeps the green, red or yellow of its run state, not the EXT red.
         Trig4_form.Delay_Value1.ForeColor = Trig4_form.time_value1.ForeColor
 
-        If (unit_stat(2) And 1) <> 0 Then
+        If (unit_stat(2) And STDBY) <> 0 Then
             Trig4_form.go_stopGo2.Text = "StdBy"
             Trig4_form.time_value2.Text = Format(unit_Stdby(2) * 1000 + unit_Timer1(2), "")
             Trig4_form.time_value2.ForeColor = Color.Yellow
@@ -116,7 +116,7 @@ Partial Public Class Setup_Form
         Trig4_form.Delay_Value2.Text = Format(unit_pdelay(2), "")
         Trig4_form.Delay_Value2.ForeColor = Trig4_form.time_value2.ForeColor
 
-        If (unit_stat(3) And 1) <> 0 Then
+        If (unit_stat(3) And STDBY) <> 0 Then
             Trig4_form.go_stopGo3.Text = "StdBy"
             Trig4_form.time_value3.Text = Format(unit_Stdby(3) * 1000 + unit_Timer1(3), "")
             Trig4_form.time_value3.ForeColor = Color.Yellow
@@ -124,7 +124,7 @@ Partial Public Class Setup_Form
         Trig4_form.Delay_Value3.Text = Format(unit_pdelay(3), "")
         Trig4_form.Delay_Value3.ForeColor = Trig4_form.time_value3.ForeColor
 
-        If (unit_stat(4) And 1) <> 0 Then
+        If (unit_stat(4) And STDBY) <> 0 Then
             Trig4_form.go_stopGo4.Text = "StdBy"
             Trig4_form.time_value4.Text = Format(unit_Stdby(4) * 1000 + unit_Timer1(4), "")
             Trig4_form.time_value4.ForeColor = Color.Yellow
@@ -141,7 +141,7 @@ Partial Public Class Setup_Form
             Trig4_form.IntExt_OnOff1.Text = "Ext"
             Trig4_form.ms_Label1.Visible = False
         Else
-            If (unit_stat(1) And 1) = 0 Then Trig4_form.time_value1.Text = Format(unit_Timer1(1), "")
+            If (unit_stat(1) And STDBY) = 0 Then Trig4_form.time_value1.Text = Format(unit_Timer1(1), "")
             Trig4_form.IntExt_OnOff1.Text = "Int"
             Trig4_form.ms_Label1.Visible = True
         End If
@@ -151,7 +151,7 @@ Partial Public Class Setup_Form
             Trig4_form.IntExt_OnOff2.Text = "Ext"
             Trig4_form.ms_Label2.Visible = False
         Else
-            If (unit_stat(2) And 1) = 0 Then Trig4_form.time_value2.Text = Format(unit_Timer1(2), "")
+            If (unit_stat(2) And STDBY) = 0 Then Trig4_form.time_value2.Text = Format(unit_Timer1(2), "")
             Trig4_form.IntExt_OnOff2.Text = "Int"
             Trig4_form.ms_Label2.Visible = True
         End If
@@ -161,7 +161,7 @@ Partial Public Class Setup_Form
             Trig4_form.IntExt_OnOff3.Text = "Ext"
             Trig4_form.ms_Label3.Visible = False
         Else
-            If (unit_stat(3) And 1) = 0 Then Trig4_form.time_value3.Text = Format(unit_Timer1(3), "")
+            If (unit_stat(3) And STDBY) = 0 Then Trig4_form.time_value3.Text = Format(unit_Timer1(3), "")
             Trig4_form.IntExt_OnOff3.Text = "Int"
             Trig4_form.ms_Label3.Visible = True
         End If
@@ -171,7 +171,7 @@ Partial Public Class Setup_Form
             Trig4_form.IntExt_OnOff4.Text = "Ext"
             Trig4_form.ms_Label4.Visible = False
         Else
-            If (unit_stat(4) And 1) = 0 Then Trig4_form.time_value4.Text = Format(unit_Timer1(4), "")
+            If (unit_stat(4) And STDBY) = 0 Then Trig4_form.time_value4.Text = Format(unit_Timer1(4), "")
             Trig4_form.IntExt_OnOff4.Text = "Int"
             Trig4_form.ms_Label4.Visible = True
         End If
@@ -222,22 +222,22 @@ Partial Public Class Setup_Form
 
 
         ' Bit 8 alone decides whether the inhibit marker is visible.
-        If (unit_stat(1) And 8) <> 0 Then
+        If (unit_stat(1) And IHBT_ONOFF) <> 0 Then
             Trig4_form.ihbt_label1.Visible = True
         Else
             Trig4_form.ihbt_label1.Visible = False
         End If
-        If (unit_stat(2) And 8) <> 0 Then
+        If (unit_stat(2) And IHBT_ONOFF) <> 0 Then
             Trig4_form.ihbt_label2.Visible = True
         Else
             Trig4_form.ihbt_label2.Visible = False
         End If
-        If (unit_stat(3) And 8) <> 0 Then
+        If (unit_stat(3) And IHBT_ONOFF) <> 0 Then
             Trig4_form.ihbt_label3.Visible = True
         Else
             Trig4_form.ihbt_label3.Visible = False
         End If
-        If (unit_stat(4) And 8) <> 0 Then
+        If (unit_stat(4) And IHBT_ONOFF) <> 0 Then
             Trig4_form.ihbt_label4.Visible = True
         Else
             Trig4_form.ihbt_label4.Visible = False
@@ -253,7 +253,7 @@ Partial Public Class Setup_Form
             Trig4_form.KillSonarUnitStripMenuItem.Enabled = True
             setupsonar()
         ElseIf ((Not unit_stat(1)) And EXT_INT) <> 0 Then
-            If (unit_stat(1) And 1) = 0 Then Trig4_form.time_value1.Text = Format(unit_Timer1(1), "")
+            If (unit_stat(1) And STDBY) = 0 Then Trig4_form.time_value1.Text = Format(unit_Timer1(1), "")
         End If
 
         If sonar_use(2) <> 0 Then
@@ -261,7 +261,7 @@ Partial Public Class Setup_Form
             Trig4_form.KillSonarUnitStripMenuItem.Enabled = True
             setupsonar()
         ElseIf ((Not unit_stat(2)) And EXT_INT) <> 0 Then
-            If (unit_stat(2) And 1) = 0 Then Trig4_form.time_value2.Text = Format(unit_Timer1(2), "")
+            If (unit_stat(2) And STDBY) = 0 Then Trig4_form.time_value2.Text = Format(unit_Timer1(2), "")
         End If
 
 
@@ -270,7 +270,7 @@ Partial Public Class Setup_Form
             Trig4_form.KillSonarUnitStripMenuItem.Enabled = True
             setupsonar()
         ElseIf ((Not unit_stat(3)) And EXT_INT) <> 0 Then
-            If (unit_stat(3) And 1) = 0 Then Trig4_form.time_value3.Text = Format(unit_Timer1(3), "")
+            If (unit_stat(3) And STDBY) = 0 Then Trig4_form.time_value3.Text = Format(unit_Timer1(3), "")
         End If
 
 
@@ -279,7 +279,7 @@ Partial Public Class Setup_Form
             Trig4_form.KillSonarUnitStripMenuItem.Enabled = True
             setupsonar()
         ElseIf ((Not unit_stat(4)) And EXT_INT) <> 0 Then
-            If (unit_stat(4) And 1) = 0 Then Trig4_form.time_value4.Text = Format(unit_Timer1(4), "")
+            If (unit_stat(4) And STDBY) = 0 Then Trig4_form.time_value4.Text = Format(unit_Timer1(4), "")
         End If
 
         ' Only units with a positive Unit_Opmode1 get sort_fixed_fire. Zero or negative modes are

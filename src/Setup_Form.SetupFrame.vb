@@ -206,17 +206,17 @@ Partial Public Class Setup_Form
 
         ' Bit 64 is the external-count flag. These lines only ever turn a box on, so a clear bit
         ' leaves the box as it was.
-        If (unit_stat(1) And 64) Then External_On1.Checked = True
-        If (unit_stat(2) And 64) Then External_On2.Checked = True
-        If (unit_stat(3) And 64) Then External_On3.Checked = True
-        If (unit_stat(4) And 64) Then External_On4.Checked = True
+        If (unit_stat(1) And EXT_INT) Then External_On1.Checked = True
+        If (unit_stat(2) And EXT_INT) Then External_On2.Checked = True
+        If (unit_stat(3) And EXT_INT) Then External_On3.Checked = True
+        If (unit_stat(4) And EXT_INT) Then External_On4.Checked = True
 
         ' The every-count box is shown only while the external bit is set, even on a sonar
         ' channel, where it was disabled above.
-        If (unit_stat(1) And 64) Then Every_Count1.Visible = True Else Every_Count1.Visible = False
-        If (unit_stat(2) And 64) Then Every_Count2.Visible = True Else Every_Count2.Visible = False
-        If (unit_stat(3) And 64) Then Every_Count3.Visible = True Else Every_Count3.Visible = False
-        If (unit_stat(4) And 64) Then Every_Count4.Visible = True Else Every_Count4.Visible = False
+        If (unit_stat(1) And EXT_INT) Then Every_Count1.Visible = True Else Every_Count1.Visible = False
+        If (unit_stat(2) And EXT_INT) Then Every_Count2.Visible = True Else Every_Count2.Visible = False
+        If (unit_stat(3) And EXT_INT) Then Every_Count3.Visible = True Else Every_Count3.Visible = False
+        If (unit_stat(4) And EXT_INT) Then Every_Count4.Visible = True Else Every_Count4.Visible = False
 
         ' Only visible boxes are refreshed. Hidden ones keep the text set in Setup_Form_Activated.
         If Every_Count1.Visible Then Every_Count1.Text = Str(unit_Extcount(1))
@@ -232,45 +232,45 @@ Partial Public Class Setup_Form
 
         ' Bit 128 is inverted: a set bit means print delay off, a clear bit means on. Unlike the
         ' other flags here, this box is written both ways.
-        If (unit_stat(1) And 128) Then Print_delayOn1.Checked = False Else Print_delayOn1.Checked = True
-        If (unit_stat(2) And 128) Then Print_delayOn2.Checked = False Else Print_delayOn2.Checked = True
-        If (unit_stat(3) And 128) Then Print_delayOn3.Checked = False Else Print_delayOn3.Checked = True
-        If (unit_stat(4) And 128) Then Print_delayOn4.Checked = False Else Print_delayOn4.Checked = True
+        If (unit_stat(1) And ALL_SPLIT) Then Print_delayOn1.Checked = False Else Print_delayOn1.Checked = True
+        If (unit_stat(2) And ALL_SPLIT) Then Print_delayOn2.Checked = False Else Print_delayOn2.Checked = True
+        If (unit_stat(3) And ALL_SPLIT) Then Print_delayOn3.Checked = False Else Print_delayOn3.Checked = True
+        If (unit_stat(4) And ALL_SPLIT) Then Print_delayOn4.Checked = False Else Print_delayOn4.Checked = True
 
         ' Bit 8 is the inhibit flag, set-only like the others.
-        If (unit_stat(1) And 8) Then Inhibit_On1.Checked = True
-        If (unit_stat(2) And 8) Then Inhibit_On2.Checked = True
-        If (unit_stat(3) And 8) Then Inhibit_On3.Checked = True
-        If (unit_stat(4) And 8) Then Inhibit_On4.Checked = True
+        If (unit_stat(1) And IHBT_ONOFF) Then Inhibit_On1.Checked = True
+        If (unit_stat(2) And IHBT_ONOFF) Then Inhibit_On2.Checked = True
+        If (unit_stat(3) And IHBT_ONOFF) Then Inhibit_On3.Checked = True
+        If (unit_stat(4) And IHBT_ONOFF) Then Inhibit_On4.Checked = True
 
         ' Bit 1 is standby.
-        If (unit_stat(1) And 1) Then Stdby_On1.Checked = True
-        If (unit_stat(2) And 1) Then Stdby_On2.Checked = True
-        If (unit_stat(3) And 1) Then Stdby_On3.Checked = True
-        If (unit_stat(4) And 1) Then Stdby_On4.Checked = True
+        If (unit_stat(1) And STDBY) Then Stdby_On1.Checked = True
+        If (unit_stat(2) And STDBY) Then Stdby_On2.Checked = True
+        If (unit_stat(3) And STDBY) Then Stdby_On3.Checked = True
+        If (unit_stat(4) And STDBY) Then Stdby_On4.Checked = True
 
         ' Bit 16 is channel run.
-        If (unit_stat(1) And 16) Then Ch_Run_On1.Checked = True
-        If (unit_stat(2) And 16) Then Ch_Run_On2.Checked = True
-        If (unit_stat(3) And 16) Then Ch_Run_On3.Checked = True
-        If (unit_stat(4) And 16) Then Ch_Run_On4.Checked = True
+        If (unit_stat(1) And RUN_STOP) Then Ch_Run_On1.Checked = True
+        If (unit_stat(2) And RUN_STOP) Then Ch_Run_On2.Checked = True
+        If (unit_stat(3) And RUN_STOP) Then Ch_Run_On3.Checked = True
+        If (unit_stat(4) And RUN_STOP) Then Ch_Run_On4.Checked = True
 
         ' unit_ihbStat uses bit 128 for strict inhibit, 64 for late finish and 32 for early start.
         ' Each only sets its box on.
-        If (unit_ihbStat(1) And 128) Then Strict_IHbt1.Checked = True
-        If (unit_ihbStat(2) And 128) Then Strict_IHbt2.Checked = True
-        If (unit_ihbStat(3) And 128) Then Strict_IHbt3.Checked = True
-        If (unit_ihbStat(4) And 128) Then Strict_IHbt4.Checked = True
+        If (unit_ihbStat(1) And STRICT) Then Strict_IHbt1.Checked = True
+        If (unit_ihbStat(2) And STRICT) Then Strict_IHbt2.Checked = True
+        If (unit_ihbStat(3) And STRICT) Then Strict_IHbt3.Checked = True
+        If (unit_ihbStat(4) And STRICT) Then Strict_IHbt4.Checked = True
 
-        If (unit_ihbStat(1) And 64) Then Late_Finish1.Checked = True
-        If (unit_ihbStat(2) And 64) Then Late_Finish2.Checked = True
-        If (unit_ihbStat(3) And 64) Then Late_Finish3.Checked = True
-        If (unit_ihbStat(4) And 64) Then Late_Finish4.Checked = True
+        If (unit_ihbStat(1) And LATE) Then Late_Finish1.Checked = True
+        If (unit_ihbStat(2) And LATE) Then Late_Finish2.Checked = True
+        If (unit_ihbStat(3) And LATE) Then Late_Finish3.Checked = True
+        If (unit_ihbStat(4) And LATE) Then Late_Finish4.Checked = True
 
-        If (unit_ihbStat(1) And 32) Then Early_Start_on1.Checked = True
-        If (unit_ihbStat(2) And 32) Then Early_Start_on2.Checked = True
-        If (unit_ihbStat(3) And 32) Then Early_Start_on3.Checked = True
-        If (unit_ihbStat(4) And 32) Then Early_Start_on4.Checked = True
+        If (unit_ihbStat(1) And EARLY) Then Early_Start_on1.Checked = True
+        If (unit_ihbStat(2) And EARLY) Then Early_Start_on2.Checked = True
+        If (unit_ihbStat(3) And EARLY) Then Early_Start_on3.Checked = True
+        If (unit_ihbStat(4) And EARLY) Then Early_Start_on4.Checked = True
 
         ' Bit 1 of Unit_Opmode1 is toggle and bit 2 is fixed fire.
         If (Unit_Opmode1(1) And TOGGLE) Then Toggle_On1.Checked = True

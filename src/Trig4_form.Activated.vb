@@ -137,7 +137,7 @@ Partial Public Class Trig4_form
                 IntExt_OnOff1.Text = "Ext"
                 ms_Label1.Visible = False            'ext
             Else                                    ' int
-                If (unit_stat(1) And 1) = 0 Then time_value1.Text = Format(unit_Timer1(1))
+                If (unit_stat(1) And STDBY) = 0 Then time_value1.Text = Format(unit_Timer1(1))
                 IntExt_OnOff1.Text = "Int"
                 ms_Label1.Visible = True
 
@@ -149,7 +149,7 @@ Partial Public Class Trig4_form
                 IntExt_OnOff2.Text = "Ext"
                 ms_Label2.Visible = False            'ext
             Else                                    ' int
-                If (unit_stat(2) And 1) = 0 Then time_value2.Text = Format(unit_Timer1(2))
+                If (unit_stat(2) And STDBY) = 0 Then time_value2.Text = Format(unit_Timer1(2))
                 IntExt_OnOff2.Text = "Int"
                 ms_Label2.Visible = True
             End If
@@ -160,7 +160,7 @@ Partial Public Class Trig4_form
                 IntExt_OnOff3.Text = "Ext"
                 ms_Label3.Visible = False            'ext
             Else                                    ' int
-                If (unit_stat(3) And 1) = 0 Then time_value3.Text = Format(unit_Timer1(3))
+                If (unit_stat(3) And STDBY) = 0 Then time_value3.Text = Format(unit_Timer1(3))
                 IntExt_OnOff3.Text = "Int"
                 ms_Label3.Visible = True
             End If
@@ -171,7 +171,7 @@ Partial Public Class Trig4_form
                 IntExt_OnOff4.Text = "Ext"
                 ms_Label4.Visible = False            'ext
             Else                                    'int
-                If (unit_stat(4) And 1) = 0 Then time_value4.Text = Format(unit_Timer1(4))
+                If (unit_stat(4) And STDBY) = 0 Then time_value4.Text = Format(unit_Timer1(4))
                 IntExt_OnOff4.Text = "Int"
                 ms_Label4.Visible = True
             End If
@@ -255,7 +255,7 @@ Partial Public Class Trig4_form
                 ' Not applies to unit_stat before And, so this is true only when the &H40 bit is
                 ' clear, and an "Ext" display is left as it is; so is a standby figure.
                 If Not unit_stat(1) And EXT_INT Then
-                    If (unit_stat(1) And 1) = 0 Then time_value1.Text = Format(unit_Timer1(1))
+                    If (unit_stat(1) And STDBY) = 0 Then time_value1.Text = Format(unit_Timer1(1))
                 End If
             End If
 
@@ -265,7 +265,7 @@ Partial Public Class Trig4_form
                 sort_boot_sonar()
             Else
                 If Not unit_stat(2) And EXT_INT Then
-                    If (unit_stat(2) And 1) = 0 Then time_value2.Text = Format(unit_Timer1(2))
+                    If (unit_stat(2) And STDBY) = 0 Then time_value2.Text = Format(unit_Timer1(2))
                 End If
             End If
 
@@ -275,7 +275,7 @@ Partial Public Class Trig4_form
                 sort_boot_sonar()
             Else
                 If Not unit_stat(3) And EXT_INT Then
-                    If (unit_stat(3) And 1) = 0 Then time_value3.Text = Format(unit_Timer1(3))
+                    If (unit_stat(3) And STDBY) = 0 Then time_value3.Text = Format(unit_Timer1(3))
                 End If
             End If
 
@@ -285,7 +285,7 @@ Partial Public Class Trig4_form
                 sort_boot_sonar()
             Else
                 If Not unit_stat(4) And EXT_INT Then
-                    If (unit_stat(4) And 1) = 0 Then time_value4.Text = Format(unit_Timer1(4))
+                    If (unit_stat(4) And STDBY) = 0 Then time_value4.Text = Format(unit_Timer1(4))
                 End If
             End If
 

@@ -101,18 +101,18 @@ Partial Public Class Trig4_form
 
         ' Clears bit 16 only when it is set; subtracting without the test would corrupt the other
         ' bits. A status of 17 becomes 1.
-        If (unit_stat(1) And 16) Then
-            unit_stat(1) = unit_stat(1) - 16
+        If (unit_stat(1) And RUN_STOP) Then
+            unit_stat(1) = unit_stat(1) - RUN_STOP
         End If
 
-        If (unit_stat(2) And 16) Then
-            unit_stat(2) = unit_stat(2) - 16
+        If (unit_stat(2) And RUN_STOP) Then
+            unit_stat(2) = unit_stat(2) - RUN_STOP
         End If
-        If (unit_stat(3) And 16) Then
-            unit_stat(3) = unit_stat(3) - 16
+        If (unit_stat(3) And RUN_STOP) Then
+            unit_stat(3) = unit_stat(3) - RUN_STOP
         End If
-        If (unit_stat(4) And 16) Then
-            unit_stat(4) = unit_stat(4) - 16
+        If (unit_stat(4) And RUN_STOP) Then
+            unit_stat(4) = unit_stat(4) - RUN_STOP
         End If
 
         go_stopGo1.Text = "Stop"
@@ -183,21 +183,21 @@ Partial Public Class Trig4_form
         End If
 
         ' Stop sets bit 16 and clears bit 1, so a status of 1 or 17 ends up as 16.
-        unit_stat(1) = unit_stat(1) Or 16
-        If (unit_stat(1) And 1) Then
-            unit_stat(1) = unit_stat(1) - 1
+        unit_stat(1) = unit_stat(1) Or RUN_STOP
+        If (unit_stat(1) And STDBY) Then
+            unit_stat(1) = unit_stat(1) - STDBY
         End If
-        unit_stat(2) = unit_stat(2) Or 16
-        If (unit_stat(2) And 1) Then
-            unit_stat(2) = unit_stat(2) - 1
+        unit_stat(2) = unit_stat(2) Or RUN_STOP
+        If (unit_stat(2) And STDBY) Then
+            unit_stat(2) = unit_stat(2) - STDBY
         End If
-        unit_stat(3) = unit_stat(3) Or 16
-        If (unit_stat(3) And 1) Then
-            unit_stat(3) = unit_stat(3) - 1
+        unit_stat(3) = unit_stat(3) Or RUN_STOP
+        If (unit_stat(3) And STDBY) Then
+            unit_stat(3) = unit_stat(3) - STDBY
         End If
-        unit_stat(4) = unit_stat(4) Or 16
-        If (unit_stat(4) And 1) Then
-            unit_stat(4) = unit_stat(4) - 1
+        unit_stat(4) = unit_stat(4) Or RUN_STOP
+        If (unit_stat(4) And STDBY) Then
+            unit_stat(4) = unit_stat(4) - STDBY
         End If
 
 
@@ -269,28 +269,28 @@ Partial Public Class Trig4_form
         ' Standby sets both bit 16 and bit 1, giving 17 from 0; channels in sonar use keep their
         ' status untouched.
         If Not (sonar_use(1)) Then
-            unit_stat(1) = unit_stat(1) Or 16
+            unit_stat(1) = unit_stat(1) Or RUN_STOP
         End If
         If Not (sonar_use(1)) Then
-            unit_stat(1) = unit_stat(1) Or 1
+            unit_stat(1) = unit_stat(1) Or STDBY
         End If
         If Not (sonar_use(2)) Then
-            unit_stat(2) = unit_stat(2) Or 16
+            unit_stat(2) = unit_stat(2) Or RUN_STOP
         End If
         If Not (sonar_use(2)) Then
-            unit_stat(2) = unit_stat(2) Or 1
+            unit_stat(2) = unit_stat(2) Or STDBY
         End If
         If Not (sonar_use(3)) Then
-            unit_stat(3) = unit_stat(3) Or 16
+            unit_stat(3) = unit_stat(3) Or RUN_STOP
         End If
         If Not (sonar_use(3)) Then
-            unit_stat(3) = unit_stat(3) Or 1
+            unit_stat(3) = unit_stat(3) Or STDBY
         End If
         If Not (sonar_use(4)) Then
-            unit_stat(4) = unit_stat(4) Or 16
+            unit_stat(4) = unit_stat(4) Or RUN_STOP
         End If
         If Not (sonar_use(4)) Then
-            unit_stat(4) = unit_stat(4) Or 1
+            unit_stat(4) = unit_stat(4) Or STDBY
         End If
 
         go_stopGo1.Text = "StdBy"

@@ -23,7 +23,7 @@ Partial Class Trig4_form
                 go_stopGo3.Text = "StdBy"
                 ' In standby, bit 1 is added and bit 16 stays set, so a held channel carries both
                 ' flags.
-                unit_stat(this_trig) = unit_stat(this_trig) Or 1
+                unit_stat(this_trig) = unit_stat(this_trig) Or STDBY
                 change_mode()
                 save_timers()
                 ' The standby display joins both values. For example, unit_Stdby 2 and unit_Timer1
@@ -38,8 +38,8 @@ Partial Class Trig4_form
             ' Sonar units have no standby, so Run goes straight to Stop and bit 16 is cleared.
             If (go_stopGo3.Text = "Run") Then
                 go_stopGo3.Text = "Stop"
-                If (unit_stat(this_trig) And 16) Then
-                    unit_stat(this_trig) = unit_stat(this_trig) - 16
+                If (unit_stat(this_trig) And RUN_STOP) Then
+                    unit_stat(this_trig) = unit_stat(this_trig) - RUN_STOP
                 End If
                 change_mode()
                 save_timers()
@@ -57,8 +57,8 @@ Partial Class Trig4_form
 
             ' Each bit is tested before it is subtracted, so the subtraction only ever clears a
             ' bit that is set.
-            If (unit_stat(this_trig) And 1) Then unit_stat(this_trig) = (unit_stat(this_trig) - 1)
-            If (unit_stat(this_trig) And 16) Then unit_stat(this_trig) = (unit_stat(this_trig) - 16)
+            If (unit_stat(this_trig) And STDBY) Then unit_stat(this_trig) = (unit_stat(this_trig) - STDBY)
+            If (unit_stat(this_trig) And RUN_STOP) Then unit_stat(this_trig) = (unit_stat(this_trig) - RUN_STOP)
             time_value3.Text = Format((unit_Timer1(this_trig)), "")
             time_value3.ForeColor = Color.Red
             ' unit_stat is updated before change_mode and save_timers run, so they see the new
@@ -74,8 +74,8 @@ Partial Class Trig4_form
             '' ch3
             If (go_stopGo3.Text = "Stop") Then
                 go_stopGo3.Text = "Run"
-                unit_stat(this_trig) = unit_stat(this_trig) Or 16
-                If (unit_stat(this_trig) And 1) Then unit_stat(this_trig) = (unit_stat(this_trig) - 1)
+                unit_stat(this_trig) = unit_stat(this_trig) Or RUN_STOP
+                If (unit_stat(this_trig) And STDBY) Then unit_stat(this_trig) = (unit_stat(this_trig) - STDBY)
                 change_mode()
                 save_timers()
                 time_value3.Text = Format((unit_Timer1(this_trig)), "")
@@ -87,8 +87,8 @@ Partial Class Trig4_form
         Else ''sonar set up 
             If (go_stopGo3.Text = "Stop") Then
                 go_stopGo3.Text = "Run"
-                unit_stat(this_trig) = unit_stat(this_trig) Or 16
-                If (unit_stat(this_trig) And 1) Then unit_stat(this_trig) = (unit_stat(this_trig) - 1)
+                unit_stat(this_trig) = unit_stat(this_trig) Or RUN_STOP
+                If (unit_stat(this_trig) And STDBY) Then unit_stat(this_trig) = (unit_stat(this_trig) - STDBY)
                 change_mode()
                 save_timers()
                 ' sonar_range is a single value, not one per channel, so every sonar channel shows
@@ -118,7 +118,7 @@ Partial Class Trig4_form
         If (Not sonar_use(this_trig)) Then
             If (go_stopGo4.Text = "Run") Then
                 go_stopGo4.Text = "StdBy"
-                unit_stat(this_trig) = unit_stat(this_trig) Or 1
+                unit_stat(this_trig) = unit_stat(this_trig) Or STDBY
 
                 change_mode()
                 save_timers()
@@ -131,8 +131,8 @@ Partial Class Trig4_form
         Else
             If (go_stopGo4.Text = "Run") Then
                 go_stopGo4.Text = "Stop"
-                If (unit_stat(this_trig) And 16) Then
-                    unit_stat(this_trig) = unit_stat(this_trig) - 16
+                If (unit_stat(this_trig) And RUN_STOP) Then
+                    unit_stat(this_trig) = unit_stat(this_trig) - RUN_STOP
                 End If
 
                 change_mode()
@@ -149,8 +149,8 @@ Partial Class Trig4_form
 
         If (go_stopGo4.Text = "StdBy") Then
             go_stopGo4.Text = "Stop"
-            If (unit_stat(this_trig) And 1) Then unit_stat(this_trig) = (unit_stat(this_trig) - 1)
-            If (unit_stat(this_trig) And 16) Then unit_stat(this_trig) = (unit_stat(this_trig) - 16)
+            If (unit_stat(this_trig) And STDBY) Then unit_stat(this_trig) = (unit_stat(this_trig) - STDBY)
+            If (unit_stat(this_trig) And RUN_STOP) Then unit_stat(this_trig) = (unit_stat(this_trig) - RUN_STOP)
             time_value4.Text = Format((unit_Timer1(this_trig)), "")
             time_value4.ForeColor = Color.Red
             change_mode()
@@ -164,8 +164,8 @@ Partial Class Trig4_form
         If (Not sonar_use(this_trig)) Then
             If (go_stopGo4.Text = "Stop") Then
                 go_stopGo4.Text = "Run"
-                unit_stat(this_trig) = unit_stat(this_trig) Or 16
-                If (unit_stat(this_trig) And 1) Then unit_stat(this_trig) = (unit_stat(this_trig) - 1)
+                unit_stat(this_trig) = unit_stat(this_trig) Or RUN_STOP
+                If (unit_stat(this_trig) And STDBY) Then unit_stat(this_trig) = (unit_stat(this_trig) - STDBY)
                 change_mode()
                 save_timers()
                 time_value4.Text = Format((unit_Timer1(this_trig)), "")
@@ -177,8 +177,8 @@ Partial Class Trig4_form
         Else
             If (go_stopGo4.Text = "Stop") Then
                 go_stopGo4.Text = "Run"
-                unit_stat(this_trig) = unit_stat(this_trig) Or 16
-                If (unit_stat(this_trig) And 1) Then unit_stat(this_trig) = (unit_stat(this_trig) - 1)
+                unit_stat(this_trig) = unit_stat(this_trig) Or RUN_STOP
+                If (unit_stat(this_trig) And STDBY) Then unit_stat(this_trig) = (unit_stat(this_trig) - STDBY)
                 change_mode()
                 save_timers()
                 time_value4.Text = Format((sonar_range), "")
@@ -209,7 +209,7 @@ Partial Class Trig4_form
 
         If (IntExt_OnOff2.Text = "Int") Then
             IntExt_OnOff2.Text = "Ext"
-            unit_stat(this_trig) = unit_stat(this_trig) Or 64
+            unit_stat(this_trig) = unit_stat(this_trig) Or EXT_INT
             ' The displayed time is saved before the text is overwritten with "Ext". Reversing
             ' these two lines would store Val("Ext").
             old_value(2) = Val(time_value2.Text)
@@ -227,17 +227,17 @@ Partial Class Trig4_form
 
             ' The same test-then-subtract rule as the run flags, so bit 64 is only removed when it
             ' is set.
-            If (unit_stat(this_trig) And 64) Then unit_stat(this_trig) = (unit_stat(this_trig) - 64)
+            If (unit_stat(this_trig) And EXT_INT) Then unit_stat(this_trig) = (unit_stat(this_trig) - EXT_INT)
 
             ' On return to internal, the display is rebuilt from the flags and timers, not from
             ' old_value. With bit 1 set it shows the standby form in yellow, otherwise the fire
             ' time, green when running (bit 16) and red when stopped.
-            If (unit_stat(this_trig) And 1) Then
+            If (unit_stat(this_trig) And STDBY) Then
                 time_value2.Text = Format(((unit_Stdby(this_trig) * 1000) + unit_Timer1(this_trig)), "")
                 time_value2.ForeColor = Color.Yellow
             Else
                 time_value2.Text = Format((unit_Timer1(this_trig)), "")
-                time_value2.ForeColor = If((unit_stat(this_trig) And 16) <> 0, Color.LimeGreen, Color.Red)
+                time_value2.ForeColor = If((unit_stat(this_trig) And RUN_STOP) <> 0, Color.LimeGreen, Color.Red)
             End If
 
             ms_Label2.Visible = True
@@ -259,7 +259,7 @@ Partial Class Trig4_form
         focus_unit4.Visible = False
         If (IntExt_OnOff3.Text = "Int") Then
             IntExt_OnOff3.Text = "Ext"
-            unit_stat(this_trig) = unit_stat(this_trig) Or 64
+            unit_stat(this_trig) = unit_stat(this_trig) Or EXT_INT
             old_value(3) = Val(time_value3.Text)
             time_value3.Text = "Ext" : time_value3.ForeColor = Color.Red
             ms_Label3.Visible = False
@@ -273,14 +273,14 @@ Partial Class Trig4_form
         If (IntExt_OnOff3.Text = "Ext") Then
             IntExt_OnOff3.Text = "Int"
 
-            If (unit_stat(this_trig) And 64) Then unit_stat(this_trig) = (unit_stat(this_trig) - 64)
+            If (unit_stat(this_trig) And EXT_INT) Then unit_stat(this_trig) = (unit_stat(this_trig) - EXT_INT)
 
-            If (unit_stat(this_trig) And 1) Then
+            If (unit_stat(this_trig) And STDBY) Then
                 time_value3.Text = Format(((unit_Stdby(this_trig) * 1000) + unit_Timer1(this_trig)), "")
                 time_value3.ForeColor = Color.Yellow
             Else
                 time_value3.Text = Format((unit_Timer1(this_trig)), "")
-                time_value3.ForeColor = If((unit_stat(this_trig) And 16) <> 0, Color.LimeGreen, Color.Red)
+                time_value3.ForeColor = If((unit_stat(this_trig) And RUN_STOP) <> 0, Color.LimeGreen, Color.Red)
             End If
 
             ms_Label3.Visible = True
@@ -306,7 +306,7 @@ Partial Class Trig4_form
 
         If (IntExt_OnOff4.Text = "Int") Then
             IntExt_OnOff4.Text = "Ext"
-            unit_stat(this_trig) = unit_stat(this_trig) Or 64
+            unit_stat(this_trig) = unit_stat(this_trig) Or EXT_INT
             old_value(4) = Val(time_value4.Text)
             time_value4.Text = "Ext" : time_value4.ForeColor = Color.Red
             ms_Label4.Visible = False
@@ -320,14 +320,14 @@ Partial Class Trig4_form
         If (IntExt_OnOff4.Text = "Ext") Then
             IntExt_OnOff4.Text = "Int"
 
-            If (unit_stat(this_trig) And 64) Then unit_stat(this_trig) = (unit_stat(this_trig) - 64)
+            If (unit_stat(this_trig) And EXT_INT) Then unit_stat(this_trig) = (unit_stat(this_trig) - EXT_INT)
 
-            If (unit_stat(this_trig) And 1) Then
+            If (unit_stat(this_trig) And STDBY) Then
                 time_value4.Text = Format(((unit_Stdby(this_trig) * 1000) + unit_Timer1(this_trig)), "")
                 time_value4.ForeColor = Color.Yellow
             Else
                 time_value4.Text = Format((unit_Timer1(this_trig)), "")
-                time_value4.ForeColor = If((unit_stat(this_trig) And 16) <> 0, Color.LimeGreen, Color.Red)
+                time_value4.ForeColor = If((unit_stat(this_trig) And RUN_STOP) <> 0, Color.LimeGreen, Color.Red)
             End If
 
             ms_Label4.Visible = True
@@ -403,23 +403,23 @@ Partial Class Trig4_form
                 Delay_Value1.Visible = False
                 Delay1_DWN.Visible = False
                 Delay1_UP.Visible = False
-                unit_stat(1) = unit_stat(1) + 128
+                unit_stat(1) = unit_stat(1) + ALL_SPLIT
                 Console.WriteLine(" now unit stat 1 = " + Hex(unit_stat(1)))
             Case 2 ''2
                 Delay_Value2.Visible = False
                 Delay2_DWN.Visible = False
                 Delay2_UP.Visible = False
-                unit_stat(2) = unit_stat(2) + 128
+                unit_stat(2) = unit_stat(2) + ALL_SPLIT
             Case 3 ''3
                 Delay_Value3.Visible = False
                 Delay3_DWN.Visible = False
                 Delay3_UP.Visible = False
-                unit_stat(3) = unit_stat(3) + 128
+                unit_stat(3) = unit_stat(3) + ALL_SPLIT
             Case 4 ''4
                 Delay_Value4.Visible = False
                 Delay4_DWN.Visible = False
                 Delay4_UP.Visible = False
-                unit_stat(4) = unit_stat(4) + 128
+                unit_stat(4) = unit_stat(4) + ALL_SPLIT
         End Select
         sort_the_Downloads(xtgz)
 

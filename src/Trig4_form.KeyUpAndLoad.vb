@@ -93,10 +93,10 @@ Partial Public Class Trig4_form
                         Exit Sub
                     End If
                     ' Stop all clears only the run bit 16 on each channel.
-                    If unit_stat(1) And 16 Then unit_stat(1) = unit_stat(1) - 16
-                    If unit_stat(2) And 16 Then unit_stat(2) = unit_stat(2) - 16
-                    If unit_stat(3) And 16 Then unit_stat(3) = unit_stat(3) - 16
-                    If unit_stat(4) And 16 Then unit_stat(4) = unit_stat(4) - 16
+                    If unit_stat(1) And RUN_STOP Then unit_stat(1) = unit_stat(1) - RUN_STOP
+                    If unit_stat(2) And RUN_STOP Then unit_stat(2) = unit_stat(2) - RUN_STOP
+                    If unit_stat(3) And RUN_STOP Then unit_stat(3) = unit_stat(3) - RUN_STOP
+                    If unit_stat(4) And RUN_STOP Then unit_stat(4) = unit_stat(4) - RUN_STOP
 
                     Me.go_stopGo1.Text = "Stop"
                     Me.go_stopGo2.Text = "Stop"
@@ -133,14 +133,14 @@ Partial Public Class Trig4_form
                     End If
                     ' Run all sets bit 16 and clears the standby bit 1, giving the same Run
                     ' encoding the channel buttons use.
-                    unit_stat(1) = unit_stat(1) Or 16
-                    If unit_stat(1) And 1 Then unit_stat(1) = unit_stat(1) - 1
-                    unit_stat(2) = unit_stat(2) Or 16
-                    If unit_stat(2) And 1 Then unit_stat(2) = unit_stat(2) - 1
-                    unit_stat(3) = unit_stat(3) Or 16
-                    If unit_stat(3) And 1 Then unit_stat(3) = unit_stat(3) - 1
-                    unit_stat(4) = unit_stat(4) Or 16
-                    If unit_stat(4) And 1 Then unit_stat(4) = unit_stat(4) - 1
+                    unit_stat(1) = unit_stat(1) Or RUN_STOP
+                    If unit_stat(1) And STDBY Then unit_stat(1) = unit_stat(1) - STDBY
+                    unit_stat(2) = unit_stat(2) Or RUN_STOP
+                    If unit_stat(2) And STDBY Then unit_stat(2) = unit_stat(2) - STDBY
+                    unit_stat(3) = unit_stat(3) Or RUN_STOP
+                    If unit_stat(3) And STDBY Then unit_stat(3) = unit_stat(3) - STDBY
+                    unit_stat(4) = unit_stat(4) Or RUN_STOP
+                    If unit_stat(4) And STDBY Then unit_stat(4) = unit_stat(4) - STDBY
 
                     Me.go_stopGo1.Text = "Run"
                     Me.go_stopGo2.Text = "Run"
@@ -178,14 +178,14 @@ Partial Public Class Trig4_form
 
                     ' Channels with sonar_use set keep their status bits and their range display
                     ' here.
-                    If Not sonar_use(1) Then unit_stat(1) = unit_stat(1) Or 16
-                    If Not sonar_use(1) Then unit_stat(1) = unit_stat(1) Or 1
-                    If Not sonar_use(2) Then unit_stat(2) = unit_stat(2) Or 16
-                    If Not sonar_use(2) Then unit_stat(2) = unit_stat(2) Or 1
-                    If Not sonar_use(3) Then unit_stat(3) = unit_stat(3) Or 16
-                    If Not sonar_use(3) Then unit_stat(3) = unit_stat(3) Or 1
-                    If Not sonar_use(4) Then unit_stat(4) = unit_stat(4) Or 16
-                    If Not sonar_use(4) Then unit_stat(4) = unit_stat(4) Or 1
+                    If Not sonar_use(1) Then unit_stat(1) = unit_stat(1) Or RUN_STOP
+                    If Not sonar_use(1) Then unit_stat(1) = unit_stat(1) Or STDBY
+                    If Not sonar_use(2) Then unit_stat(2) = unit_stat(2) Or RUN_STOP
+                    If Not sonar_use(2) Then unit_stat(2) = unit_stat(2) Or STDBY
+                    If Not sonar_use(3) Then unit_stat(3) = unit_stat(3) Or RUN_STOP
+                    If Not sonar_use(3) Then unit_stat(3) = unit_stat(3) Or STDBY
+                    If Not sonar_use(4) Then unit_stat(4) = unit_stat(4) Or RUN_STOP
+                    If Not sonar_use(4) Then unit_stat(4) = unit_stat(4) Or STDBY
 
                     Me.go_stopGo1.Text = "StdBy"
                     Me.go_stopGo2.Text = "StdBy"
@@ -300,7 +300,7 @@ Partial Public Class Trig4_form
 
             ' Bit 64 marks external timing. The run and standby bits are left as they are, so
             ' switching back to Int can restore the matching display.
-            unit_stat(this_trig) = unit_stat(this_trig) Or 64
+            unit_stat(this_trig) = unit_stat(this_trig) Or EXT_INT
             ' The internal figure is kept in old_value before the label is overwritten with "Ext".
             ' old_value starts at 500 for every channel at load.
             old_value(1) = Val(time_value1.Text)
@@ -316,16 +316,16 @@ Partial Public Class Trig4_form
         ElseIf Me.IntExt_OnOff1.Text = "Ext" Then
             Me.IntExt_OnOff1.Text = "Int"
 
-            If (unit_stat(this_trig) And 64) <> 0 Then unit_stat(this_trig) = unit_stat(this_trig) - 64
+            If (unit_stat(this_trig) And EXT_INT) <> 0 Then unit_stat(this_trig) = unit_stat(this_trig) - EXT_INT
 
             ' Bit 1 decides the restored display: standby shows the combined standby figure in
             ' yellow, otherwise unit_Timer1, green when running (bit 16) and red when stopped.
-            If (unit_stat(this_trig) And 1) <> 0 Then
+            If (unit_stat(this_trig) And STDBY) <> 0 Then
                 Me.time_value1.Text = Format(unit_Stdby(this_trig) * 1000 + unit_Timer1(this_trig), "")
                 Me.time_value1.ForeColor = Color.Yellow
             Else
                 Me.time_value1.Text = Format(unit_Timer1(this_trig), "")
-                Me.time_value1.ForeColor = If((unit_stat(this_trig) And 16) <> 0, Color.LimeGreen, Color.Red)
+                Me.time_value1.ForeColor = If((unit_stat(this_trig) And RUN_STOP) <> 0, Color.LimeGreen, Color.Red)
             End If
 
             Me.ms_Label1.Visible = True
@@ -361,7 +361,7 @@ Partial Public Class Trig4_form
                 ' Standby keeps bit 16 and adds bit 1, so a standby channel has both bits set (17
                 ' in those two bits). Run is bit 16 alone and Stop has neither, the same encoding
                 ' the F6 and F7 keys use.
-                unit_stat(this_trig) = unit_stat(this_trig) Or 1
+                unit_stat(this_trig) = unit_stat(this_trig) Or STDBY
 
                 change_mode()
                 save_timers()
@@ -377,7 +377,7 @@ Partial Public Class Trig4_form
             ' On a sonar channel, Stop leaves the range figure on screen and only turns it red.
             If Me.go_stopGo1.Text = "Run" Then
                 Me.go_stopGo1.Text = "Stop"
-                If (unit_stat(this_trig) And 16) <> 0 Then unit_stat(this_trig) = unit_stat(this_trig) - 16
+                If (unit_stat(this_trig) And RUN_STOP) <> 0 Then unit_stat(this_trig) = unit_stat(this_trig) - RUN_STOP
 
                 change_mode()
                 save_timers()
@@ -392,8 +392,8 @@ Partial Public Class Trig4_form
             Me.go_stopGo1.Text = "Stop"
             ' Bits are cleared by subtraction only after testing that they are set, so a clear bit
             ' is never subtracted and the neighbouring bits stay intact.
-            If (unit_stat(this_trig) And 1) <> 0 Then unit_stat(this_trig) = unit_stat(this_trig) - 1
-            If (unit_stat(this_trig) And 16) <> 0 Then unit_stat(this_trig) = unit_stat(this_trig) - 16
+            If (unit_stat(this_trig) And STDBY) <> 0 Then unit_stat(this_trig) = unit_stat(this_trig) - STDBY
+            If (unit_stat(this_trig) And RUN_STOP) <> 0 Then unit_stat(this_trig) = unit_stat(this_trig) - RUN_STOP
 
             Me.time_value1.Text = Format(unit_Timer1(this_trig), "")
             Me.time_value1.ForeColor = Color.Red
@@ -408,8 +408,8 @@ Partial Public Class Trig4_form
                 If Me.go_stopGo1.Text = "Stop" Then
                     Me.go_stopGo1.Text = "Run"
 
-                    unit_stat(this_trig) = unit_stat(this_trig) Or 16
-                    If (unit_stat(this_trig) And 1) <> 0 Then unit_stat(this_trig) = unit_stat(this_trig) - 1
+                    unit_stat(this_trig) = unit_stat(this_trig) Or RUN_STOP
+                    If (unit_stat(this_trig) And STDBY) <> 0 Then unit_stat(this_trig) = unit_stat(this_trig) - STDBY
 
                     change_mode()
                     save_timers()
@@ -423,8 +423,8 @@ Partial Public Class Trig4_form
                 If Me.go_stopGo1.Text = "Stop" Then
                     Me.go_stopGo1.Text = "Run"
 
-                    unit_stat(this_trig) = unit_stat(this_trig) Or 16
-                    If (unit_stat(this_trig) And 1) <> 0 Then unit_stat(this_trig) = unit_stat(this_trig) - 1
+                    unit_stat(this_trig) = unit_stat(this_trig) Or RUN_STOP
+                    If (unit_stat(this_trig) And STDBY) <> 0 Then unit_stat(this_trig) = unit_stat(this_trig) - STDBY
 
                     change_mode()
                     save_timers()
@@ -459,7 +459,7 @@ Partial Public Class Trig4_form
             If Me.go_stopGo2.Text = "Run" Then
                 Me.go_stopGo2.Text = "StdBy"
 
-                unit_stat(this_trig) = unit_stat(this_trig) Or 1
+                unit_stat(this_trig) = unit_stat(this_trig) Or STDBY
 
                 change_mode()
                 save_timers()
@@ -473,7 +473,7 @@ Partial Public Class Trig4_form
             If Me.go_stopGo2.Text = "Run" Then
                 Me.go_stopGo2.Text = "Stop"
 
-                If (unit_stat(this_trig) And 16) <> 0 Then unit_stat(this_trig) = unit_stat(this_trig) - 16
+                If (unit_stat(this_trig) And RUN_STOP) <> 0 Then unit_stat(this_trig) = unit_stat(this_trig) - RUN_STOP
 
                 change_mode()
                 save_timers()
@@ -487,8 +487,8 @@ Partial Public Class Trig4_form
 
         If Me.go_stopGo2.Text = "StdBy" Then
             Me.go_stopGo2.Text = "Stop"
-            If (unit_stat(this_trig) And 1) <> 0 Then unit_stat(this_trig) = unit_stat(this_trig) - 1
-            If (unit_stat(this_trig) And 16) <> 0 Then unit_stat(this_trig) = unit_stat(this_trig) - 16
+            If (unit_stat(this_trig) And STDBY) <> 0 Then unit_stat(this_trig) = unit_stat(this_trig) - STDBY
+            If (unit_stat(this_trig) And RUN_STOP) <> 0 Then unit_stat(this_trig) = unit_stat(this_trig) - RUN_STOP
 
             Me.time_value2.Text = Format(unit_Timer1(this_trig), "")
             Me.time_value2.ForeColor = Color.Red
@@ -503,8 +503,8 @@ Partial Public Class Trig4_form
                 If Me.go_stopGo2.Text = "Stop" Then
                     Me.go_stopGo2.Text = "Run"
 
-                    unit_stat(this_trig) = unit_stat(this_trig) Or 16
-                    If (unit_stat(this_trig) And 1) <> 0 Then unit_stat(this_trig) = unit_stat(this_trig) - 1
+                    unit_stat(this_trig) = unit_stat(this_trig) Or RUN_STOP
+                    If (unit_stat(this_trig) And STDBY) <> 0 Then unit_stat(this_trig) = unit_stat(this_trig) - STDBY
 
                     change_mode()
                     save_timers()
@@ -518,8 +518,8 @@ Partial Public Class Trig4_form
                 If Me.go_stopGo2.Text = "Stop" Then
                     Me.go_stopGo2.Text = "Run"
 
-                    unit_stat(this_trig) = unit_stat(this_trig) Or 16
-                    If (unit_stat(this_trig) And 1) <> 0 Then unit_stat(this_trig) = unit_stat(this_trig) - 1
+                    unit_stat(this_trig) = unit_stat(this_trig) Or RUN_STOP
+                    If (unit_stat(this_trig) And STDBY) <> 0 Then unit_stat(this_trig) = unit_stat(this_trig) - STDBY
 
                     change_mode()
                     save_timers()

@@ -1176,7 +1176,7 @@ again:
                 ' Standby has both &H10 and &H1 set, so this test comes after Run/Stop and
                 ' overrides it. The shown value is unit_Stdby*1000 + unit_Timer1; for example,
                 ' standby 1 and timer 500 show 1500.
-                If (unit_stat(1) And 1) Then
+                If (unit_stat(1) And STDBY) Then
                     Trig4_form.go_stopGo1.Text = "StdBy"
                     Trig4_form.time_value1.Text = Format(unit_Stdby(1) * 1000 + unit_Timer1(1), "")
                     Trig4_form.time_value1.ForeColor = Color.Yellow
@@ -1186,7 +1186,7 @@ again:
                 ' The delay takes whatever colour the time ended up with after the blocks above.
                 Trig4_form.Delay_Value1.ForeColor = Trig4_form.time_value1.ForeColor
 
-                If (unit_stat(2) And 1) Then
+                If (unit_stat(2) And STDBY) Then
                     Trig4_form.go_stopGo2.Text = "StdBy"
                     Trig4_form.time_value2.Text = Format(unit_Stdby(2) * 1000 + unit_Timer1(2), "")
                     Trig4_form.time_value2.ForeColor = Color.Yellow
@@ -1195,7 +1195,7 @@ again:
                 Trig4_form.Delay_Value2.ForeColor = Trig4_form.time_value2.ForeColor
 
 
-                If (unit_stat(3) And 1) Then
+                If (unit_stat(3) And STDBY) Then
                     Trig4_form.go_stopGo3.Text = "StdBy"
                     Trig4_form.time_value3.Text = Format(unit_Stdby(3) * 1000 + unit_Timer1(3), "")
                     Trig4_form.time_value3.ForeColor = Color.Yellow
@@ -1205,7 +1205,7 @@ again:
                 Trig4_form.Delay_Value3.ForeColor = Trig4_form.time_value3.ForeColor
 
 
-                If (unit_stat(4) And 1) Then
+                If (unit_stat(4) And STDBY) Then
                     Trig4_form.go_stopGo4.Text = "StdBy"
                     Trig4_form.time_value4.Text = Format(unit_Stdby(4) * 1000 + unit_Timer1(4), "")
                     Trig4_form.time_value4.ForeColor = Color.Yellow
@@ -1892,7 +1892,7 @@ again:
                         Trig4_form.go_stopGo1.Text = "Stop"
                         ' A bit is cleared by subtraction only after it has been tested.
                         ' Subtracting a bit that is not set would borrow from the bits above it.
-                        If (unit_stat(1) And 1) Then unit_stat(1) = unit_stat(1) - 1 'turins off std bit
+                        If (unit_stat(1) And STDBY) Then unit_stat(1) = unit_stat(1) - STDBY 'turins off std bit
                         If (unit_stat(1) And RUN_STOP) Then unit_stat(1) = unit_stat(1) - RUN_STOP 'turns off Run bit
 
                         Trig4_form.time_value1.Text = Format(unit_Timer1(1), "")
@@ -1902,7 +1902,7 @@ again:
 
                     ElseIf Trig4_form.go_stopGo1.Text = "Run" Then
                         Trig4_form.go_stopGo1.Text = "StdBy"
-                        unit_stat(1) = unit_stat(1) Or 1
+                        unit_stat(1) = unit_stat(1) Or STDBY
                         Trig4_form.focus_unit1.Visible = True
                         Trig4_form.time_value1.Text = Format(unit_Stdby(1) * 1000 + unit_Timer1(1), "")
                         Trig4_form.time_value1.ForeColor = Color.Yellow
@@ -1911,13 +1911,13 @@ again:
                     ElseIf Trig4_form.go_stopGo1.Text = "Stop" Then
                         Trig4_form.go_stopGo1.Text = "Run"
                         unit_stat(1) = unit_stat(1) Or RUN_STOP
-                        If (unit_stat(1) And 1) Then unit_stat(1) = unit_stat(1) - 1 'turising off std bit
+                        If (unit_stat(1) And STDBY) Then unit_stat(1) = unit_stat(1) - STDBY 'turising off std bit
                         Trig4_form.time_value1.Text = Format(unit_Timer1(1), "")
                         Trig4_form.time_value1.ForeColor = Color.LimeGreen
                         If Trig4_form.Delay_Value1.Visible Then Trig4_form.Delay_Value1.ForeColor = Trig4_form.time_value1.ForeColor
                     ElseIf Trig4_form.go_stopGo1.Text = "Stop" Then
                         Trig4_form.go_stopGo1.Text = "StdBy"
-                        unit_stat(1) = unit_stat(1) Or 1
+                        unit_stat(1) = unit_stat(1) Or STDBY
                         unit_stat(1) = unit_stat(1) Or RUN_STOP
                         Trig4_form.focus_unit1.Visible = True
                         Trig4_form.time_value1.Text = Format(unit_Stdby(1) * 1000 + unit_Timer1(1), "")
@@ -1930,7 +1930,7 @@ again:
 
                     If Trig4_form.go_stopGo2.Text = "StdBy" Then
                         Trig4_form.go_stopGo2.Text = "Stop"
-                        If (unit_stat(2) And 1) Then unit_stat(2) = unit_stat(2) - 1 'turins off std bit
+                        If (unit_stat(2) And STDBY) Then unit_stat(2) = unit_stat(2) - STDBY 'turins off std bit
                         If (unit_stat(2) And RUN_STOP) Then unit_stat(2) = unit_stat(2) - RUN_STOP 'turns off Run bit
                         Trig4_form.time_value2.Text = Format(unit_Timer1(2), "")
                         Trig4_form.time_value2.ForeColor = Color.Red
@@ -1938,13 +1938,13 @@ again:
                     ElseIf Trig4_form.go_stopGo2.Text = "Stop" Then
                         Trig4_form.go_stopGo2.Text = "Run"
                         unit_stat(2) = unit_stat(2) Or RUN_STOP
-                        If (unit_stat(2) And 1) Then unit_stat(2) = unit_stat(2) - 1 'turising off std bit
+                        If (unit_stat(2) And STDBY) Then unit_stat(2) = unit_stat(2) - STDBY 'turising off std bit
                         Trig4_form.time_value2.Text = Format(unit_Timer1(2), "")
                         Trig4_form.time_value2.ForeColor = Color.LimeGreen
                         If Trig4_form.Delay_Value2.Visible Then Trig4_form.Delay_Value2.ForeColor = Trig4_form.time_value2.ForeColor
                     ElseIf Trig4_form.go_stopGo2.Text = "Run" Then
                         Trig4_form.go_stopGo2.Text = "StdBy"
-                        unit_stat(2) = unit_stat(2) Or 1
+                        unit_stat(2) = unit_stat(2) Or STDBY
                         Trig4_form.focus_unit2.Visible = True
                         Trig4_form.time_value2.Text = Format(unit_Stdby(2) * 1000 + unit_Timer1(2), "")
                         Trig4_form.time_value2.ForeColor = Color.Yellow
@@ -1954,7 +1954,7 @@ again:
                 Case 3
                     If Trig4_form.go_stopGo3.Text = "StdBy" Then
                         Trig4_form.go_stopGo3.Text = "Stop"
-                        If (unit_stat(3) And 1) Then unit_stat(3) = unit_stat(3) - 1 'turins off std bit
+                        If (unit_stat(3) And STDBY) Then unit_stat(3) = unit_stat(3) - STDBY 'turins off std bit
                         If (unit_stat(3) And RUN_STOP) Then unit_stat(3) = unit_stat(3) - RUN_STOP 'turns off Run bit
                         Trig4_form.time_value3.Text = Format(unit_Timer1(3), "")
                         Trig4_form.time_value3.ForeColor = Color.Red
@@ -1962,13 +1962,13 @@ again:
                     ElseIf Trig4_form.go_stopGo3.Text = "Stop" Then
                         Trig4_form.go_stopGo3.Text = "Run"
                         unit_stat(3) = unit_stat(3) Or RUN_STOP
-                        If (unit_stat(3) And 1) Then unit_stat(3) = unit_stat(3) - 1 'turising off std bit
+                        If (unit_stat(3) And STDBY) Then unit_stat(3) = unit_stat(3) - STDBY 'turising off std bit
                         Trig4_form.time_value3.Text = Format(unit_Timer1(3), "")
                         Trig4_form.time_value3.ForeColor = Color.LimeGreen
                         If Trig4_form.Delay_Value3.Visible Then Trig4_form.Delay_Value3.ForeColor = Trig4_form.time_value3.ForeColor
                     ElseIf Trig4_form.go_stopGo3.Text = "Run" Then
                         Trig4_form.go_stopGo3.Text = "StdBy"
-                        unit_stat(3) = unit_stat(3) Or 1
+                        unit_stat(3) = unit_stat(3) Or STDBY
                         Trig4_form.focus_unit3.Visible = True
                         Trig4_form.time_value3.Text = Format(unit_Stdby(3) * 1000 + unit_Timer1(3), "")
                         Trig4_form.time_value3.ForeColor = Color.Yellow
@@ -1979,7 +1979,7 @@ again:
 
                     If Trig4_form.go_stopGo4.Text = "StdBy" Then
                         Trig4_form.go_stopGo4.Text = "Stop"
-                        If (unit_stat(4) And 1) Then unit_stat(4) = unit_stat(4) - 1 'turins off std bit
+                        If (unit_stat(4) And STDBY) Then unit_stat(4) = unit_stat(4) - STDBY 'turins off std bit
                         If (unit_stat(4) And RUN_STOP) Then unit_stat(4) = unit_stat(4) - RUN_STOP 'turns off Run bit
                         Trig4_form.time_value4.Text = Format(unit_Timer1(4), "")
                         Trig4_form.time_value4.ForeColor = Color.Red
@@ -1987,13 +1987,13 @@ again:
                     ElseIf Trig4_form.go_stopGo4.Text = "Stop" Then
                         Trig4_form.go_stopGo4.Text = "Run"
                         unit_stat(4) = unit_stat(4) Or RUN_STOP
-                        If (unit_stat(4) And 1) Then unit_stat(4) = unit_stat(4) - 1 'turising off std bit
+                        If (unit_stat(4) And STDBY) Then unit_stat(4) = unit_stat(4) - STDBY 'turising off std bit
                         Trig4_form.time_value4.Text = Format(unit_Timer1(4), "")
                         Trig4_form.time_value4.ForeColor = Color.LimeGreen
                         If Trig4_form.Delay_Value4.Visible Then Trig4_form.Delay_Value4.ForeColor = Trig4_form.time_value4.ForeColor
                     ElseIf Trig4_form.go_stopGo4.Text = "Run" Then
                         Trig4_form.go_stopGo4.Text = "StdBy"
-                        unit_stat(4) = unit_stat(4) Or 1
+                        unit_stat(4) = unit_stat(4) Or STDBY
                         Trig4_form.focus_unit4.Visible = True
                         Trig4_form.time_value4.Text = Format(unit_Stdby(4) * 1000 + unit_Timer1(4), "")
                         Trig4_form.time_value4.ForeColor = Color.Yellow
@@ -2356,10 +2356,10 @@ again:
         If (unit_stat(3) And RUN_STOP) Then unit_stat(3) = unit_stat(3) - RUN_STOP 'turns off Run bit
         If (unit_stat(4) And RUN_STOP) Then unit_stat(4) = unit_stat(4) - RUN_STOP 'turns off Run bit
 
-        If (unit_stat(1) And 1) Then unit_stat(1) = unit_stat(1) - 1 'turising off std bit
-        If (unit_stat(2) And 1) Then unit_stat(2) = unit_stat(2) - 1 'turising off std bit
-        If (unit_stat(3) And 1) Then unit_stat(3) = unit_stat(3) - 1 'turising off std bit
-        If (unit_stat(4) And 1) Then unit_stat(4) = unit_stat(4) - 1 'turising off std bit
+        If (unit_stat(1) And STDBY) Then unit_stat(1) = unit_stat(1) - STDBY 'turising off std bit
+        If (unit_stat(2) And STDBY) Then unit_stat(2) = unit_stat(2) - STDBY 'turising off std bit
+        If (unit_stat(3) And STDBY) Then unit_stat(3) = unit_stat(3) - STDBY 'turising off std bit
+        If (unit_stat(4) And STDBY) Then unit_stat(4) = unit_stat(4) - STDBY 'turising off std bit
 
         ' Same 5-byte layout as Do_BigReset, Do_singleStby and Do_singleRun; only the sub-code
         ' after &H83 differs.
@@ -2415,10 +2415,10 @@ again:
     ''' &amp;H10 alone.
     ''' </summary>
     Public Sub Do_singleRun()
-        If (unit_stat(1) And STDBY) Then unit_stat(1) = unit_stat(1) - 1 'turning off std bit
-        If (unit_stat(2) And STDBY) Then unit_stat(2) = unit_stat(2) - 1 'turning off std bit
-        If (unit_stat(3) And STDBY) Then unit_stat(3) = unit_stat(3) - 1 'turning off std bit
-        If (unit_stat(4) And STDBY) Then unit_stat(4) = unit_stat(4) - 1 'turning off std bit
+        If (unit_stat(1) And STDBY) Then unit_stat(1) = unit_stat(1) - STDBY 'turning off std bit
+        If (unit_stat(2) And STDBY) Then unit_stat(2) = unit_stat(2) - STDBY 'turning off std bit
+        If (unit_stat(3) And STDBY) Then unit_stat(3) = unit_stat(3) - STDBY 'turning off std bit
+        If (unit_stat(4) And STDBY) Then unit_stat(4) = unit_stat(4) - STDBY 'turning off std bit
         unit_stat(1) = unit_stat(1) Or RUN_STOP
         unit_stat(2) = unit_stat(2) Or RUN_STOP
         unit_stat(3) = unit_stat(3) Or RUN_STOP
@@ -2897,7 +2897,7 @@ again:
                     Trig4_form.ihbt_label1.Visible = True
                     ' Or 8 sets the IHBT_ONOFF bit. The branch for a channel that is not fixed
                     ' leaves that bit as it was.
-                    unit_stat(1) = unit_stat(1) Or 8
+                    unit_stat(1) = unit_stat(1) Or IHBT_ONOFF
 
                 Else
                     Trig4_form.time_value1.ForeColor = Color.LimeGreen
@@ -2936,7 +2936,7 @@ again:
                     Trig4_form.IntExt_OnOff2.Text = "Fire"
                     Trig4_form.IntExt_OnOff2.Enabled = False
                     Trig4_form.ihbt_label2.Visible = True
-                    unit_stat(2) = unit_stat(2) Or 8
+                    unit_stat(2) = unit_stat(2) Or IHBT_ONOFF
 
                 Else
                     Trig4_form.time_value2.ForeColor = Color.LimeGreen
@@ -2971,7 +2971,7 @@ again:
                     Trig4_form.IntExt_OnOff3.Text = "Fire"
                     Trig4_form.IntExt_OnOff3.Enabled = False
                     Trig4_form.ihbt_label3.Visible = True
-                    unit_stat(3) = unit_stat(3) Or 8
+                    unit_stat(3) = unit_stat(3) Or IHBT_ONOFF
 
                 Else
                     Trig4_form.time_value3.ForeColor = Color.LimeGreen
@@ -3006,7 +3006,7 @@ again:
                     Trig4_form.IntExt_OnOff4.Text = "Fire"
                     Trig4_form.IntExt_OnOff4.Enabled = False
                     Trig4_form.ihbt_label4.Visible = True
-                    unit_stat(4) = unit_stat(4) Or 8
+                    unit_stat(4) = unit_stat(4) Or IHBT_ONOFF
 
                 Else
                     Trig4_form.time_value4.ForeColor = Color.LimeGreen
