@@ -1,4 +1,3 @@
-Imports Comm64.Comm64Commands
 Partial Public Class Setup_Form
     Inherits System.Windows.Forms.Form
     Private Sub set_sonar(ByVal chx As Integer)

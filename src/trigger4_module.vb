@@ -452,7 +452,7 @@ again:
     ''' </summary>
     Public Sub SortLowHigh(yval As Integer)
         Dim ylow, xhigh As Integer
-        Dim ylerg, xlerg, ziplerg, xyz As Long
+        Dim ylerg, ziplerg, xyz As Long
         ' On zero it only shows a box and returns, so Low_Num and High_Num still hold the previous
         ' call's pair. A caller that copies them straight after gets that older pair and sends it
         ' as if it were new.
@@ -543,7 +543,7 @@ again:
     ''' </summary>
     Public Sub SortInteger(yval As Integer)
         Dim ylow, xhigh As Integer
-        Dim ylerg, xlerg, ziplerg, xyz As Long
+        Dim xyz As Long
 
         If yval = 0 Then
             MsgBox("value of zero sent for processing ")
@@ -1457,7 +1457,7 @@ again:
     ''' result.
     ''' </summary>
     Public Function sort_extCount(counters As Integer) As Byte
-        Dim zxz, yxz As Byte
+        Dim zxz As Byte
         If counters = 0 Then counters = 1
         If counters >= 256 Then counters = 1
         zxz = 256 - counters
@@ -1470,7 +1470,7 @@ again:
     ''' </summary>
     Public Function readinteger(hiv As Byte, lowv As Byte) As Integer
         'read some typical byte pair value like that used for blocking or delay times (not nec polled by parallel port in the box)
-        Dim bigv, litlv, finalv As Integer
+        Dim bigv, litlv As Integer
         bigv = hiv * 256
         litlv = bigv + lowv
         readinteger = litlv
@@ -1483,7 +1483,7 @@ again:
     ''' and 16000 / 1000 gives 16.
     ''' </summary>
     Public Function readStbyLH(his As Byte, lows As Byte) As Integer
-        Dim stby, zipz, ziz As Integer
+        Dim stby, zipz As Integer
 
         stby = his * 256
         stby = stby + lows
@@ -1670,7 +1670,6 @@ again:
     ''' </summary>
     Public Sub sort_pulse_width_stdby(xsetup As Byte, unitnum As Integer)
         Dim zxx As Byte
-        Dim stby As Integer
         zxx = xsetup
         unit_Stdby(unitnum) = 0
         unit_PulseW(unitnum) = 0
@@ -1737,7 +1736,7 @@ again:
     ''' value is saved whatever the answer.
     ''' </summary>
     Public Sub save_master()
-        Dim master_apl, master_key, test_values As String
+        Dim master_apl, master_key As String
         Dim valuex As String
         Dim varx As Object
 
@@ -2246,7 +2245,6 @@ again:
     ''' 2.315 = 5.3996 s, which shows as 5400 ms. Speed is not range-checked here.
     ''' </summary>
     Public Sub calculate_ext_int(cntx As Integer)
-        Dim old_value As Integer
         speedy = system_vessel_speed * 0.5144444 'for m/sec
         ' An index outside 0..2 matches no case, so intervalx keeps whatever value it last had.
         Select Case (Shot_point_interval)
@@ -3167,7 +3165,7 @@ again:
     Public Sub Get_trigger_Setup()
         Dim nset_apl, nset_key, nset_value As String
         Dim yy
-        Dim interval_ext, speed_in_ms, metres, per_metre As Double
+        Dim interval_ext, speed_in_ms As Double
 
         Try
             nset_apl = "General"
