@@ -97,7 +97,7 @@ Partial Public Class Trig4_form
                 message(1) = "Shooting has stopped "
                 message(2) = "External Triggers Stopped !!"
                 ToolStripStatusLabel1.Text = message(1) + " " + message(2)
-                Stop_Reocrding_Session()
+                Stop_Recording_Session()
                 ' The trigger count restarts from zero only here, when the box reports the stop.
                 ' Start packets keep counting on.
                 trigger_count = 0

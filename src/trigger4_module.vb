@@ -2311,7 +2311,7 @@ again:
         End If
     End Sub
 
-    Public Sub Stop_Reocrding_Session()
+    Public Sub Stop_Recording_Session()
         'Big reset might reasonably be used mid session if TX jams but not available unless logging not recording
         Trig4_form.Big_Reset.Enabled = True
         Trig4_form.HardWareToolStripMenuItem.Enabled = True
@@ -2328,7 +2328,7 @@ again:
 
     ''' <summary>
     ''' Locks the hardware menus for a recording and drops the nav link if it is active.
-    ''' Stop_Reocrding_Session undoes both, reopening the link only when Navlink_Available is set.
+    ''' Stop_Recording_Session undoes both, reopening the link only when Navlink_Available is set.
     ''' </summary>
     Public Sub Start_Recording_Session()
         'Big reset might reasonably be used mid session if TX jams but not available unless logging not recording
