@@ -137,7 +137,7 @@ Public Class FixedFire
         If ((temp_opmode1 And TOGGLE) <> 0) And (temp_opmode And ALL_SPLIT) = 0 Then temp_opmode = temp_opmode Or ALL_SPLIT
         Unit_Opmode1(this_trig) = temp_opmode1
 
-        ' Bit &H10 is always set in the opmode that gets stored and sent, whatever it held before.
+        ' RUN_STOP is always set in the opmode that gets stored and sent, whatever it held before.
         If (Not (temp_opmode) And RUN_STOP) <> 0 Then temp_opmode = (temp_opmode) Or RUN_STOP
 
         unit_stat(this_trig) = temp_opmode

@@ -21,7 +21,7 @@ Partial Public Class Setup_Form
         'must retain mode information locally
         Select Case xlp
             Case 1
-                ' Any nonzero result of the And counts as True, so this tests bit &H2 alone.
+                ' Any nonzero result of the And counts as True, so this tests FIXED_FIRE alone.
                 If (temp_opmode1(1) And FIXED_FIRE) Then
                     ' In fixed fire the time box shows the fixed rate in blue, and the Run and Int
                     ' buttons are locked.
@@ -351,7 +351,7 @@ Partial Public Class Setup_Form
             Inhibit_On1.Checked = True
 
         Else
-            ' Clearing by subtraction relies on bit &H2 being set at the moment the box is
+            ' Clearing by subtraction relies on FIXED_FIRE being set at the moment the box is
             ' unchecked.
             temp_opmode1(1) = temp_opmode1(1) - FIXED_FIRE
             Inhibit_On1.Checked = False
@@ -421,7 +421,7 @@ Partial Public Class Setup_Form
 
             Print_delayOn1.Checked = False
         Else
-            ' Clearing by subtraction relies on bit &H1 being set at the moment the box is
+            ' Clearing by subtraction relies on TOGGLE being set at the moment the box is
             ' unchecked.
             temp_opmode1(1) = temp_opmode1(1) - TOGGLE
             Print_delayOn1.Checked = True

@@ -52,7 +52,7 @@ Partial Public Class Setup_Form
         Next
 
 
-        ' Bit &H10 chooses Run or Stop. The standby and external sections below may replace this
+        ' RUN_STOP chooses Run or Stop. The standby and external sections below may replace this
         ' text and colour.
         If (unit_stat(1) And RUN_STOP) <> 0 Then
             Trig4_form.go_stopGo1.Text = "Run"
@@ -132,7 +132,7 @@ Partial Public Class Setup_Form
         Trig4_form.Delay_Value4.Text = Format(unit_pdelay(4), "")
         Trig4_form.Delay_Value4.ForeColor = Trig4_form.time_value4.ForeColor
 
-        ' Bit &H40 (external) is applied after run and standby, so "EXT" in red replaces the time
+        ' EXT_INT (external) is applied after run and standby, so "EXT" in red replaces the time
         ' text. When the bit is clear, only the time text of a channel out of standby is
         ' rewritten, and the colour chosen above stays.
         If (unit_stat(1) And EXT_INT) <> 0 Then
@@ -176,7 +176,7 @@ Partial Public Class Setup_Form
             Trig4_form.ms_Label4.Visible = True
         End If
 
-        ' Bit &H80 hides the delay value together with its up and down buttons. When the bit is
+        ' ALL_SPLIT hides the delay value together with its up and down buttons. When the bit is
         ' clear, all three are shown again.
         If (unit_stat(1) And ALL_SPLIT) <> 0 Then
             Trig4_form.Delay_Value1.Visible = False
@@ -246,7 +246,7 @@ Partial Public Class Setup_Form
 
         ' Both menu items are shared by all four units. Any unit with sonar_use set disables the
         ' sonar option and enables the kill option, and setupsonar can run once for each such
-        ' unit. A unit without sonar on internal triggering (bit &H40 clear) and out of standby
+        ' unit. A unit without sonar on internal triggering (EXT_INT clear) and out of standby
         ' has its timer text written once more.
         If sonar_use(1) <> 0 Then
             Trig4_form.SonarunitToolStripMenuItem.Enabled = False

@@ -52,8 +52,8 @@ Partial Public Class Trig4_form
 
 
             ' The status bits are tested in a fixed order and later tests overwrite earlier ones:
-            ' &H10 sets Run or Stop, &H1 overrides with StdBy, &H40 overrides the time text with
-            ' Ext.
+            ' RUN_STOP sets Run or Stop, STDBY overrides with StdBy, EXT_INT overrides the time
+            ' text with Ext.
             If unit_stat(1) And RUN_STOP Then              ' io go
                 go_stopGo1.Text = "Run"
                 time_value1.Text = Format(unit_Timer1(1))
@@ -176,7 +176,7 @@ Partial Public Class Trig4_form
                 ms_Label4.Visible = True
             End If
 
-            ' The &H80 bit hides the delay value and its up and down buttons.
+            ' The ALL_SPLIT bit hides the delay value and its up and down buttons.
             If unit_stat(1) And ALL_SPLIT Then
                 Delay_Value1.Visible = False            'ext
                 Delay1_UP.Visible = False
@@ -223,7 +223,7 @@ Partial Public Class Trig4_form
             Unit_label3.Text = unit_ident(3)
             Unit_label4.Text = unit_ident(4)
 
-            ' The &H8 bit controls only whether the ihbt label is visible.
+            ' The IHBT_ONOFF bit controls only whether the ihbt label is visible.
             If unit_stat(1) And IHBT_ONOFF Then                               'ihbt charge 
                 ihbt_label1.Visible = True
             Else
@@ -252,7 +252,7 @@ Partial Public Class Trig4_form
                 KillSonarUnitStripMenuItem.Enabled = True
                 sort_boot_sonar()
             Else
-                ' Not applies to unit_stat before And, so this is true only when the &H40 bit is
+                ' Not applies to unit_stat before And, so this is true only when the EXT_INT bit is
                 ' clear, and an "Ext" display is left as it is; so is a standby figure.
                 If Not unit_stat(1) And EXT_INT Then
                     If (unit_stat(1) And STDBY) = 0 Then time_value1.Text = Format(unit_Timer1(1))

@@ -545,13 +545,13 @@ Partial Public Class Trig4_form
         End Select
         this_trig = sonar_unit
 
-        ' Bits &H8, &H80 and &H1 are cleared only when already set, so the subtraction cannot
+        ' IHBT_ONOFF, ALL_SPLIT and STDBY are cleared only when already set, so the subtraction cannot
         ' borrow into other bits. The result is the same as And Not.
         If (unit_stat(this_trig) And IHBT_ONOFF) Then unit_stat(this_trig) = unit_stat(this_trig) - IHBT_ONOFF
         If (unit_stat(this_trig) And ALL_SPLIT) Then unit_stat(this_trig) = unit_stat(this_trig) - ALL_SPLIT
         If (unit_stat(this_trig) And STDBY) Then unit_stat(this_trig) = unit_stat(this_trig) - STDBY
 
-        ' Bit &H20 marks this channel's status for sonar. It is set before Do_SonarRange and
+        ' EVENT_ONOFF marks this channel's status for sonar. It is set before Do_SonarRange and
         ' change_mode run, so both see the new status.
         unit_stat(this_trig) = (unit_stat(this_trig) Or EVENT_ONOFF)
 
@@ -604,7 +604,7 @@ Partial Public Class Trig4_form
                 ' mode.
                 unit_Timer1(1) = old_value(1)
                 time_value1.Text = Format(unit_Timer1(1))
-                ' (Not x) And &H80 is nonzero only when bit &H80 of the status is clear. Only
+                ' (Not x) And ALL_SPLIT is nonzero only when that bit of the status is clear. Only
                 ' then are the delay controls and the Int/Ext switch shown again.
                 If ((Not unit_stat(1)) And ALL_SPLIT) Then
                     Delay1_DWN.Visible = True
@@ -661,7 +661,7 @@ Partial Public Class Trig4_form
                     IntExt_OnOff4.Visible = True
                 End If
         End Select
-        ' The sonar bit &H20 is cleared the way set_sonar clears its bits, and the box gets the
+        ' The sonar bit EVENT_ONOFF is cleared the way set_sonar clears its bits, and the box gets the
         ' channel's own timer and mode back.
         this_trig = sonar_unit
         If (unit_stat(this_trig) And EVENT_ONOFF) Then unit_stat(this_trig) = unit_stat(this_trig) - EVENT_ONOFF

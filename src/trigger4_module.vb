@@ -1173,7 +1173,7 @@ again:
                     Trig4_form.time_value4.ForeColor = Color.Red
                 End If
 
-                ' Standby has both &H10 and &H1 set, so this test comes after Run/Stop and
+                ' Standby has both RUN_STOP and STDBY set, so this test comes after Run/Stop and
                 ' overrides it. The shown value is unit_Stdby*1000 + unit_Timer1; for example,
                 ' standby 1 and timer 500 show 1500.
                 If (unit_stat(1) And STDBY) Then
@@ -1214,7 +1214,7 @@ again:
                 Trig4_form.Delay_Value4.Text = Format(unit_pdelay(4), "")
                 Trig4_form.Delay_Value4.ForeColor = Trig4_form.time_value4.ForeColor
 
-                ' &H80, the value of ALL_SPLIT, hides the delay controls, just as toggle mode does
+                ' ALL_SPLIT hides the delay controls, just as toggle mode does
                 ' in sort_fixed_fire.
                 If (unit_stat(1) And ALL_SPLIT) Then
                     Trig4_form.Delay_Value1.Visible = False
@@ -1256,7 +1256,6 @@ again:
                     Trig4_form.Delay4_DWN.Visible = True
                 End If
 
-                ' &H8 is the IHBT_ONOFF bit.
                 If (unit_stat(1) And IHBT_ONOFF) Then
                     Trig4_form.ihbt_label1.Visible = True
                 Else
@@ -2913,8 +2912,8 @@ again:
                     Trig4_form.Delay1_DWN.Visible = False
                     Trig4_form.Delay1_UP.Visible = False
                     Trig4_form.Toggle1_label.Visible = True
-                    ' Not binds tighter than And, so this reads as (Not unit_stat(1)) And &H80. It
-                    ' is true only when &H80 is clear, so the addition cannot carry into other
+                    ' Not binds tighter than And, so this reads as (Not unit_stat(1)) And ALL_SPLIT.
+                    ' It is true only when ALL_SPLIT is clear, so the addition cannot carry into other
                     ' bits.
                     If Not unit_stat(1) And ALL_SPLIT Then unit_stat(1) = unit_stat(1) + ALL_SPLIT
                 Else
